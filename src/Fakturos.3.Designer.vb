@@ -1,0 +1,52 @@
+Partial Class Fakturos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents cmbTikslumas As ComboBox
+    Friend WithEvents perziurosKontestinisMeniu As ContextMenuStrip
+    Friend WithEvents PeržiūrėtiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GeneruotiPDFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents kurtiKontekstinisMeniu As ContextMenuStrip
+    Friend WithEvents NaujaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PagalPažymėtąToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents checkIsankstine As CheckBox
+    Friend WithEvents checkAtvirkstinisPVM As CheckBox
+    Friend WithEvents checkPvmSaskaita As CheckBox
+    Friend WithEvents lblID As Label
+    Friend WithEvents checkNepausdintiApmTermino As CheckBox
+    Friend WithEvents txtFakturosPaieska As TextBox
+    Friend WithEvents lblPaieska As Label
+    Friend WithEvents lblFakturosID As Label
+    Friend WithEvents GeneruotiPDFAnglųKToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GeneruotiPDFLietuviųanglųKToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents checkRodytiIsankstines As CheckBox
+    Friend WithEvents checkRodytiTikNeapmoketas As CheckBox
+    Friend WithEvents checkRodytiTikApmoketas As CheckBox
+    Friend WithEvents lblApmokejimoData As Label
+    Friend WithEvents dateApmokejimoDataPicker As DateTimePicker
+    Friend WithEvents checkAutoNr As CheckBox
+    Friend WithEvents cmbFakturosSerija As ComboBox
+    Friend WithEvents txtFakturosNumeris As TextBox
+    Friend WithEvents TabBankai As TabPage
+    Friend WithEvents CheckSpausdintiPirmaGavejoBanka As CheckBox
+    Friend WithEvents LblGavejoBankas As Label
+    Friend WithEvents BtnPasirinktiGavejoBankus As Button
+    Friend WithEvents datagridBankuPasirinkimas As DataGridView
+    Friend WithEvents CmbPvmPasirinkimas As ComboBox
+    Friend WithEvents CheckSpausdGlobal As CheckBox
+    Friend WithEvents CheckSpausdintiTikPagrindine As CheckBox
+    Friend WithEvents BtnAtsauktiBankuPasirinkima As Button
+    Friend WithEvents BtnPasirinktiBankus As Button
+    Friend WithEvents colId As DataGridViewTextBoxColumn
+    Friend WithEvents colSpausdinti As DataGridViewCheckBoxColumn
+    Friend WithEvents colPagrindine As DataGridViewCheckBoxColumn
+    Friend WithEvents colBankoPavadinimas As DataGridViewTextBoxColumn
+    Friend WithEvents colSaskaita As DataGridViewTextBoxColumn
+    Friend WithEvents colKodas As DataGridViewTextBoxColumn
+    Friend WithEvents colSwift As DataGridViewTextBoxColumn
+    Friend WithEvents colLei As DataGridViewTextBoxColumn
+    Friend WithEvents colAdresas As DataGridViewTextBoxColumn
+    Friend WithEvents GroupBoxBankai As GroupBox
+    Friend WithEvents CheckPasirinktiBankai As CheckBox
+    Friend WithEvents CmbPvmIds As ComboBox
+End Class

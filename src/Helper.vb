@@ -1,0 +1,94 @@
+Module Helper
+
+    ''' <summary>
+    ''' Module-level, so a failed parse in stringToInteger returns the value left by the last
+    ''' successful parse, not 0.
+    ''' </summary>
+    Dim convertedInteger As Integer
+    ''' <summary>
+    ''' Shared precision: stringToIntegerForDB overwrites it, and stringToDecimal scales by whatever
+    ''' value was set last.
+    ''' </summary>
+    Dim fakturosTikslumas As Integer = 2
+    Private Function stringToInteger(ByVal stringToConvert As String) As Integer
+        Dim stringWithoutFormat As String = Replace(stringToConvert, ",", "")
+        Try
+            convertedInteger = Integer.Parse(stringWithoutFormat)
+        Catch ex As Exception
+
+        End Try
+        Return convertedInteger
+    End Function
+    Private Function formatString(ByVal stringToFormat As String) As String
+        Dim formattedString As String = String.Empty
+        'jei nera tasko arba kablelio darom .00
+        formatString = FormatNumber(Replace(stringToFormat, ".", ","), fakturosTikslumas, TriState.True, TriState.False, TriState.False)
+    End Function
+
+    Function stringToDecimal(ByVal stringToConvert As String) As Decimal
+        ' Continuing the example, 1250 / 10^2 gives 12.5.
+        stringToDecimal = stringToInteger(formatString(stringToConvert)) / (10 ^ fakturosTikslumas)
+    End Function
+
+    Function stringToIntegerForDB(ByVal stringToConvert As String, Optional ByVal tikslumas As Integer = 2) As Integer
+        ' A blank string is mapped to 0 before formatting.
+        If stringToConvert.Trim = "" Then stringToConvert = "0"
+        fakturosTikslumas = tikslumas
+        stringToIntegerForDB = stringToInteger(formatString(stringToConvert))
+    End Function
+
+    ''' <summary>
+    ''' The array has three slots; only the first two are filled. The default day of 0 comes back as
+    ''' "00".
+    ''' </summary>
+    Public Function padWithZero(month As Integer, Optional day As Integer = 0) As String()
+        Dim ats(2) As String
+        If month < 10 Then
+            ats(0) = "0" & month.ToString
+        Else
+            ats(0) = month.ToString
+        End If
+
+        If day < 10 Then
+            ats(1) = "0" & day.ToString
+        Else
+            ats(1) = day.ToString
+        End If
+
+        Return ats
+    End Function
+
+    ''' <summary>
+    ''' Leaves faktura unchanged when no Fakturos form is open; with several open, the first is
+    ''' taken.
+    ''' </summary>
+    Sub gautiFakturosForma(ByRef faktura As Fakturos)
+        Dim openForms = Application.OpenForms.OfType(Of Fakturos)
+        If openForms.Count <> 0 Then
+            faktura = openForms.FirstOrDefault()
+        End If
+    End Sub
+
+    Public Function CleanInput(ByVal strIn As String) As String
+        ' Replace invalid characters with empty strings.
+        Try
+            ' Keeps word characters, dots, @ and hyphens; everything else is removed.
+            Return System.Text.RegularExpressions.
+                Regex.Replace(strIn, "[^\w\.@-]", "")
+        Catch ex As System.Text.RegularExpressions.RegexMatchTimeoutException ' If we timeout when replacing invalid characters, 
+            ' we should return Empty.
+            Return String.Empty
+        End Try
+    End Function
+
+    Function ArProgramaRegistruota() As Boolean
+        Dim licencijosInfo() As String = Registracija.GautiLicencijosInfo()
+        If licencijosInfo Is Nothing Then
+            ArProgramaRegistruota = False
+        Else
+            ' A non-Nothing result must hold at least two elements, both passed to TikrintiRakta.
+            ArProgramaRegistruota = Registracija.TikrintiRakta(licencijosInfo(0), licencijosInfo(1))
+        End If
+    End Function
+
+End Module

@@ -1,0 +1,60 @@
+Imports System.Data.Common
+Imports System.Data.SQLite
+
+Public Class PvmNustatymai
+    Private Sub btnAtsaukti_Click(sender As Object, e As EventArgs) Handles btnAtsaukti.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Any failure while loading only shows a message, so the form stays open with an empty grid.
+    ''' </summary>
+    Private Sub PvmNustatymai_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Using conn As New SQLiteConnection(My.Settings.connectionString)
+            Try
+                conn.Open()
+                Using cmd As New SQLiteCommand(conn)
+                    Dim sql As String
+                    ' The table name comes from EinamaImone.pvmLentele and is concatenated,
+                    ' because SQL parameters cannot stand for table names.
+                    sql = "SELECT pvmkodas, aprasymas, tarifas/100, atvirkstinis, spausdinti, galiojanuo, galiojaiki FROM " & EinamaImone.pvmLentele
+                    Dim dataset As New DataSet
+                    Using da As New SQLiteDataAdapter(sql, conn)
+                        da.Fill(dataset)
+                        datagridPVM.AutoGenerateColumns = False
+                        datagridPVM.Columns("colKodas").DataPropertyName = "pvmkodas"
+                        datagridPVM.Columns("colAprasymas").DataPropertyName = "aprasymas"
+                        ' SQLite names an unaliased expression column after its text, so this
+                        ' binding has to match the SELECT expression exactly.
+                        datagridPVM.Columns("colTarifas").DataPropertyName = "tarifas/100"
+                        datagridPVM.Columns("colAtvirkstinis").DataPropertyName = "atvirkstinis"
+                        datagridPVM.Columns("colAtvirkstinis").ValueType = GetType(Boolean)
+                        datagridPVM.Columns("colSpausdinti").DataPropertyName = "spausdinti"
+                        datagridPVM.Columns("colSpausdinti").ValueType = GetType(Boolean)
+                        datagridPVM.Columns("colGaliojaNuo").DataPropertyName = "galiojanuo"
+                        datagridPVM.Columns("colGaliojaIki").DataPropertyName = "galiojaiki"
+                        datagridPVM.DataSource = dataset.Tables(0).DefaultView
+                    End Using
+                End Using
+            Catch ex As Exception
+                MessageBox.Show("Nenumatyta klaida užkraunant PVM tarifų lentelę!")
+            End Try
+
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Handling this event suppresses the grid's default error dialog for every column. Only index
+    ''' 2, colTarifas in the designer order, tells the user anything, so reordering columns changes
+    ''' which one that is.
+    ''' </summary>
+    Private Sub datagridPVM_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles datagridPVM.DataError
+        If e.ColumnIndex = 2 Then
+            MessageBox.Show("Tarifas turi būti tinkamo formato skaičius!")
+        End If
+    End Sub
+
+    Private Sub btnGerai_Click(sender As Object, e As EventArgs) Handles btnGerai.Click
+        Throw New NotImplementedException("PVM kodų keitimas dar neįgyvendintas")
+    End Sub
+End Class

@@ -1,0 +1,145 @@
+Imports System.Data.SQLite
+
+
+Public Class Serijos
+    Private Sub btnAtsaukti_Click(sender As Object, e As EventArgs) Handles btnAtsaukti.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnIssausotiSerijas_Click(sender As Object, e As EventArgs) Handles btnIssausotiSerijas.Click
+
+        Using connection As New SQLiteConnection(My.Settings.connectionString)
+            Try
+                connection.Open()
+                Using cmd As New SQLiteCommand(connection)
+                    ' Explicit BEGIN makes the DELETE and all INSERTs commit together at COMMIT.
+                    Dim sql As String = "BEGIN TRANSACTION"
+                    cmd.CommandText = sql
+                    cmd.ExecuteNonQuery()
+
+                    ' Every row is deleted and the whole grid reinserted inside one transaction,
+                    ' so a failed insert rolls back to the previous series.
+                    sql = "DELETE FROM " & EinamaImone.serijuLentele    '-Į naują lentelę nera interpretuojamų eilučių
+                    cmd.CommandText = sql
+                    cmd.ExecuteNonQuery()
+
+                    For Each eilutė As DataGridViewRow In DataGridView1.Rows
+                        ' Skip the grid's blank placeholder row, which holds no series.
+                        If eilutė.IsNewRow = False Then
+                            Dim beSerijos As Boolean
+                            ' Bound cells hold DBNull where the database column is NULL, so that
+                            ' case falls back to False.
+                            If IsDBNull(eilutė.Cells("colBeSerijos").Value) = False Then
+                                beSerijos = eilutė.Cells("colBeSerijos").Value
+                            Else
+                                beSerijos = False
+                            End If
+
+                            Dim numerioIlgis As Integer
+                            If IsDBNull(eilutė.Cells("colNumerioIlgis").Value) = False Then
+                                numerioIlgis = eilutė.Cells("colNumerioIlgis").Value
+                            Else
+                                numerioIlgis = 0    'kai reikšmės nėra, naudoti 0. Į lentelę neįrašyti (bus NULL).
+                            End If
+
+                            Dim serija As String = eilutė.Cells("colSerija").Value.ToString
+                            Dim serijosAprasymas As String = eilutė.Cells("colSerijosAprasymas").Value.ToString
+
+                            Dim naudotiTikIsankstinem As Boolean
+                            If IsDBNull(eilutė.Cells("colNaudotiIsankstinem").Value) = False Then
+                                naudotiTikIsankstinem = eilutė.Cells("colNaudotiIsankstinem").Value
+                            Else
+                                naudotiTikIsankstinem = False
+                            End If
+
+                            Dim naudotiTikAtvirkstiniam As Boolean
+                            If IsDBNull(eilutė.Cells("colNaudotiAtvirksiniam").Value) = False Then
+                                naudotiTikAtvirkstiniam = eilutė.Cells("colNaudotiAtvirksiniam").Value
+                            Else
+                                naudotiTikAtvirkstiniam = False
+                            End If
+
+                            sql = "INSERT INTO " & EinamaImone.serijuLentele & " (beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm) 
+                               VALUES (@beSerijos, @numerioIlgis, @serija, @serijosAprasymas, @naudotiTikIsankstinem, @naudotiTikAtvirkstiniam)"
+                            cmd.CommandType = CommandType.Text
+                            cmd.CommandText = sql
+                            cmd.Connection = connection
+                            cmd.Parameters.AddWithValue("@beSerijos", beSerijos)
+                            ' Zero and an empty cell are both stored as NULL, so a length of 0
+                            ' cannot be saved and reloads as an empty cell.
+                            If numerioIlgis <> 0 Then
+                                cmd.Parameters.AddWithValue("@numerioIlgis", numerioIlgis)
+                            Else
+                                cmd.Parameters.AddWithValue("@numerioIlgis", DBNull.Value)
+                            End If
+
+                            cmd.Parameters.AddWithValue("@serija", serija)
+                            cmd.Parameters.AddWithValue("@serijosAprasymas", serijosAprasymas)
+                            cmd.Parameters.AddWithValue("@naudotiTikIsankstinem", naudotiTikIsankstinem)
+                            cmd.Parameters.AddWithValue("@naudotiTikAtvirkstiniam", naudotiTikAtvirkstiniam)
+
+                            cmd.ExecuteNonQuery()
+                        End If
+                    Next
+
+                    sql = "COMMIT"
+                    cmd.CommandText = sql
+                    cmd.ExecuteNonQuery()
+                End Using
+                Exit Try
+            Catch ex As SQLiteException
+                ' SQLite result code 19 is SQLITE_CONSTRAINT, which a duplicate series raises.
+                ' Only that code shows a message; other SQLite errors are rolled back without one.
+                If ex.ErrorCode = 19 Then     'CONSTRAINT klaida
+                    MessageBox.Show("Serija turi būti unikali!")
+                End If
+                Dim sql As String = "ROLLBACK"
+                Using rbCmd As New SQLiteCommand(sql, connection)
+                    rbCmd.ExecuteNonQuery()
+                End Using
+            End Try
+        End Using
+
+        ' Reload from the database after either commit or rollback, so the grid shows what is
+        ' actually stored.
+        Uzkrauti_Serijas()
+    End Sub
+
+    Private Sub Serijos_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Uzkrauti_Serijas()
+    End Sub
+
+    Private Sub Uzkrauti_Serijas()
+        ' Only the designer columns are shown; each is tied to a query column by DataPropertyName,
+        ' which must match the SELECT column names.
+        DataGridView1.AutoGenerateColumns = False
+
+        DataGridView1.Columns("colBeSerijos").DataPropertyName = "beserijos"
+        DataGridView1.Columns("colNumerioIlgis").DataPropertyName = "numerioilgis"
+        DataGridView1.Columns("colSerija").DataPropertyName = "serija"
+        DataGridView1.Columns("colSerijosAprasymas").DataPropertyName = "aprasymas"
+        DataGridView1.Columns("colNaudotiIsankstinem").DataPropertyName = "naudotitikisankstinems"
+        DataGridView1.Columns("colNaudotiAtvirksiniam").DataPropertyName = "naudotitiksuatvpvm"
+
+        Using connection As New SQLiteConnection(My.Settings.connectionString)
+            Try
+                connection.Open()
+                ' The table name comes from EinamaImone.serijuLentele, the same table the save
+                ' deletes from and inserts into.
+                Dim sql As String = "SELECT beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm FROM " & EinamaImone.serijuLentele
+                Dim ds As New DataSet
+                Using adapter As New SQLiteDataAdapter(sql, connection)
+                    adapter.Fill(ds)
+                    DataGridView1.DataSource = ds.Tables(0).DefaultView
+                End Using
+            Catch ex As Exception
+            End Try
+        End Using
+
+    End Sub
+
+    Private Sub DataGridView1_DefaultValuesNeeded(sender As Object, e As DataGridViewRowEventArgs) Handles DataGridView1.DefaultValuesNeeded
+        ' New rows start with a padding length of 6, so number 42 becomes 000042.
+        e.Row.Cells("colNumerioIlgis").Value = 6
+    End Sub
+End Class
