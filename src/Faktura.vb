@@ -1,8 +1,8 @@
-Imports MigraDoc.DocumentObjectModel.Styles
-Imports MigraDoc.DocumentObjectModel.Borders
-Imports MigraDoc.DocumentObjectModel.Tables
-Imports MigraDoc.Rendering
-Imports MigraDoc.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel.Styles
+Imports MigraDocCore.DocumentObjectModel.Borders
+Imports MigraDocCore.DocumentObjectModel.Tables
+Imports MigraDocCore.Rendering
+Imports MigraDocCore.DocumentObjectModel
 Imports System.Data.SQLite
 Imports System.Threading
 
@@ -396,13 +396,13 @@ Public Class Faktura
         ' The logo is added only when a path is set. Width and height from settings are in points.
         ' LockAspectRatio keeps the proportions.
         If Not My.Settings.LogotipoKelias = "" Then
-            Dim image As MigraDoc.DocumentObjectModel.Shapes.Image = section.AddImage(My.Settings.LogotipoKelias)
+            Dim image As MigraDocCore.DocumentObjectModel.Shapes.Image = section.AddImage(MigraDocCore.DocumentObjectModel.MigraDoc.DocumentObjectModel.Shapes.ImageSource.FromFile(My.Settings.LogotipoKelias))
             If My.Settings.logotipoLygiavimas = "Kairėje" Then
-                image.Left = MigraDoc.DocumentObjectModel.Shapes.ShapePosition.Left
+                image.Left = MigraDocCore.DocumentObjectModel.Shapes.ShapePosition.Left
             ElseIf My.Settings.logotipoLygiavimas = "Dešinėje" Then
-                image.Left = MigraDoc.DocumentObjectModel.Shapes.ShapePosition.Right
+                image.Left = MigraDocCore.DocumentObjectModel.Shapes.ShapePosition.Right
             ElseIf My.Settings.logotipoLygiavimas = "Centre" Then
-                image.Left = MigraDoc.DocumentObjectModel.Shapes.ShapePosition.Center
+                image.Left = MigraDocCore.DocumentObjectModel.Shapes.ShapePosition.Center
             End If
             If Not My.Settings.originalusLogoDydis Then
                 image.Width = My.Settings.logoPlotis.ToString & "Pt"
@@ -412,7 +412,7 @@ Public Class Faktura
             arLogotipasPadetas = True
         End If
 
-        Dim paragraph As MigraDoc.DocumentObjectModel.Paragraph = section.AddParagraph()
+        Dim paragraph As MigraDocCore.DocumentObjectModel.Paragraph = section.AddParagraph()
         ' The line break keeps the title from running into the logo.
         If arLogotipasPadetas Then paragraph.AddLineBreak()
         ' Resource strings are looked up through CurrentUICulture, so from here on PDFResources
@@ -422,7 +422,7 @@ Public Class Faktura
         Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
         If arKreditine Then paragraph.AddText(My.Resources.PDFResources.kreditine & " ")
 
-        Dim sriftoStilius As Int32 = TextFormat.NotBold
+        Dim sriftoStilius As TextFormat = TextFormat.NotBold
         If My.Settings.fakturosPavBold Then sriftoStilius = TextFormat.Bold
 
         ' Any nonzero arIsankstine uses the prepayment title from settings instead of the VAT or
@@ -692,7 +692,7 @@ Public Class Faktura
             table.AddColumn("6.1cm").Format.Alignment = ParagraphAlignment.Center
             table.AddColumn("1.5cm").Format.Alignment = ParagraphAlignment.Center
             table.AddColumn("2cm").Format.Alignment = ParagraphAlignment.Center
-            Dim col As MigraDoc.DocumentObjectModel.Tables.Column = table.AddColumn("1.8cm")
+            Dim col As MigraDocCore.DocumentObjectModel.Tables.Column = table.AddColumn("1.8cm")
             col.Format.Alignment = ParagraphAlignment.Center
             col.Format.LineSpacingRule = LineSpacingRule.Single
             table.AddColumn("2.5cm").Format.Alignment = ParagraphAlignment.Center
@@ -702,14 +702,14 @@ Public Class Faktura
             table.AddColumn("8cm").Format.Alignment = ParagraphAlignment.Center
             table.AddColumn("1.5cm").Format.Alignment = ParagraphAlignment.Center
             table.AddColumn("3.5cm").Format.Alignment = ParagraphAlignment.Center
-            Dim col As MigraDoc.DocumentObjectModel.Tables.Column = table.AddColumn("1.6cm")
+            Dim col As MigraDocCore.DocumentObjectModel.Tables.Column = table.AddColumn("1.6cm")
             col.Format.Alignment = ParagraphAlignment.Center
             col.Format.LineSpacingRule = LineSpacingRule.Single
             table.AddColumn("3.5cm").Format.Alignment = ParagraphAlignment.Center
         End If
 
         ' pradėjom pildyti lentelę
-        Dim lentelesElementas As MigraDoc.DocumentObjectModel.Tables.Row
+        Dim lentelesElementas As MigraDocCore.DocumentObjectModel.Tables.Row
         lentelesElementas = table.AddRow
         ' HeadingFormat makes MigraDoc repeat this row at the top of every page the table spans.
         lentelesElementas.HeadingFormat = True

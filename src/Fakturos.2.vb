@@ -1,11 +1,10 @@
 Imports System.Data.SqlClient
 Imports System.Runtime.InteropServices.Marshal
 Imports System.Net.Mail
-Imports MigraDoc.DocumentObjectModel
-Imports MigraDoc.DocumentObjectModel.Styles
-Imports MigraDoc.RtfRendering
-Imports MigraDoc.DocumentObjectModel.Tables
-Imports MigraDoc.Rendering
+Imports MigraDocCore.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel.Styles
+Imports MigraDocCore.DocumentObjectModel.Tables
+Imports MigraDocCore.Rendering
 Imports WooCommerceNET
 Imports WooCommerceNET.WooCommerce.v1
 
@@ -223,7 +222,7 @@ Partial Public Class Fakturos
         Dim tarifas As Decimal = 0.0
 
         If CmbPvmIds.SelectedItem IsNot Nothing Then
-            tarifas = Pvm.GautiPasirinktaTarifa(Integer.Parse(CmbPvmIds.SelectedItem.ToString))
+            tarifas = Inviare.Pvm.GautiPasirinktaTarifa(Integer.Parse(CmbPvmIds.SelectedItem.ToString))
             ' VAT is charged only when a rate is selected and checkPvmSaskaita is ticked;
             ' otherwise tarifas stays 0.
             If tarifas = 0.0 Or checkPvmSaskaita.Checked = False Then

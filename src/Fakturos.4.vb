@@ -1,9 +1,9 @@
 Imports System.Data.SQLite
 Imports System.Security.AccessControl
-Imports MigraDoc.DocumentObjectModel
-Imports MigraDoc.DocumentObjectModel.Styles
-Imports MigraDoc.Rendering
-Imports PdfSharp
+Imports MigraDocCore.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel.Styles
+Imports MigraDocCore.Rendering
+Imports PdfSharpCore
 
 Partial Public Class Fakturos
     Inherits Form

@@ -263,7 +263,7 @@ Public Class Nustatymai
     ''' </summary>
     Private Sub uzkrautiLogotipoInfo()
         Try
-            Dim image = PdfSharp.Drawing.XImage.FromFile(txtLogotipoKelias.Text)
+            Dim image = PdfSharpCore.Drawing.XImage.FromFile(txtLogotipoKelias.Text)
             Dim aukstis As Double = image.PointHeight
             Dim plotis As Double = image.PointWidth
 

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement.Rebar
 Imports System.Xml.Serialization
-Imports MigraDoc.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel
 Imports SumInWords
 
 Public Class Pagrindine

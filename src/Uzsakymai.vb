@@ -1,11 +1,11 @@
-Imports MigraDoc.DocumentObjectModel.Styles
-Imports MigraDoc.DocumentObjectModel.Tables
-Imports MigraDoc.Rendering
+Imports MigraDocCore.DocumentObjectModel.Styles
+Imports MigraDocCore.DocumentObjectModel.Tables
+Imports MigraDocCore.Rendering
 Imports WooCommerceNET.WooCommerce.v3
 Imports System.IO
-Imports PdfSharp.Pdf
+Imports PdfSharpCore.Pdf
 Imports System.Diagnostics
-Imports MigraDoc.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel
 
 Public Class Uzsakymai
     Private ReadOnly rest As New WooCommerceNET.RestAPI(My.Settings.restAPIUrl, My.Settings.vartotojoRaktas, My.Settings.vartotojoSlapt, True)
@@ -143,9 +143,9 @@ Public Class Uzsakymai
 
         ' Pagrindinis dokumento šriftas
         ' =============================================
-        Dim font As MigraDoc.DocumentObjectModel.Font
+        Dim font As MigraDocCore.DocumentObjectModel.Font
 
-        font = New MigraDoc.DocumentObjectModel.Font()
+        font = New MigraDocCore.DocumentObjectModel.Font()
         font.Size = "12pt"                                      ' nustatom šrifto dydį
         font.Name = "Times New Roman"                           ' nustatom šrifto pavadinimą
 
