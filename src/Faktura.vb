@@ -1185,7 +1185,7 @@ Public Class Faktura
 
         ' The PDF uses CMYK colours.
         document.UseCmykColor = True
-        Dim renderer = New PdfDocumentRenderer
+        Dim renderer = New PdfDocumentRenderer(True)
         renderer.Document = document
 
         renderer.RenderDocument()
@@ -1424,7 +1424,7 @@ Public Class Faktura
                         .Parameters.AddWithValue("@gpareigos", grazinamasGavejas(9).ToString)
                         .Parameters.AddWithValue("@gkaipvadinti", grazinamasGavejas(10).ToString)
                         .Parameters.AddWithValue("@archyvuota", 1)
-                        .Parameters.AddWithValue("@id", grazinamasGavejas(0).ToString)
+                        .Parameters.AddWithValue("@id", pasirinktosEilutesFakturosID)
                         .ExecuteNonQuery()
                     End With
                 End Using
@@ -1701,11 +1701,11 @@ Public Class Faktura
         If Not arNuolaidaFakturai = 0 Then
             If arProcentineFakturNuolaida Then
                 'pritaikyta tada, kai nuolaidos buvo perduotos taip kaip buvo keista programoje
-                sumaSuNuolaida = sumaSuNuolaida - (Math.Round(sumaSuNuolaida * fakturosNuolaida / (10 ^ fakturosTikslumas), fakturosTikslumas, MidpointRounding.AwayFromZero) / (10 ^ fakturosTikslumas))
+                sumaSuNuolaida = sumaSuNuolaida - (Math.Round(sumaSuNuolaida * fakturosNuolaida / 100.0, fakturosTikslumas, MidpointRounding.AwayFromZero) / 100.0)
             Else
-                ' Fixed invoice discount, with fakturosNuolaida scaled by 10^tikslumas. For
-                ' example, 1250 with tikslumas 2 subtracts 12.50.
-                sumaSuNuolaida = sumaSuNuolaida - (fakturosNuolaida / (10 ^ fakturosTikslumas))
+                ' Fixed invoice discount, with fakturosNuolaida in hundredths at any precision. For
+                ' example, 1250 subtracts 12.50.
+                sumaSuNuolaida = sumaSuNuolaida - (fakturosNuolaida / 100)
             End If
         End If
 

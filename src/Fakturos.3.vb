@@ -200,7 +200,7 @@ Partial Public Class Fakturos
                               gavejoElPastas, gavejoGavo, gavejoPareigos, fakturosNumeris, fakturosSerija, fakturosData,
                               apmokejimoTerminas, valiuta, DataGridView2.Rows, frm_kreditine, fakturosPastabos, gavejoFizKodas,
                               nuolaida, nuolaidosProcentine, nuolaidosSumine, nuolaidosProcentineBendra, nuolaidosSuma, apmoketa, tikslumas,
-                              isankstine, atvirkstinis, fakturaSusieta, fakturaSusietaSuFakturosID, pasirinktiBankaiArrList, AtnaujintiPirkeja,
+                              isankstine, atvirkstinis, fakturaSusieta, fakturaSusietaSuFakturosID, KuriuosBankusSpausdinti(), AtnaujintiPirkeja,
                               pvmTarifoID, False, False)
 
         ' The mode checks run in sequence. A failed insert exits before the list reloads, so the

@@ -453,6 +453,28 @@ Partial Public Class Fakturos
 
     End Sub
 
+    Private Sub GeneruotiPDFAnglųKToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeneruotiPDFAnglųKToolStripMenuItem.Click
+        GeneruotiPDFKalba("en-US")
+    End Sub
+
+    Private Sub GeneruotiPDFLietuviųanglųKToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeneruotiPDFLietuviųanglųKToolStripMenuItem.Click
+        GeneruotiPDFKalba("")
+    End Sub
+
+    ''' <summary>
+    ''' The chosen invoice's PDF in the given language ("" for both), the setting left as it was.
+    ''' </summary>
+    Private Sub GeneruotiPDFKalba(kalba As String)
+        Dim nustatytaKalba As String = My.Settings.FKalba
+        My.Settings.FKalba = kalba
+        Try
+            perduotiEilute(False)
+            gautiFakturosDuomenisIsFormos()
+        Finally
+            My.Settings.FKalba = nustatytaKalba
+        End Try
+    End Sub
+
     Private Sub checkGavejasFizinis_CheckedChanged(sender As Object, e As EventArgs) Handles checkGavejasFizinis.CheckedChanged
         If checkGavejasFizinis.Checked Then
             lblImonesKodas.Text = "Pirkėjo kodas"

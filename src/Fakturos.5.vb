@@ -150,6 +150,27 @@ Partial Public Class Fakturos
         CheckPasirinktiBankai.Checked = True
     End Sub
 
+    ''' <summary>
+    ''' The company's bank accounts to print, as ticked: the selection, only the main account, or
+    ''' Nothing by global settings (the rows marked spausdinti).
+    ''' </summary>
+    Private Function KuriuosBankusSpausdinti() As ArrayList
+        If CheckPasirinktiBankai.Checked Then Return pasirinktiBankaiArrList
+        If Not CheckSpausdintiTikPagrindine.Checked Then Return Nothing
+        Dim pagrindiniai As New ArrayList
+        Using conn As New SQLiteConnection(My.Settings.connectionString)
+            conn.Open()
+            Using cmd As New SQLiteCommand("SELECT id FROM " & EinamaImone.bankuLentele & " WHERE pagrindinesaskaita=1", conn)
+                Using dr = cmd.ExecuteReader()
+                    While dr.Read()
+                        pagrindiniai.Add(dr(0))
+                    End While
+                End Using
+            End Using
+        End Using
+        Return pagrindiniai
+    End Function
+
     Private Sub CheckPasirinktiBankai_CheckedChanged(sender As Object, e As EventArgs) Handles CheckPasirinktiBankai.CheckedChanged
         If CheckPasirinktiBankai.Checked = True Then
             CheckSpausdGlobal.Checked = False

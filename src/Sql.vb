@@ -61,6 +61,11 @@ Module Sql
         Using sqlitejungtis As SQLiteConnection = New SQLiteConnection(My.Settings.connectionString)
             Try
                 sqlitejungtis.Open()
+                ' A reader left open keeps its connection past Close (sqlite3_close_v2); in WAL mode,
+                ' kept in the file, such a reader does not block the writers.
+                Using wal As SQLiteCommand = New SQLiteCommand("PRAGMA journal_mode=WAL", sqlitejungtis)
+                    wal.ExecuteNonQuery()
+                End Using
                 ' kaipvadinti, kasyrakodasLT and kasyrakodasEN are NOT NULL, so
                 ' SukurtiLentelesImonei must always supply them.
                 Dim sql As String = $"CREATE TABLE Imones (id INTEGER PRIMARY KEY, pavadinimas TEXT NOT NULL, 

@@ -188,7 +188,7 @@ Public Class Uzsakymai
 
         ' Kuriam PDF dokumentą iš MigraDoc dokumento
         ' ==============================================
-        Dim pdfRenderer As New PdfDocumentRenderer()
+        Dim pdfRenderer As New PdfDocumentRenderer(True)
         pdfRenderer.Document = document
         pdfRenderer.RenderDocument()
 

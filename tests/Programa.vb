@@ -42,11 +42,64 @@ Module Programa
 
     ''' <summary>Chooses the company in Login and presses Pasirinkti: the main window opens.</summary>
     Function AtidarytiImone(id As String) As Pagrindine
+        ' As after a restart: the windows of the company opened before are gone.
+        Global.Inviare.My.MyProject.Forms.Fakturos = Nothing
+        Global.Inviare.My.MyProject.Forms.Pagrindine = Nothing
         Dim login As New Login
         login.Show()
         login.lstImones.SelectedIndex = login.lstIDs.Items.IndexOf(id)
         login.btnPasirinkti.PerformClick()
         Return Global.Inviare.My.MyProject.Forms.Pagrindine
+    End Function
+
+    ''' <summary>Calls a form's private handler, as its control would.</summary>
+    Function Kviesti(objektas As Object, metodas As String, ParamArray argumentai() As Object) As Object
+        Return objektas.GetType().GetMethod(metodas, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(objektas, argumentai)
+    End Function
+
+    ''' <summary>Adds a series in the Serijos window and presses Išsaugoti.</summary>
+    Sub SukurtiSerija(serija As String, numerioIlgis As Integer)
+        Using f As New Serijos
+            f.Show()
+            Dim lentele As DataTable = CType(f.DataGridView1.DataSource, DataView).Table
+            lentele.Rows.Add(0, numerioIlgis, serija, "Pardavimai", 0, 0)
+            f.DataGridView1.DataSource = Nothing
+            f.DataGridView1.DataSource = lentele.DefaultView
+            f.btnIssausotiSerijas.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>Adds a buyer in the Pirkėjai window, saves it and selects its row.</summary>
+    Function SukurtiPirkeja(pavadinimas As String, kodas As String) As Gavejai
+        Dim g As New Gavejai
+        g.Show()
+        g.btnNaujasGavejas.PerformClick()
+        g.txtGPavadinimas.Text = pavadinimas
+        g.txtGKodas.Text = kodas
+        g.txtGAdresas.Text = "Laisvės al. 10, Kaunas"
+        g.btnIrasytiGaveja.PerformClick()
+        g.DataGridView1.Rows(g.DataGridView1.Rows.Count - 1).Selected = True
+        Return g
+    End Function
+
+    ''' <summary>
+    ''' Opens a new invoice from the main window (Ctrl+N), with the series' automatic number, a buyer
+    ''' from the buyers list and the given lines {name, price, quantity}.
+    ''' </summary>
+    Function NaujaFaktura(serija As String, ParamArray eilutes()() As String) As Fakturos
+        Global.Inviare.My.MyProject.Forms.Pagrindine.Atidaryti_N_Fakturos_Langa()
+        Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+        f.cmbFakturosSerija.SelectedItem = serija
+        f.checkAutoNr.Checked = True
+        Using g As Gavejai = SukurtiPirkeja("UAB Pirkėjas", "111222333")
+            g.btnUzpildytiPagalGaveja.PerformClick()
+        End Using
+        For Each e In eilutes
+            f.DataGridView2.Rows.Add(e(0), "vnt.", e(1), e(2))
+        Next
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.uzkrautiSumas()
+        Return f
     End Function
 
 End Module
