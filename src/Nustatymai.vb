@@ -46,12 +46,11 @@ Public Class Nustatymai
         My.Settings.fakturosPavBold = checkFakturosPavBold.Checked
         My.Settings.nespausdintiBankoKodo = CheckNespausdintiBankoKodo.Checked
         My.Settings.iSAFFailoKelias = txtiSAFFailoKelias.Text()
+        ' Set before Save, so the font size is kept across a restart.
+        My.Settings.sriftoDydis = CInt(cmbSriftoDydis.Text)
 
         My.Settings.Save()
-        ' sriftoDydis is assigned after Save, so this Save does not store it; it is kept in memory
-        ' only until the next Save.
         My.Settings.Reload()
-        My.Settings.sriftoDydis = CInt(cmbSriftoDydis.Text)
         ' The flag is set only when a database file is picked. The restart makes the program use
         ' the new connection string.
         If arPerkrauti Then

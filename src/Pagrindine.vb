@@ -570,7 +570,7 @@ Public Class Pagrindine
 
     Private Sub SąrašasToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles SąrašasToolStripMenuItem2.Click
         ' The orders window opens only when these settings are all non-empty.
-        If My.Settings.vartotojoSlapt.Length <> 0 And My.Settings.vartotojoSlapt.Length <> 0 And My.Settings.restAPIUrl.Length <> 0 Then
+        If My.Settings.vartotojoRaktas.Length <> 0 And My.Settings.vartotojoSlapt.Length <> 0 And My.Settings.restAPIUrl.Length <> 0 Then
             Uzsakymai.Show()
         Else
             MessageBox.Show("Nurodykite Woocommerce integracijos nustatymus Nustatymų lange.")

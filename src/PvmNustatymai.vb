@@ -54,7 +54,50 @@ Public Class PvmNustatymai
         End If
     End Sub
 
+    ''' <summary>
+    ''' Saves the grid in one transaction: an existing code (pvmkodas is unique) is updated, a new
+    ''' one inserted. Invoices refer to these rows, so none is deleted. The rate is shown in percent
+    ''' and stored in hundredths.
+    ''' </summary>
     Private Sub btnGerai_Click(sender As Object, e As EventArgs) Handles btnGerai.Click
-        Throw New NotImplementedException("PVM kodų keitimas dar neįgyvendintas")
+        Dim sql As String = "INSERT INTO " & EinamaImone.pvmLentele & " (pvmkodas, aprasymas, tarifas, atvirkstinis, spausdinti, galiojanuo, galiojaiki) 
+            VALUES (@pvmkodas, @aprasymas, @tarifas, @atvirkstinis, @spausdinti, @galiojanuo, @galiojaiki) ON CONFLICT(pvmkodas) DO UPDATE SET 
+            aprasymas = excluded.aprasymas, tarifas = excluded.tarifas, atvirkstinis = excluded.atvirkstinis, spausdinti = excluded.spausdinti, 
+            galiojanuo = excluded.galiojanuo, galiojaiki = excluded.galiojaiki"
+        Using conn As New SQLiteConnection(My.Settings.connectionString)
+            Try
+                conn.Open()
+                Using tr As SQLiteTransaction = conn.BeginTransaction()
+                    For Each eilute As DataGridViewRow In datagridPVM.Rows
+                        If Not eilute.IsNewRow Then
+                            Using cmd As New SQLiteCommand(sql, conn, tr)
+                                cmd.Parameters.AddWithValue("@pvmkodas", eilute.Cells("colKodas").Value)
+                                cmd.Parameters.AddWithValue("@aprasymas", eilute.Cells("colAprasymas").Value)
+                                Dim tarifas As Object = eilute.Cells("colTarifas").Value
+                                If tarifas Is Nothing OrElse IsDBNull(tarifas) Then
+                                    cmd.Parameters.AddWithValue("@tarifas", DBNull.Value)
+                                Else
+                                    cmd.Parameters.AddWithValue("@tarifas", CInt(Math.Round(CDec(tarifas) * 100)))
+                                End If
+                                cmd.Parameters.AddWithValue("@atvirkstinis", If(Pazymeta(eilute.Cells("colAtvirkstinis").Value), 1, 0))
+                                cmd.Parameters.AddWithValue("@spausdinti", If(Pazymeta(eilute.Cells("colSpausdinti").Value), 1, 0))
+                                cmd.Parameters.AddWithValue("@galiojanuo", eilute.Cells("colGaliojaNuo").Value)
+                                cmd.Parameters.AddWithValue("@galiojaiki", eilute.Cells("colGaliojaIki").Value)
+                                cmd.ExecuteNonQuery()
+                            End Using
+                        End If
+                    Next
+                    tr.Commit()
+                End Using
+            Catch ex As Exception
+                MessageBox.Show("Nenumatyta klaida išsaugant PVM tarifų lentelę!")
+                Exit Sub
+            End Try
+        End Using
+        Me.Close()
     End Sub
+
+    Private Function Pazymeta(reiksme As Object) As Boolean
+        Return reiksme IsNot Nothing AndAlso Not IsDBNull(reiksme) AndAlso CBool(reiksme)
+    End Function
 End Class

@@ -173,16 +173,21 @@ Public Class Uzsakymai
 
         section.AddParagraph()
 
-        ' Pridedame lentelės eilutę
-        Dim row As Row = table.AddRow()
-        row.HeadingFormat = False
+        ' The items of the order shown, two to a row
+        Dim row As Row = Nothing
+        For i = 0 To einamasUzsakymas.line_items.Count - 1
+            If i Mod 2 = 0 Then
+                ' Pridedame lentelės eilutę
+                row = table.AddRow()
+                row.HeadingFormat = False
 
-        ' nustatom sulygiavimą
-        row.Format.Alignment = ParagraphAlignment.Justify
+                ' nustatom sulygiavimą
+                row.Format.Alignment = ParagraphAlignment.Justify
+            End If
 
-        ' užpildom lentelę tekstu
-        row.Cells(0).AddParagraph("Dwarf Shadow Boxing")
-        row.Cells(1).AddParagraph("Bhut Jolokia Purple")
+            ' užpildom lentelę tekstu
+            row.Cells(i Mod 2).AddParagraph(einamasUzsakymas.line_items(i).name)
+        Next
 
         document.UseCmykColor = True
 
