@@ -102,4 +102,23 @@ Module Programa
         Return f
     End Function
 
+    ''' <summary>
+    ''' The PDF's path in the invoices folder, made ready for the program to write and open: Mono 6.8
+    ''' never hands a document to xdg-open, but starts a file with the execute bit, which the PDF
+    ''' keeps when it is written over. Without it the program would show "Klaida atidarant PDF failą."
+    ''' </summary>
+    Function ParuostiPdf(failas As String) As String
+        Dim kelias As String = IO.Path.Combine(Global.Inviare.My.Settings.FakturuSaugojimoKelias, failas)
+        IO.File.WriteAllBytes(kelias, New Byte() {})
+        Diagnostics.Process.Start("chmod", "+x """ & kelias & """").WaitForExit()
+        Return kelias
+    End Function
+
+    Function PdfTekstas(kelias As String) As String
+        Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & kelias & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+        Dim tekstas As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return tekstas
+    End Function
+
 End Module
