@@ -87,9 +87,11 @@ Partial Public Class Fakturos
 
     Private Function GautiWhereDali() As String
         Dim arWhere As String = ""
-        If CheckRodytiArchyvuotas.Checked = True Then
+        If CheckRodytiTikArchyvuotas.Checked = True Then
+            arWhere = "WHERE archyvuota=" & 1
+        ElseIf CheckRodytiArchyvuotas.Checked = True Then
             'rodyti visas, įskaitant ir archyvuotas
-            arWhere = "WHERE archyvuota=" & 1 & " OR archyvuota=" & 0
+            arWhere = "WHERE (archyvuota=" & 1 & " OR archyvuota=" & 0 & ")"
         Else
             ' Archived rows are hidden unless CheckRodytiArchyvuotas is ticked, so arWhere is
             ' never empty from here on.

@@ -234,11 +234,10 @@ Partial Public Class Fakturos
     End Sub
 
     Private Sub CheckRodytiTikArchyvuotas_CheckedChanged(sender As Object, e As EventArgs) Handles CheckRodytiTikArchyvuotas.CheckedChanged
-        ' Setting the parent to True reloads the list through its own handler, but only if the
-        ' parent was unchecked before.
         If CheckRodytiTikArchyvuotas.Checked = True Then
             CheckRodytiArchyvuotas.Checked = True
         End If
+        uzkrautiFakturas()
     End Sub
 
     ''' <summary>

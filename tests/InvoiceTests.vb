@@ -48,4 +48,73 @@ Public Class InvoiceTests
         Assert.Equal("lt-LT", Global.Inviare.My.Settings.FKalba)
     End Sub
 
+    <Fact>
+    Sub J11_NuolaidosIrTikslumas()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        ' Per line, in percent, at precision 3: 12,345 × 2 = 24,690, less 10 % = 22,221; totals in cents.
+        Dim f As Fakturos = NaujaFaktura("AA")
+        f.cmbTikslumas.Text = "3"
+        f.cmbNuolaida.SelectedIndex = 1
+        f.checkProcentineNuolaida.Checked = True
+        f.DataGridView2.Rows.Add("Kėdė", "vnt.", "12,345", "2", Nothing, "10")
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(22220L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
+        ' For the whole invoice, as an amount, at precision 3: 100 less 10,00 = 90,000.
+        f = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        f.cmbTikslumas.Text = "3"
+        f.cmbNuolaida.SelectedIndex = 2
+        f.txtNuolaidosDydis.Text = "10"
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(90000L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
+        ' For the whole invoice, in percent, at precision 2: 200 less 15 % = 170,00.
+        f = NaujaFaktura("AA", {"Spinta", "200", "1"})
+        f.cmbNuolaida.SelectedIndex = 2
+        f.checkProcentineNuolaida.Checked = True
+        f.txtNuolaidosDydis.Text = "15"
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(17000L, Global.Inviare.Faktura.gautiFakturaPagalID("3")(8))
+    End Sub
+
+    <Fact>
+    Sub J12_RedagavimasIrNaujaPagalPazymeta()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        f.btnIrasytiGaveja.PerformClick()
+        f.uzkrautiTabRedagavimui("1")
+        f.DataGridView2.Rows(0).Cells("colKiekis").Value = "3"
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(30000L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
+        f.uzkrautiTabRedagavimui("1")
+        f.uzkrautiTabPagalEsama()
+        f.btnIrasytiGaveja.PerformClick()
+        Dim nauja As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("2")
+        Assert.Equal("0002", nauja(2).ToString)
+        Assert.Equal(30000L, nauja(8))
+    End Sub
+
+    <Fact>
+    Sub J14_TrynimasArchyvavimasIrApmokejimas()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        SukurtiPirkeja("UAB Kitas", "999").Dispose()
+        For i = 1 To 3
+            NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        Next
+        Dim faktura As New Global.Inviare.Faktura
+        Assert.True(faktura.archyvuoti("2"))
+        Assert.Equal(1L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(28))
+        Assert.Equal(0L, Global.Inviare.Faktura.gautiFakturaPagalID("3")(28))
+        Assert.True(faktura.pazymetiKaipApmoketaPagalSerijaIrNumeri("AA", "0003", True))
+        Assert.Equal("1", Global.Inviare.Faktura.gautiFakturaPagalID("3")(6).ToString)
+        Assert.True(faktura.trintiPagalID("1"))
+        Assert.Null(Global.Inviare.Faktura.gautiFakturaPagalID("1")(0))
+    End Sub
+
 End Class

@@ -1,0 +1,66 @@
+Public Class MainWindowTests
+
+    Private Shared Function Eilutes(lentele As DataGridView) As Integer
+        Return lentele.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    <Fact>
+    Sub J7_J8_NaujausiosIrNeapmoketosFakturos()
+        NaujaDb()
+        Dim id As String = SukurtiImone("MB Be PVM", "300000002", "")
+        SukurtiSerija("AA", 4)
+        Dim langas As Pagrindine = AtidarytiImone(id)
+        Assert.False(langas.PVMNustatymaiToolStripMenuItem.Available)
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        NaujaFaktura("AA", {"Kėdė", "20", "2"}).btnIrasytiGaveja.PerformClick()
+        langas.AtnaujintiToolStripMenuItem.PerformClick()
+        Assert.Equal(2, Eilutes(langas.naujausiosFakturosDataGrid))
+        Assert.Equal(2, Eilutes(langas.neapmoketosFakturosDataGrid))
+        Call New Global.Inviare.Faktura().pazymetiKaipApmoketaPagalSerijaIrNumeri("AA", "0001", True)
+        langas.AtnaujintiToolStripMenuItem.PerformClick()
+        Assert.Equal(1, Eilutes(langas.neapmoketosFakturosDataGrid))
+        ' Generuoti PDF of the selected unpaid invoice.
+        Dim pdf As String = ParuostiPdf("AA0002.pdf")
+        langas.neapmoketosFakturosDataGrid.Rows(0).Selected = True
+        langas.ToolStripButton2.PerformClick()
+        Assert.Contains("40,00", PdfTekstas(pdf))
+    End Sub
+
+    <Fact>
+    Sub J9_SarasoFiltraiIrPaieska()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        Dim f As Fakturos = NaujaFaktura("AA", {"Kėdė", "20", "2"})
+        f.checkIsankstine.Checked = True
+        f.btnIrasytiGaveja.PerformClick()
+        NaujaFaktura("AA", {"Spinta", "300", "1"}).btnIrasytiGaveja.PerformClick()
+        Call New Global.Inviare.Faktura().archyvuoti("3")
+        f.CheckRodytiTikIsankstines.Checked = True
+        Assert.Equal("1", f.lblVisoFakturu.Text)
+        f.CheckRodytiTikIsankstines.Checked = False
+        f.checkRodytiIsankstines.Checked = False
+        Assert.Equal("2", f.lblVisoFakturu.Text)
+        Assert.Equal(400D, CDec(f.lblVisoSumabePvm.Text))
+        f.CheckRodytiTikArchyvuotas.Checked = True
+        Assert.Equal("1", f.lblVisoFakturu.Text)
+        f.CheckRodytiTikArchyvuotas.Checked = False
+        f.CheckRodytiArchyvuotas.Checked = False
+        Assert.Equal("1", f.lblVisoFakturu.Text)
+        f.DateFakturosNuo.Value = Date.Today.AddDays(1)
+        f.DateFakturosIki.Value = Date.Today.AddDays(2)
+        f.CheckRodytiLaikotarpyje.Checked = True
+        Assert.Equal("0", f.lblVisoFakturu.Text)
+        f.CheckRodytiLaikotarpyje.Checked = False
+        f.CheckRodytiArchyvuotas.Checked = True
+        f.checkRodytiIsankstines.Checked = True
+        f.txtFakturosPaieska.Text = "Pirkėjas"
+        Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("3", f.lblVisoFakturu.Text)
+        f.txtFakturosPaieska.Text = "Nėra tokio"
+        Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("0", f.lblVisoFakturu.Text)
+    End Sub
+
+End Class
