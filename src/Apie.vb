@@ -14,7 +14,7 @@ Public Class Apie
         MinimizeBox = False
         StartPosition = FormStartPosition.CenterParent
         ClientSize = New Size(300, 110)
-        lblPavadinimas.Text = Application.ProductName & " " & Application.ProductVersion
+        lblPavadinimas.Text = My.Application.Info.ProductName & " " & My.Application.Info.Version.ToString
         Controls.Add(lblPavadinimas)
         Controls.Add(btnGerai)
         AcceptButton = btnGerai

@@ -295,8 +295,8 @@ Partial Public Class Fakturos
 
                         ' Only designer columns are shown, and their DataPropertyName must match
                         ' the SELECT aliases above.
-                        DataGridView1.AutoGenerateColumns = False
                         DataGridView1.DataSource = tabl
+                        formatuotiStulpelius()
                         lblVisoFakturu.Text = tabl.Rows.Count.ToString
                     End Using
 

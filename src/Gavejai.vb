@@ -302,8 +302,9 @@ Public Class Gavejai
                         Using da As New SQLite.SQLiteDataAdapter(cmd)
                             Dim dt As New DataTable
                             da.Fill(dt)
-                            DataGridView1.AutoGenerateColumns = False
                             DataGridView1.DataSource = dt
+                            ' The result has no e-mail column, so the formatting stops after the address.
+                            formatuotiStulpelius()
                         End Using
                     End Using
 

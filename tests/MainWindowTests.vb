@@ -58,6 +58,7 @@ Public Class MainWindowTests
         f.txtFakturosPaieska.Text = "Pirkėjas"
         Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
         Assert.Equal("3", f.lblVisoFakturu.Text)
+        Assert.Equal(3, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         f.txtFakturosPaieska.Text = "Nėra tokio"
         Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
         Assert.Equal("0", f.lblVisoFakturu.Text)

@@ -11,16 +11,17 @@ Module Programa
     Function NaujaDb() As String
         Dim aplankas As String = Path.Combine(Path.GetTempPath(), "inviare-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(aplankas, "Fakturos"))
+        ' Every setting back to its default, as on a new machine.
+        For Each nustatymas As Configuration.SettingsProperty In Global.Inviare.My.Settings.Properties
+            Global.Inviare.My.Settings(nustatymas.Name) = ComponentModel.TypeDescriptor.GetConverter(nustatymas.PropertyType).ConvertFromInvariantString(nustatymas.DefaultValue.ToString)
+        Next
         Global.Inviare.My.Settings.firstRun = False
         Global.Inviare.My.Settings.dbPath = Path.Combine(aplankas, "Faktura.db")
         Global.Inviare.My.Settings.connectionString = "URI=file:" & Global.Inviare.My.Settings.dbPath & ";foreign keys=True;"
         Global.Inviare.My.Settings.FakturuSaugojimoKelias = Path.Combine(aplankas, "Fakturos")
-        Global.Inviare.My.Settings.FKalba = "lt-LT"
-        Global.Inviare.My.Settings.tikslumas = 2
-        Global.Inviare.My.Settings.LogotipoKelias = ""
-        Global.Inviare.My.Settings.PvmId = 0
-        Global.Inviare.My.Settings.paskutinisNaudotasPVM = 0
         Sql.SukurtiImoniuLentele()
+        ' As Main does at the program's start.
+        MigraDocCore.DocumentObjectModel.MigraDoc.DocumentObjectModel.Shapes.ImageSource.ImageSourceImpl = New PdfSharpCore.Utils.ImageSharpImageSource(Of SixLabors.ImageSharp.PixelFormats.Rgba32)
         Return aplankas
     End Function
 
@@ -32,7 +33,7 @@ Module Programa
             f.txtKodas.Text = kodas
             f.txtAdresas.Text = "Gedimino pr. 1, Vilnius"
             f.txtPasirasantysis.Text = "Jonas Jonaitis"
-            f.CheckNePvmMoketojas.Checked = (pvmKodas = "")
+            f.CheckNePvmMoketojas.CheckState = If(pvmKodas = "", CheckState.Checked, CheckState.Unchecked)
             f.txtPvmKodas.Text = pvmKodas
             f.datagridBankai.Rows.Add(True, True, "Swedbank", "LT127300010000000001", "73000", "HABALT22")
             f.btnGerai.PerformClick()
@@ -120,5 +121,15 @@ Module Programa
         p.WaitForExit()
         Return tekstas
     End Function
+
+    ''' <summary>Opens the tab pages that hold the button, as a user does, and presses it.</summary>
+    Sub Spausti(mygtukas As Button)
+        Dim c As Control = mygtukas
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
+        mygtukas.PerformClick()
+    End Sub
 
 End Module

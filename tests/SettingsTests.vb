@@ -16,4 +16,109 @@ Public Class SettingsTests
         Assert.Equal(22D, Pvm.GautiPasirinktaTarifa(id))
     End Sub
 
+    <Fact>
+    Sub J18_BendriNustatymaiIssilaikoPoPerkrovimo()
+        Dim aplankas As String = NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", "LT100000001"))
+        Dim logotipas As String = IO.Path.Combine(aplankas, "logo.png")
+        Using b As New Drawing.Bitmap(80, 40)
+            b.Save(logotipas, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using n As New Nustatymai
+            n.Show()
+            n.lst_keistiKalba.SelectedIndex = 1
+            n.txtLogotipoKelias.Text = logotipas
+            n.checkOriginalusLogo.Enabled = True
+            ' A click sets CheckState; Mono raises CheckStateChanged only for that.
+            n.checkOriginalusLogo.CheckState = CheckState.Checked
+            n.cmbSriftoDydis.Text = "12"
+            Spausti(n.btn_Issaugoti)
+        End Using
+        Global.Inviare.My.Settings.Reload()
+        Assert.Equal("en-US", Global.Inviare.My.Settings.FKalba)
+        Assert.Equal(12, Global.Inviare.My.Settings.sriftoDydis)
+        Assert.Equal(logotipas, Global.Inviare.My.Settings.LogotipoKelias)
+        Assert.True(Global.Inviare.My.Settings.originalusLogoDydis)
+        Assert.True(Global.Inviare.My.Settings.logoPlotis > 0)
+        ' The logo goes into the invoice's PDF.
+        SukurtiSerija("AA", 4)
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        Dim pdf As String = ParuostiPdf("AA0001.pdf")
+        Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+        f.uzkrautiTabPerziurai("1")
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Contains("/Subtype /Image", IO.File.ReadAllText(pdf))
+        Assert.Contains("VAT INVOICE", PdfTekstas(pdf))
+        Using n As New Nustatymai
+            n.Show()
+            Spausti(n.btnPasalintiLogotipa)
+            Spausti(n.btn_Issaugoti)
+        End Using
+        Global.Inviare.My.Settings.Reload()
+        Assert.Equal("", Global.Inviare.My.Settings.LogotipoKelias)
+    End Sub
+
+    <Fact>
+    Sub J19_ImonesRekvizitaiIrBankuSaskaitos()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", "LT100000001"))
+        Using n As New Nustatymai
+            n.Show()
+            n.txtAdresas.Text = "Naujoji g. 2, Vilnius"
+            Dim bankai As DataTable = CType(n.datagridBankaiN.DataSource, DataView).Table
+            bankai.Rows(0)("pagrindinesaskaita") = 0
+            bankai.Rows.Add(0, 1, "SEB", "LT647044000000000002", "70440", "CBVILT2X", "", "")
+            n.datagridBankaiN.DataSource = Nothing
+            n.datagridBankaiN.DataSource = bankai.DefaultView
+            ' As btnIssaugotiRekvizitus builds it, before it restarts the program.
+            Dim imone As New Imone(n.txtPavadinimas.Text.Trim(), n.txtKodas.Text.Trim(), n.txtPvmKodas.Text.Trim(), n.txtAdresas.Text.Trim, n.txtTelefonas.Text.Trim(), n.txtElPastas.Text.Trim(), n.checkArFizinis.Checked, n.txtPasirasantysis.Text.Trim, n.txtPasirasanciojoPareigos.Text.Trim(), n.cmbKaipVadinti.Text, n.datagridBankaiN.Rows, n.lblID.Text(), n.cmbKodas.Text, n.CmbKodasEn.Text)
+            Assert.True(imone.atnaujinti())
+        End Using
+        Dim langas As Pagrindine = AtidarytiImone(EinamaImone.ID)
+        Assert.Equal("Naujoji g. 2, Vilnius", EinamaImone.adresas)
+        Dim spausdinami = New Bankas().GautiBankuRekvizitus(EinamaImone.bankuLentele, False, Nothing)
+        Assert.Equal("Swedbank", spausdinami.Single()(1))
+    End Sub
+
+    <Fact>
+    Sub J20_KitiNustatymai()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        Using n As New Nustatymai
+            n.Show()
+            n.txtIsankstinesSaskPavadinimas.Text = "Avansinė sąskaita"
+            n.txtAtvirkstinioPVMPastaba.Text = "Atvirkštinis PVM apmokestinimas"
+            n.TxtRestAPIUrl.Text = "http://127.0.0.1:8089/wp-json/wc/v3/"
+            n.TxtVartotojoRaktas.Text = "ck_test"
+            n.TxtVartotojoSlapt.Text = "cs_test"
+            Spausti(n.btnIssaugotiKiti)
+        End Using
+        Global.Inviare.My.Settings.Reload()
+        Assert.Equal("Avansinė sąskaita", Global.Inviare.My.Settings.isankstinesSaskPav)
+        Assert.Equal("Atvirkštinis PVM apmokestinimas", Global.Inviare.My.Settings.atvirkstinioPVMPastaba)
+        Assert.Equal("ck_test", Global.Inviare.My.Settings.vartotojoRaktas)
+    End Sub
+
+    <Fact>
+    Sub J26_NeteisingaLicencijaAtmetama()
+        Dim licencija As String = Application.UserAppDataPath & "\licencija.txt"
+        IO.File.WriteAllLines(licencija, {"vardas@example.lt", "neteisingasraktas"})
+        Try
+            Assert.False(Helper.ArProgramaRegistruota())
+            Assert.False(Registracija.TikrintiRakta("vardas@example.lt", "neteisingasraktas"))
+        Finally
+            IO.File.Delete(licencija)
+        End Try
+        Assert.False(Helper.ArProgramaRegistruota())
+    End Sub
+
+    <Fact>
+    Sub J27_ApieLangas()
+        NaujaDb()
+        Dim langas As Pagrindine = AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        langas.ApieToolStripMenuItem.PerformClick()
+        Assert.StartsWith("Inviare 1.0.0", Global.Inviare.My.MyProject.Forms.Apie.lblPavadinimas.Text)
+        Global.Inviare.My.MyProject.Forms.Apie.Close()
+    End Sub
+
 End Class

@@ -1,0 +1,50 @@
+Public Class BuyersTests
+
+    Private Shared Function Eilutes(g As Gavejai) As Integer
+        Return g.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    <Fact>
+    Sub J15_PirkejaiPridedamiIeskomiRedaguojamiIrTrinami()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        Using g As Gavejai = SukurtiPirkeja("UAB Alfa", "111")
+            g.btnNaujasGavejas.PerformClick()
+            g.txtGPavadinimas.Text = "UAB Beta"
+            g.txtGKodas.Text = "222"
+            g.btnIrasytiGaveja.PerformClick()
+            Assert.Equal(2, Eilutes(g))
+            g.TxtPaieska.Text = "Bet"
+            Kviesti(g, "TxtPaieska_KeyDown", g.TxtPaieska, New KeyEventArgs(Keys.Enter))
+            Assert.Equal(1, Eilutes(g))
+            g.DataGridView1.Rows(0).Selected = True
+            g.btnRedaguoti.PerformClick()
+            Assert.Equal("222", g.txtGKodas.Text)
+            g.txtGAdresas.Text = "Naujoji g. 2, Vilnius"
+            g.btnIrasytiGaveja.PerformClick()
+            Assert.Equal("Naujoji g. 2, Vilnius", New Gavejas().gautiGavejaPagalID(g.txtGID.Text)(4))
+            g.DataGridView1.Rows(1).Selected = True
+            g.btnIstrinti.PerformClick()
+            Assert.Equal(1, Eilutes(g))
+            Assert.Equal("UAB Alfa", g.DataGridView1.Rows(0).Cells(1).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub J15_ImoneBePavadinimoArKodoAtmetama()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        Using g As New Gavejai
+            g.Show()
+            g.btnNaujasGavejas.PerformClick()
+            g.txtGKodas.Text = "111"
+            Assert.False(Kviesti(g, "validuojam"))
+            g.txtGPavadinimas.Text = "UAB Alfa"
+            g.txtGKodas.Text = ""
+            Assert.False(Kviesti(g, "validuojam"))
+            g.checkArFizinis.Checked = True
+            Assert.True(Kviesti(g, "validuojam"))
+        End Using
+    End Sub
+
+End Class
