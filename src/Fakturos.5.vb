@@ -103,8 +103,8 @@ Partial Public Class Fakturos
 
 
     Private Sub BtnAtsauktiBankuPasirinkima_Click(sender As Object, e As EventArgs) Handles BtnAtsauktiBankuPasirinkima.Click
-        tabcontrolFakturos.TabPages.Remove(TabBankai)
         tabcontrolFakturos.SelectTab(tabNaujas)
+        tabcontrolFakturos.TabPages.Remove(TabBankai)
 
 
     End Sub
@@ -143,8 +143,8 @@ Partial Public Class Fakturos
             Next
         End If
 
-        tabcontrolFakturos.TabPages.Remove(TabBankai)
         tabcontrolFakturos.SelectTab(tabNaujas)
+        tabcontrolFakturos.TabPages.Remove(TabBankai)
 
         ' Its CheckedChanged handler clears the other two bank-printing options.
         CheckPasirinktiBankai.Checked = True
@@ -336,6 +336,8 @@ Partial Public Class Fakturos
     ''' Enter fires every time the tab page gains focus, not only the first time.
     ''' </summary>
     Private Sub tabNaujas_Enter(sender As Object, e As EventArgs) Handles tabNaujas.Enter
+        ' Coming back from the bank selection keeps the invoice being written or viewed.
+        If tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
         kurtiNaujaFaktura()
     End Sub
 

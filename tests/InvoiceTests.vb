@@ -117,4 +117,76 @@ Public Class InvoiceTests
         Assert.Null(Global.Inviare.Faktura.gautiFakturaPagalID("1")(0))
     End Sub
 
+    <Fact>
+    Sub J13_SpausdinamosBankoSaskaitosKaipPazymeta()
+        NaujaDb()
+        Using n As New NaujaImone
+            n.Show()
+            n.txtPavadinimas.Text = "UAB Du bankai"
+            n.txtKodas.Text = "300000003"
+            n.datagridBankai.Rows.Add(False, True, "Swedbank", "LT127300010000000001", "73000", "HABALT22")
+            n.datagridBankai.Rows.Add(True, False, "SEB", "LT647044000000000002", "70440", "CBVILT2X")
+            n.btnGerai.PerformClick()
+        End Using
+        AtidarytiImone(EinamaImone.ID)
+        SukurtiSerija("AA", 4)
+        Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        f.btnIrasytiGaveja.PerformClick()
+        Dim pdf As String = ParuostiPdf("AA0001.pdf")
+        f.uzkrautiTabPerziurai("1")
+        ' By global settings: the accounts marked spausdinti.
+        f.CheckSpausdGlobal.Checked = True
+        f.btnIrasytiGaveja.PerformClick()
+        Dim tekstas As String = PdfTekstas(pdf)
+        Assert.Contains("Swedbank", tekstas)
+        Assert.DoesNotContain("SEB", tekstas)
+        ' Only the main account.
+        f.CheckSpausdintiTikPagrindine.Checked = True
+        f.btnIrasytiGaveja.PerformClick()
+        tekstas = PdfTekstas(pdf)
+        Assert.Contains("SEB", tekstas)
+        Assert.DoesNotContain("Swedbank", tekstas)
+        ' A selection of both.
+        Spausti(f.BtnPasirinktiGavejoBankus)
+        For Each eilute As DataGridViewRow In f.datagridBankuPasirinkimas.Rows
+            If Not eilute.IsNewRow Then eilute.Cells("colSpausdinti").Value = 1
+        Next
+        Spausti(f.BtnPasirinktiBankus)
+        Assert.True(f.CheckPasirinktiBankai.Checked)
+        f.btnIrasytiGaveja.PerformClick()
+        tekstas = PdfTekstas(pdf)
+        Assert.Contains("SEB", tekstas)
+        Assert.Contains("Swedbank", tekstas)
+        ' Back to global settings: the earlier selection is no longer in force.
+        f.CheckSpausdGlobal.Checked = True
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.DoesNotContain("SEB", PdfTekstas(pdf))
+    End Sub
+
+    <Fact>
+    Sub J13_KreditineIsankstineIrAtvirkstinisPvm()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", "LT100000001"))
+        Global.Inviare.My.Settings.atvirkstinioPVMPastaba = "Atvirkštinis PVM apmokestinimas"
+        SukurtiSerija("AA", 4)
+        Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        f.checkKreditine.Checked = True
+        f.CmbPvmPasirinkimas.SelectedIndex = 3
+        Assert.True(f.checkAtvirkstinisPVM.Checked)
+        f.btnIrasytiGaveja.PerformClick()
+        f = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        f.checkIsankstine.Checked = True
+        f.btnIrasytiGaveja.PerformClick()
+        Dim kreditine As String = ParuostiPdf("AA0001.pdf"), isankstine As String = ParuostiPdf("AA0002.pdf")
+        f.uzkrautiTabPerziurai("1")
+        f.btnIrasytiGaveja.PerformClick()
+        f.uzkrautiTabPerziurai("2")
+        f.btnIrasytiGaveja.PerformClick()
+        Dim tekstas As String = PdfTekstas(kreditine)
+        Assert.Contains("KREDITINĖ PVM SĄSKAITA FAKTŪRA", tekstas)
+        Assert.Contains("Minus", tekstas)
+        Assert.Contains("Atvirkštinis PVM apmokestinimas", tekstas)
+        Assert.Contains(Global.Inviare.My.Settings.isankstinesSaskPav, PdfTekstas(isankstine))
+    End Sub
+
 End Class
