@@ -48,4 +48,84 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    <Fact>
+    Sub J21_J25_LangasAtsidaroIrEtiketesSpausdinamos()
+        NaujaDb()
+        Dim langas As Pagrindine = AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
+        Using serveris As Process = PaleistiParduotuve()
+            Try
+                langas.SąrašasToolStripMenuItem2.PerformClick()
+                Dim u As Uzsakymai = Global.Inviare.My.MyProject.Forms.Uzsakymai
+                Assert.True(u.Visible)
+                u.BtnUzkrautiUzsakymus.PerformClick()
+                Dim laikas As Stopwatch = Stopwatch.StartNew()
+                While u.DataGridViewUzsakymai.Rows.Count < 2 AndAlso laikas.ElapsedMilliseconds < 20000
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+                u.DataGridViewUzsakymai.Rows(1).Selected = True
+                u.BtnPerziureti.PerformClick()
+                Dim pdf As String = ParuostiPdf("etikete.pdf")
+                Spausti(u.BtnSpausdintiEtiketes)
+                Dim tekstas As String = PdfTekstas(pdf)
+                Assert.Contains("Agurkų", tekstas)
+                Assert.Contains("Paprikų", tekstas)
+                Assert.Contains("Trąšos,", tekstas)
+                Assert.DoesNotContain("Dwarf", tekstas)
+                u.Close()
+            Finally
+                serveris.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Sub J24_PilnaDetalizacijaSuRastuPirkeju()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
+        SukurtiPirkeja("Rūta Petraitienė", "48001010000").Dispose()
+        Using serveris As Process = PaleistiParduotuve(), u As New Uzsakymai
+            Try
+                u.Show()
+                u.ListBoxUzsakymuSkaicius.SelectedIndex = 0
+                u.BtnUzkrautiUzsakymus.PerformClick()
+                Dim laikas As Stopwatch = Stopwatch.StartNew()
+                While u.DataGridViewUzsakymai.Rows.Count < 3 AndAlso laikas.ElapsedMilliseconds < 20000
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+                u.DataGridViewUzsakymai.Rows(2).Selected = True
+                u.BtnPerziureti.PerformClick()
+                u.ToolStripGeneruotiVisasEil.PerformClick()
+                Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+                Assert.Equal("Rūta Petraitienė", f.txtGPavadinimas.Text)
+                Assert.False(f.CheckIssaugotiPirkejaIDb.Checked)
+                Assert.Equal(3, f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                Assert.Equal("Paštomatas", f.DataGridView2.Rows(2).Cells("colPavadinimas").Value)
+                Assert.Equal("18,59", f.txtSuma.Text)
+            Finally
+                serveris.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Sub J22_NeteisingiRaktaiIrPerPage()
+        NaujaDb()
+        Using serveris As Process = PaleistiParduotuve()
+            Try
+                Dim parametrai As New Dictionary(Of String, String) From {{"per_page", "2"}}
+                Dim wc As New WooCommerceNET.WooCommerce.v3.WCObject(New WooCommerceNET.RestAPI(Global.Inviare.My.Settings.restAPIUrl, "ck_test", "cs_test", True))
+                Dim uzsakymai = wc.Order.GetAll(parametrai).Result
+                Assert.Equal({1043L, 1042L}, uzsakymai.Select(Function(o) o.id).ToArray())
+                Assert.Equal(4.99D, uzsakymai(1).shipping_total)
+                Dim blogi As New WooCommerceNET.WooCommerce.v3.WCObject(New WooCommerceNET.RestAPI(Global.Inviare.My.Settings.restAPIUrl, "ck_test", "blogas", True))
+                Dim klaida As Exception = Assert.ThrowsAny(Of Exception)(Function() blogi.Order.GetAll(parametrai).Result)
+                Assert.Contains("401", klaida.GetBaseException().Message)
+            Finally
+                serveris.Kill()
+            End Try
+        End Using
+    End Sub
+
 End Class
