@@ -335,9 +335,12 @@ Partial Public Class Fakturos
     ''' <summary>
     ''' Enter fires every time the tab page gains focus, not only the first time.
     ''' </summary>
-    Private Sub tabNaujas_Enter(sender As Object, e As EventArgs) Handles tabNaujas.Enter
-        ' Coming back from the bank selection keeps the invoice being written or viewed.
-        If tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
+    ''' <summary>
+    ''' A new invoice starts when its page is selected, not each time the focus comes back to it
+    ''' from another window; coming back from the bank selection keeps the invoice too.
+    ''' </summary>
+    Private Sub tabNaujas_Enter(sender As Object, e As TabControlEventArgs) Handles tabcontrolFakturos.Selected
+        If e.TabPage IsNot tabNaujas OrElse tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
         kurtiNaujaFaktura()
     End Sub
 

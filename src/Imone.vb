@@ -104,8 +104,9 @@ Public Class Imone
                     cmd.ExecuteNonQuery()
 
                     For Each eil As DataGridViewRow In bankuEilutes
-                        ' Skips the grid's placeholder row for new entries, which holds no data.
-                        If Not eil.IsNewRow Then
+                        ' Skips the grid's placeholder row for new entries, which holds no data, and
+                        ' the rows that Mono's grid adds with no table row behind them.
+                        If Not eil.IsNewRow And eil.DataBoundItem IsNot Nothing Then
                             ' Cleared per row so each insert binds only that row's values.
                             cmd.Parameters.Clear()
                             strSql = "INSERT INTO " & EinamaImone.bankuLentele & " (pagrindinesaskaita, spausdinti, bankopavadinimas, bankosaskaita, bankokodas, swiftkodas, leikodas, bankoadresas) 

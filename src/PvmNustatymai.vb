@@ -69,7 +69,7 @@ Public Class PvmNustatymai
                 conn.Open()
                 Using tr As SQLiteTransaction = conn.BeginTransaction()
                     For Each eilute As DataGridViewRow In datagridPVM.Rows
-                        If Not eilute.IsNewRow Then
+                        If Not eilute.IsNewRow And eilute.DataBoundItem IsNot Nothing Then
                             Using cmd As New SQLiteCommand(sql, conn, tr)
                                 cmd.Parameters.AddWithValue("@pvmkodas", eilute.Cells("colKodas").Value)
                                 cmd.Parameters.AddWithValue("@aprasymas", eilute.Cells("colAprasymas").Value)

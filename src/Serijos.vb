@@ -24,8 +24,9 @@ Public Class Serijos
                     cmd.ExecuteNonQuery()
 
                     For Each eilutė As DataGridViewRow In DataGridView1.Rows
-                        ' Skip the grid's blank placeholder row, which holds no series.
-                        If eilutė.IsNewRow = False Then
+                        ' Skip the grid's blank placeholder row, which holds no series, and the rows
+                        ' that Mono's grid adds with no table row behind them.
+                        If eilutė.IsNewRow = False And eilutė.DataBoundItem IsNot Nothing Then
                             Dim beSerijos As Boolean
                             ' Bound cells hold DBNull where the database column is NULL, so that
                             ' case falls back to False.
