@@ -81,6 +81,21 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Sub J18_NeskaitytiNustatymaiIssaugomiNepakitę()
+        NaujaDb()
+        ' As on a new machine: no stored settings, every one at its default.
+        For Each failas In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            If failas.Contains("Inviare.Tests") Then IO.File.Delete(failas)
+        Next
+        Global.Inviare.My.Settings.Reload()
+        Global.Inviare.My.Settings.firstRun = False
+        Global.Inviare.My.Settings.Save()
+        Global.Inviare.My.Settings.Reload()
+        Assert.Equal("lt-LT", Global.Inviare.My.Settings.FKalba)
+        Assert.Equal("Išankstinė sąskaita faktūra", Global.Inviare.My.Settings.isankstinesSaskPav)
+    End Sub
+
+    <Fact>
     Sub J20_KitiNustatymai()
         NaujaDb()
         AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))

@@ -18,6 +18,15 @@ Namespace My
             End Get
         End Property
 
+        ' Mono writes a setting that still holds its default as empty, which reads back as "" for a
+        ' text, so each value is set before it is saved.
+        Public Overrides Sub Save()
+            For Each nustatymas As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(nustatymas.Name) = Me(nustatymas.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
         Public Property firstRun() As Boolean
