@@ -336,11 +336,12 @@ Partial Public Class Fakturos
     ''' Enter fires every time the tab page gains focus, not only the first time.
     ''' </summary>
     ''' <summary>
-    ''' A new invoice starts when its page is selected, not each time the focus comes back to it
-    ''' from another window; coming back from the bank selection keeps the invoice too.
+    ''' A new invoice starts when its page is selected or shown with the window, not each time the
+    ''' focus comes back to it from another window; coming back from the bank selection keeps the
+    ''' invoice too.
     ''' </summary>
-    Private Sub tabNaujas_Enter(sender As Object, e As TabControlEventArgs) Handles tabcontrolFakturos.Selected
-        If e.TabPage IsNot tabNaujas OrElse tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
+    Private Sub tabNaujas_Enter(sender As Object, e As EventArgs) Handles tabcontrolFakturos.Selected, Me.Shown
+        If tabcontrolFakturos.SelectedTab IsNot tabNaujas OrElse tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
         kurtiNaujaFaktura()
     End Sub
 

@@ -40,6 +40,7 @@ Public Class OrdersTests
                 u.ToolStripGeneruotiVienaEil.PerformClick()
                 Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
                 Assert.Equal("UAB Daržovių ūkis", f.txtGPavadinimas.Text)
+                Assert.Equal(5, f.CmbPvmPasirinkimas.Items.Count)
                 Assert.Equal(2, f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                 Assert.Equal("53,79", f.txtSuma.Text)
             Finally
