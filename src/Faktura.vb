@@ -1756,7 +1756,7 @@ Public Class Faktura
                                 .Parameters.AddWithValue("@adresas", gAdresas)
                                 .Parameters.AddWithValue("@telefonas", gTelefonas)
                                 .Parameters.AddWithValue("@elpastas", gElPastas)
-                                .Parameters.AddWithValue("@arfizinisasmuo", EinamaImone.arFizinisAsmuo)
+                                .Parameters.AddWithValue("@arfizinisasmuo", arFizinisGavejas)
                                 .Parameters.AddWithValue("@pasirasantysis", gSaskaitosGavejas)
                                 .Parameters.AddWithValue("@pareigos", gSaskaitosGavejoPareigos)
                                 ' New buyers get the heading "Pirkėjas", the value generuotiPDF

@@ -129,4 +129,37 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    <Fact>
+    Sub J24_NaujasPirkejasFizinisAsmuoIssaugomas()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        Using serveris As Process = PaleistiParduotuve(), u As New Uzsakymai
+            Try
+                u.Show()
+                u.ListBoxUzsakymuSkaicius.SelectedIndex = 0
+                u.BtnUzkrautiUzsakymus.PerformClick()
+                Dim laikas As Stopwatch = Stopwatch.StartNew()
+                While u.DataGridViewUzsakymai.Rows.Count < 3 AndAlso laikas.ElapsedMilliseconds < 20000
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+                u.DataGridViewUzsakymai.Rows(0).Selected = True
+                u.BtnPerziureti.PerformClick()
+                u.ToolStripGeneruotiVisasEil.PerformClick()
+                Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+                f.cmbFakturosSerija.SelectedItem = "AA"
+                Assert.True(f.CheckIssaugotiPirkejaIDb.Checked)
+                f.btnIrasytiGaveja.PerformClick()
+            Finally
+                serveris.Kill()
+            End Try
+        End Using
+        Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
+        Assert.Equal(749L, faktura(8))
+        Dim pirkejas As Object() = New Gavejas().gautiGavejaPagalID(faktura(3).ToString)
+        Assert.Equal("Jonas Jonaitis", pirkejas(1))
+        Assert.Equal("1", pirkejas(7).ToString)
+    End Sub
+
 End Class
