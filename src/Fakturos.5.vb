@@ -293,8 +293,7 @@ Partial Public Class Fakturos
 
                         da.Fill(tabl)
 
-                        ' Only designer columns are shown, and their DataPropertyName must match
-                        ' the SELECT aliases above.
+                        ' The columns come from the result and are formatted as the list's.
                         DataGridView1.DataSource = tabl
                         formatuotiStulpelius()
                         lblVisoFakturu.Text = tabl.Rows.Count.ToString
@@ -332,9 +331,6 @@ Partial Public Class Fakturos
         uzkrautiFakturas()
     End Sub
 
-    ''' <summary>
-    ''' Enter fires every time the tab page gains focus, not only the first time.
-    ''' </summary>
     ''' <summary>
     ''' A new invoice starts when its page is selected or shown with the window, not each time the
     ''' focus comes back to it from another window; coming back from the bank selection keeps the
