@@ -44,6 +44,9 @@ Module Programa
     ''' <summary>Chooses the company in Login and presses Pasirinkti: the main window opens.</summary>
     Function AtidarytiImone(id As String) As Pagrindine
         ' As after a restart: the windows of the company opened before are gone.
+        For Each langas As Fakturos In Application.OpenForms.OfType(Of Fakturos).ToList()
+            langas.Close()
+        Next
         Global.Inviare.My.MyProject.Forms.Fakturos = Nothing
         Global.Inviare.My.MyProject.Forms.Pagrindine = Nothing
         Dim login As New Login
