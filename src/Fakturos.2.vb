@@ -298,6 +298,11 @@ Partial Public Class Fakturos
 
         dateFakturos.Enabled = True
         dateApmokejimo.Enabled = True
+        ' Viewing an invoice locks these too, so a new invoice after a view unlocks them.
+        cmbFakturosSerija.Enabled = True
+        checkAutoNr.Enabled = True
+        CmbPvmPasirinkimas.Enabled = True
+        cmbTikslumas.Enabled = True
         ' Due date becomes 30 days after today because the clear above set it to today.
         dateApmokejimo.Value = dateApmokejimo.Value.AddDays(30)
         checkKreditine.AutoCheck = True

@@ -90,6 +90,10 @@ Public Class InvoiceTests
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(30000L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
+        ' A new invoice after viewing one can choose its series again.
+        f.uzkrautiTabPerziurai("1")
+        Global.Inviare.My.MyProject.Forms.Pagrindine.Atidaryti_N_Fakturos_Langa()
+        Assert.True(f.cmbFakturosSerija.Enabled)
         f.uzkrautiTabRedagavimui("1")
         f.uzkrautiTabPagalEsama()
         f.btnIrasytiGaveja.PerformClick()
