@@ -598,9 +598,9 @@ Public Class Faktura
             Dim gavejoBankoKodas As String = ""
             Dim gavejoBankoSaskaita As String = ""
             Dim gavejoPavadinimas As List(Of String())
-            ' Only the first recipient bank row is used. Index 1 holds the name, 2 the account and
-            ' 3 the code.
-            gavejoPavadinimas = gBank.GautiBankuRekvizitus(EinamaImone.GavejuBankuLentele, True, Nothing)
+            ' Only the first bank row of the invoice's own recipient (gID) is used. Index 1 holds the
+            ' name, 2 the account and 3 the code.
+            gavejoPavadinimas = gBank.GautiBankuRekvizitus(EinamaImone.GavejuBankuLentele, True, Nothing, gID)
             If Not IsNothing(gavejoPavadinimas) Then
                 gavejoBankas = gavejoPavadinimas(0).GetValue(1)
                 gavejoBankoKodas = gavejoPavadinimas(0).GetValue(3)

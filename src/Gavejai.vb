@@ -155,6 +155,14 @@ Public Class Gavejai
             txtGGavo.Text = g(8).ToString
             txtGPareigos.Text = g(9).ToString
             cmbKaipVadinti.Text = g(10).ToString
+            ' The buyer's stored bank accounts: name, account, code, SWIFT, LEI and address.
+            datagridBankai.Rows.Clear()
+            Dim bankai = New GavejoBankas().GautiBankuRekvizitus(EinamaImone.GavejuBankuLentele, True, Nothing, gavID)
+            If bankai IsNot Nothing Then
+                For Each b In bankai
+                    datagridBankai.Rows.Add(False, b(1), b(2), b(3), b(4), b(5), b(6))
+                Next
+            End If
 
             TabControl1.SelectTab(1)
             tabNaujas.Text = "Redaguoti"
@@ -181,6 +189,7 @@ Public Class Gavejai
         txtGBankas.Text = ""
         txtGBankokodas.Text = ""
         txtGBankosask.Text = ""
+        datagridBankai.Rows.Clear()
         txtGTelefonas.Text = ""
         txtGElpastas.Text = ""
         checkArFizinis.Checked = False

@@ -20,7 +20,7 @@ Public Class Gavejas
     End Sub
 
     ''' <summary>
-    ''' Writes only the recipient's own columns; bank rows in bankuEilutes are not saved here. Any
+    ''' Writes the recipient's own columns, then its bank rows in bankuEilutes under its new id. Any
     ''' error gives False with no message, so callers must check the result.
     ''' </summary>
     Friend Overrides Function iterptiIDB() As Boolean
@@ -51,7 +51,9 @@ Public Class Gavejas
                     cmd.Parameters.AddWithValue("@kaipvadinti", kaipVadinti)
 
                     cmd.ExecuteNonQuery()
+                    Me.ID = cnn.LastInsertRowId
                 End Using
+                irasytiBankus(cnn)
             Catch ex As Exception
                 iterptiIDB = False
             End Try
@@ -59,8 +61,9 @@ Public Class Gavejas
     End Function
 
     ''' <summary>
-    ''' Matches on Me.ID. An ID with no matching row updates nothing and still returns True, because
-    ''' the affected-row count is not checked. Errors return False silently.
+    ''' Matches on Me.ID and replaces that recipient's bank rows. An ID with no matching row updates
+    ''' nothing and still returns True, because the affected-row count is not checked. Errors return
+    ''' False silently.
     ''' </summary>
     Friend Overrides Function atnaujinti() As Boolean
         atnaujinti = True
@@ -90,12 +93,39 @@ Public Class Gavejas
 
                     cmd.ExecuteNonQuery()
                 End Using
+                irasytiBankus(cnn)
             Catch ex As Exception
                 atnaujinti = False
             End Try
         End Using
 
     End Function
+
+    ''' <summary>
+    ''' Replaces the bank rows stored for Me.ID with the rows of bankuEilutes, the grid's placeholder
+    ''' row for new entries skipped; an empty cell is stored as "".
+    ''' </summary>
+    Private Sub irasytiBankus(cnn As SQLite.SQLiteConnection)
+        Using cmd As New SQLite.SQLiteCommand("DELETE FROM " & EinamaImone.GavejuBankuLentele & " WHERE gavejoid = @gavejoid", cnn)
+            cmd.Parameters.AddWithValue("@gavejoid", Me.ID)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO " & EinamaImone.GavejuBankuLentele & " (gavejoid, bankopavadinimas, bankosaskaita, bankokodas, swiftkodas, leikodas, bankoadresas)
+                VALUES (@gavejoid, @bankopavadinimas, @bankosaskaita, @bankokodas, @swiftkodas, @leikodas, @bankoadresas)"
+            For Each eil As DataGridViewRow In bankuEilutes
+                If Not eil.IsNewRow Then
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@gavejoid", Me.ID)
+                    cmd.Parameters.AddWithValue("@bankopavadinimas", If(eil.Cells("colPavadinimas").Value, "").ToString)
+                    cmd.Parameters.AddWithValue("@bankosaskaita", If(eil.Cells("colSaskaita").Value, "").ToString)
+                    cmd.Parameters.AddWithValue("@bankokodas", If(eil.Cells("colKodas").Value, "").ToString)
+                    cmd.Parameters.AddWithValue("@swiftkodas", If(eil.Cells("colSwift").Value, "").ToString)
+                    cmd.Parameters.AddWithValue("@leikodas", If(eil.Cells("colLei").Value, "").ToString)
+                    cmd.Parameters.AddWithValue("@bankoadresas", If(eil.Cells("colAdresas").Value, "").ToString)
+                    cmd.ExecuteNonQuery()
+                End If
+            Next
+        End Using
+    End Sub
 
     ''' <summary>
     ''' Returns an 11-slot array (indices 0 to 10) filled in the table's column order, since the
@@ -156,13 +186,18 @@ Public Class Gavejas
 
     ''' <summary>
     ''' The argument is compared with the ID column, not kodas. Only an exception gives False;
-    ''' deleting an ID that does not exist returns True.
+    ''' deleting an ID that does not exist returns True. The recipient's bank rows go first, as
+    ''' their foreign key has no ON DELETE action.
     ''' </summary>
     Function trintiPagalKoda(pasirinktosImonesKodas As String) As Boolean
         trintiPagalKoda = True
         Using cnn As SQLite.SQLiteConnection = New SQLite.SQLiteConnection(My.Settings.connectionString)
             Try
                 cnn.Open()
+                Using cmd As New SQLite.SQLiteCommand("DELETE FROM " & EinamaImone.GavejuBankuLentele & " WHERE gavejoid = @ID", cnn)
+                    cmd.Parameters.AddWithValue("@ID", pasirinktosImonesKodas)
+                    cmd.ExecuteNonQuery()
+                End Using
                 Dim strSql As String = "DELETE FROM " & EinamaImone.gavejuLentele & " WHERE ID = @ID"
                 Using cmd As New SQLite.SQLiteCommand(strSql, cnn)
                     cmd.Parameters.AddWithValue("@ID", pasirinktosImonesKodas)

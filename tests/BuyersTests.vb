@@ -47,4 +47,38 @@ Public Class BuyersTests
         End Using
     End Sub
 
+    <Fact>
+    Sub J15_PirkejoBankoSaskaitaIssaugomaIrSpausdinamaJoFakturoje()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        SukurtiPirkeja("UAB Alfa", "111", "LT014010000000000111").Dispose()
+        Dim g As Gavejai = SukurtiPirkeja("UAB Beta", "222", "LT024010000000000222")
+        g.btnRedaguoti.PerformClick()
+        Assert.Equal("LT024010000000000222", g.datagridBankai.Rows(0).Cells("colSaskaita").Value)
+        Dim betosID As String = g.txtGID.Text
+        g.txtGAdresas.Text = "Naujoji g. 2, Vilnius"
+        g.btnIrasytiGaveja.PerformClick()
+        ' An invoice to the edited buyer prints its own account, not the other buyer's.
+        Global.Inviare.My.MyProject.Forms.Pagrindine.Atidaryti_N_Fakturos_Langa()
+        Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+        f.cmbFakturosSerija.SelectedItem = "AA"
+        f.checkAutoNr.Checked = True
+        g.DataGridView1.Rows(1).Selected = True
+        g.btnUzpildytiPagalGaveja.PerformClick()
+        f.DataGridView2.Rows.Add("Stalas", "vnt.", "100", "1")
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.btnIrasytiGaveja.PerformClick()
+        Dim pdf As String = ParuostiPdf("AA0001.pdf")
+        f.uzkrautiTabPerziurai("1")
+        f.btnIrasytiGaveja.PerformClick()
+        Dim tekstas As String = PdfTekstas(pdf)
+        Assert.Contains("UAB Beta", tekstas)
+        Assert.Contains("LT024010000000000222", tekstas)
+        Assert.DoesNotContain("LT014010000000000111", tekstas)
+        ' A buyer with accounts can still be deleted.
+        Assert.True(New Gavejas().trintiPagalKoda(betosID))
+        Assert.Null(New Gavejas().gautiGavejaPagalID(betosID)(0))
+    End Sub
+
 End Class

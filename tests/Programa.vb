@@ -73,14 +73,15 @@ Module Programa
         End Using
     End Sub
 
-    ''' <summary>Adds a buyer in the Pirkėjai window, saves it and selects its row.</summary>
-    Function SukurtiPirkeja(pavadinimas As String, kodas As String) As Gavejai
+    ''' <summary>Adds a buyer in the Pirkėjai window, with a bank account if given, saves it and selects its row.</summary>
+    Function SukurtiPirkeja(pavadinimas As String, kodas As String, Optional saskaita As String = Nothing) As Gavejai
         Dim g As New Gavejai
         g.Show()
         g.btnNaujasGavejas.PerformClick()
         g.txtGPavadinimas.Text = pavadinimas
         g.txtGKodas.Text = kodas
         g.txtGAdresas.Text = "Laisvės al. 10, Kaunas"
+        If saskaita IsNot Nothing Then g.datagridBankai.Rows.Add(False, "Luminor", saskaita, "40100", "AGBLLT2X")
         g.btnIrasytiGaveja.PerformClick()
         g.DataGridView1.Rows(g.DataGridView1.Rows.Count - 1).Selected = True
         Return g
