@@ -769,7 +769,7 @@ Public Class Faktura
                     ' numeric cell below.
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
-                    Dim eilutesKaina As Decimal = Helper.stringToDecimal(eilute.Cells(2).Value.ToString)
+                    Dim eilutesKaina As Decimal = Helper.stringToDecimal(eilute.Cells(2).Value.ToString, fakturosTikslumas)
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     lentelesElementas.Cells(2).Format.Alignment = ParagraphAlignment.Right
@@ -783,7 +783,7 @@ Public Class Faktura
                 If eilute.Cells(3).Value <> Nothing Then
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
-                    Dim eilutesKiekis As Decimal = Helper.stringToDecimal(eilute.Cells(3).Value.ToString)
+                    Dim eilutesKiekis As Decimal = Helper.stringToDecimal(eilute.Cells(3).Value.ToString, fakturosTikslumas)
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     lentelesElementas.Cells(3).Format.Alignment = ParagraphAlignment.Center
@@ -796,7 +796,7 @@ Public Class Faktura
                 If eilute.Cells(4).Value <> Nothing Then
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
-                    eilutesSuma = Helper.stringToDecimal(eilute.Cells(4).Value.ToString)
+                    eilutesSuma = Helper.stringToDecimal(eilute.Cells(4).Value.ToString, fakturosTikslumas)
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     lentelesElementas.Cells(4).Format.Alignment = ParagraphAlignment.Right
@@ -816,7 +816,7 @@ Public Class Faktura
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
                     ' Unlike the cells above, cells 5 and 6 are read without a Nothing check, so a
                     ' discount row needs values in both.
-                    Dim eilutesNuolaida As Decimal = Helper.stringToDecimal(eilute.Cells(5).Value.ToString)
+                    Dim eilutesNuolaida As Decimal = Helper.stringToDecimal(eilute.Cells(5).Value.ToString, fakturosTikslumas)
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     lentelesElementas.Cells(5).Format.Alignment = ParagraphAlignment.Right
@@ -835,7 +835,7 @@ Public Class Faktura
 
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture("lt-LT")
-                    Dim sumaSuNuolaida As Decimal = Helper.stringToDecimal(eilute.Cells(6).Value.ToString)
+                    Dim sumaSuNuolaida As Decimal = Helper.stringToDecimal(eilute.Cells(6).Value.ToString, fakturosTikslumas)
                     Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.CreateSpecificCulture(My.Settings.FKalba)
                     lentelesElementas.Cells(6).Format.Alignment = ParagraphAlignment.Right
@@ -915,8 +915,9 @@ Public Class Faktura
                 lentelesElementas.Cells(0).Format.Alignment = ParagraphAlignment.Right
                 lentelesElementas.Cells(0).Borders.Visible = False
                 lentelesElementas.Cells(0).AddParagraph(My.Resources.PDFResources.pvm & " " & pvmProcentas.ToString & " %")
-                ' VAT is rounded to two decimals away from zero. For example, 100.05 at 21 % gives
-                ' 21.01.
+                ' VAT is worked out from the net rounded to cents, as it is stored, and rounded to
+                ' two decimals away from zero. For example, 100.05 at 21 % gives 21.01.
+                sumosBeNuolaidu = Math.Round(sumosBeNuolaidu, 2, MidpointRounding.AwayFromZero)
                 Dim bendraPVM As Decimal = Math.Round(sumosBeNuolaidu * pvmProcentas / 100.0, 2, MidpointRounding.AwayFromZero)
                 Dim visasPVM As String
                 If arKreditine Then visasPVM = Format(bendraPVM, "-0.00") Else visasPVM = Format(bendraPVM, "0.00")
@@ -1339,6 +1340,8 @@ Public Class Faktura
             ' Percentage discount. For example, 200.00 at 12.50 % takes off 25.00, leaving 175.00.
             sumaSuNuolaida = visoSuma - Math.Round(visoSuma * nuolaidaSuma / 100.0, 2, MidpointRounding.AwayFromZero)
         End If
+        ' Rounded to cents before VAT, as it is stored.
+        sumaSuNuolaida = Math.Round(sumaSuNuolaida, 2, MidpointRounding.AwayFromZero)
         sumaSuNuolaidaText = Format(sumaSuNuolaida, "0.00")
         sumaSuNuolaidaText = sumaSuNuolaidaText & " " & valiuta
         row.Cells(4).Format.Alignment = ParagraphAlignment.Right
@@ -1455,18 +1458,17 @@ Public Class Faktura
             If Not eilute.IsNewRow Then
                 ' stringToIntegerForDB gives the cell as an integer scaled by
                 ' 10^fakturosTikslumas, and the division turns it back into the real value. For
-                ' example, a scaled 12345 with tikslumas 3 becomes 12.345. Unlike the insert loop
-                ' below, this loop does not check colKaina or colKiekis for Nothing, so every
-                ' non-new row needs both values.
-                eilutesKaina = Helper.stringToIntegerForDB(eilute.Cells("colKaina").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
-                eilutesKiekis = Helper.stringToIntegerForDB(eilute.Cells("colKiekis").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                ' example, a scaled 12345 with tikslumas 3 becomes 12.345. An empty cell counts
+                ' as 0, as in the insert loop below.
+                eilutesKaina = Helper.stringToIntegerForDB(If(eilute.Cells("colKaina").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                eilutesKiekis = Helper.stringToIntegerForDB(If(eilute.Cells("colKiekis").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 If eilute.Cells.Count = 7 Then
-                    eilutesNuolaida = Helper.stringToIntegerForDB(eilute.Cells("colNuolaida").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                    eilutesNuolaida = Helper.stringToIntegerForDB(If(eilute.Cells("colNuolaida").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                     ' These Int32 flags are used as Booleans: any nonzero value means a
                     ' percentage.
                     If arProcentineDetalNuolaida Then
                         'skaičiuoja pagal nauja logiką
-                        sumaSuNuolaida = sumaSuNuolaida + Math.Round(((eilutesKaina * eilutesKiekis) - (eilutesKaina * eilutesKiekis * eilutesNuolaida / 100.0)), fakturosTikslumas, MidpointRounding.AwayFromZero)
+                        sumaSuNuolaida = sumaSuNuolaida + Math.Round(Math.Round(eilutesKaina * eilutesKiekis, fakturosTikslumas, MidpointRounding.AwayFromZero) * (100 - eilutesNuolaida) / 100, fakturosTikslumas, MidpointRounding.AwayFromZero)
                     Else
                         'skaičiuoja tada, kai nuolaidos visgi perduotos taip kaip buvo keista
                         sumaSuNuolaida = sumaSuNuolaida + Math.Round((eilutesKaina * eilutesKiekis), fakturosTikslumas, MidpointRounding.AwayFromZero) - eilutesNuolaida
@@ -1481,7 +1483,7 @@ Public Class Faktura
         If Not arNuolaidaFakturai = 0 Then
             If arProcentineFakturNuolaida Then
                 'pritaikyta tada, kai nuolaidos buvo perduotos taip kaip buvo keista programoje
-                sumaSuNuolaida = sumaSuNuolaida - (Math.Round(sumaSuNuolaida * fakturosNuolaida / 100.0, fakturosTikslumas, MidpointRounding.AwayFromZero) / 100.0)
+                sumaSuNuolaida = sumaSuNuolaida - Math.Round(sumaSuNuolaida * fakturosNuolaida / 10000, 2, MidpointRounding.AwayFromZero)
             Else
                 sumaSuNuolaida = sumaSuNuolaida - (fakturosNuolaida / 100)
             End If
@@ -1681,13 +1683,13 @@ Public Class Faktura
         Dim sumaSuNuolaida As Decimal = 0
         For Each eilute As DataGridViewRow In rows
             If Not eilute.IsNewRow Then
-                eilutesKaina = Helper.stringToIntegerForDB(eilute.Cells("colKaina").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
-                eilutesKiekis = Helper.stringToIntegerForDB(eilute.Cells("colKiekis").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                eilutesKaina = Helper.stringToIntegerForDB(If(eilute.Cells("colKaina").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                eilutesKiekis = Helper.stringToIntegerForDB(If(eilute.Cells("colKiekis").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 If eilute.Cells.Count = 7 Then
-                    eilutesNuolaida = Helper.stringToIntegerForDB(eilute.Cells("colNuolaida").Value.ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
+                    eilutesNuolaida = Helper.stringToIntegerForDB(If(eilute.Cells("colNuolaida").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                     If arProcentineDetalNuolaida Then
                         'skaičiuoja pagal nauja logiką
-                        sumaSuNuolaida = sumaSuNuolaida + Math.Round(((eilutesKaina * eilutesKiekis) - (eilutesKaina * eilutesKiekis * eilutesNuolaida / 100.0)), fakturosTikslumas, MidpointRounding.AwayFromZero)
+                        sumaSuNuolaida = sumaSuNuolaida + Math.Round(Math.Round(eilutesKaina * eilutesKiekis, fakturosTikslumas, MidpointRounding.AwayFromZero) * (100 - eilutesNuolaida) / 100, fakturosTikslumas, MidpointRounding.AwayFromZero)
                     Else
                         'skaičiuoja tada, kai nuolaidos visgi perduotos taip kaip buvo keista
                         sumaSuNuolaida = sumaSuNuolaida + Math.Round((eilutesKaina * eilutesKiekis), fakturosTikslumas, MidpointRounding.AwayFromZero) - eilutesNuolaida
@@ -1701,7 +1703,7 @@ Public Class Faktura
         If Not arNuolaidaFakturai = 0 Then
             If arProcentineFakturNuolaida Then
                 'pritaikyta tada, kai nuolaidos buvo perduotos taip kaip buvo keista programoje
-                sumaSuNuolaida = sumaSuNuolaida - (Math.Round(sumaSuNuolaida * fakturosNuolaida / 100.0, fakturosTikslumas, MidpointRounding.AwayFromZero) / 100.0)
+                sumaSuNuolaida = sumaSuNuolaida - Math.Round(sumaSuNuolaida * fakturosNuolaida / 10000, 2, MidpointRounding.AwayFromZero)
             Else
                 ' Fixed invoice discount, with fakturosNuolaida in hundredths at any precision. For
                 ' example, 1250 subtracts 12.50.

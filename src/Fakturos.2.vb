@@ -257,17 +257,17 @@ Partial Public Class Fakturos
 
         End If
 
+        ' The net is rounded to cents first, and VAT is worked out from it, as the invoice stores
+        ' and prints them.
+        suma = Math.Round(suma, 2, MidpointRounding.AwayFromZero)
         Try
-            ' VAT is worked out from the net before it is rounded: 170.00 at rate 21 gives 35.70,
-            ' gross 205.70. If this throws, pvm stays 0.
+            ' 170.00 at rate 21 gives 35.70, gross 205.70. If this throws, pvm stays 0.
             pvm = Math.Round(suma * Decimal.Parse(tarifas) / 100, 2, MidpointRounding.AwayFromZero)
         Catch ex As Exception
             'Do nothing
 
         End Try
 
-        ' Net is rounded only after VAT so the VAT uses the unrounded figure.
-        suma = Math.Round(suma, 2, MidpointRounding.AwayFromZero)
         visoSuma = suma + pvm
 
         txtSuma.Text = suma.ToString("N2")

@@ -322,8 +322,8 @@ Partial Public Class Fakturos
 
         For Each row As DataGridViewRow In DataGridView2.Rows()
             ' The line sum is recalculated from price times quantity instead of being taken from
-            ' the stored sum.
-            row.Cells(4).Value = row.Cells(2).Value * row.Cells(3).Value        'suskaičiuojam ir patalpinam datagrid sumą
+            ' the stored sum, rounded to dbTikslumas places as when the line was typed.
+            row.Cells(4).Value = Math.Round(CDec(row.Cells(2).Value) * CDec(row.Cells(3).Value), dbTikslumas, MidpointRounding.AwayFromZero)        'suskaičiuojam ir patalpinam datagrid sumą
 
             If arYraNuolaidosStulpelis Then
                 If checkProcentineNuolaida.Checked Then

@@ -6,8 +6,8 @@ Module Helper
     ''' </summary>
     Dim convertedInteger As Integer
     ''' <summary>
-    ''' Shared precision: stringToIntegerForDB overwrites it, and stringToDecimal scales by whatever
-    ''' value was set last.
+    ''' Precision of the conversion under way: stringToIntegerForDB and stringToDecimal set it from
+    ''' their argument before formatString reads it.
     ''' </summary>
     Dim fakturosTikslumas As Integer = 2
     Private Function stringToInteger(ByVal stringToConvert As String) As Integer
@@ -25,7 +25,8 @@ Module Helper
         formatString = FormatNumber(Replace(stringToFormat, ".", ","), fakturosTikslumas, TriState.True, TriState.False, TriState.False)
     End Function
 
-    Function stringToDecimal(ByVal stringToConvert As String) As Decimal
+    Function stringToDecimal(ByVal stringToConvert As String, Optional ByVal tikslumas As Integer = 2) As Decimal
+        fakturosTikslumas = tikslumas
         ' Continuing the example, 1250 / 10^2 gives 12.5.
         stringToDecimal = stringToInteger(formatString(stringToConvert)) / (10 ^ fakturosTikslumas)
     End Function

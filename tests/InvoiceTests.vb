@@ -193,4 +193,76 @@ Public Class InvoiceTests
         Assert.Contains(Global.Inviare.My.Settings.isankstinesSaskPav, PdfTekstas(isankstine))
     End Sub
 
+    <Fact>
+    Sub J11_Tikslumu3IssaugotosSumosKaipFormoje()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", "LT100000001"))
+        SukurtiSerija("AA", 4)
+        ' Per line, in percent: 26,176 × 4,016 = 105,123, less 15 % = 89,355; net 89,36, VAT 21 % 18,77.
+        Dim f As Fakturos = NaujaFaktura("AA")
+        f.cmbTikslumas.Text = "3"
+        f.CmbPvmPasirinkimas.SelectedIndex = 1
+        f.cmbNuolaida.SelectedIndex = 1
+        f.checkProcentineNuolaida.Checked = True
+        f.DataGridView2.Rows.Add("Kėdė", "vnt.", "26,176", "4,016", Nothing, "15")
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.uzkrautiSumas()
+        Assert.Equal({"89,36", "18,77", "108,13"}, {f.txtSuma.Text, f.txtPVMSuma.Text, f.txtVisoSuma.Text})
+        f.btnIrasytiGaveja.PerformClick()
+        Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
+        Assert.Equal({89360L, 18770L, 108130L}, {faktura(8), faktura(9), faktura(10)})
+        Dim pdf As String = ParuostiPdf("AA0001.pdf")
+        f.uzkrautiTabPerziurai("1")
+        f.btnIrasytiGaveja.PerformClick()
+        Dim tekstas As String = PdfTekstas(pdf)
+        Assert.Contains("18,77 EUR", tekstas)
+        Assert.Contains("108,13 EUR", tekstas)
+        ' For the whole invoice, in percent: 10,10 less 15 % (1,52) = 8,58, VAT 1,80.
+        f = NaujaFaktura("AA", {"Stalas", "10,10", "1"})
+        f.cmbTikslumas.Text = "3"
+        f.CmbPvmPasirinkimas.SelectedIndex = 1
+        f.cmbNuolaida.SelectedIndex = 2
+        f.checkProcentineNuolaida.Checked = True
+        f.txtNuolaidosDydis.Text = "15"
+        f.uzkrautiSumas()
+        Assert.Equal({"8,58", "1,80", "10,38"}, {f.txtSuma.Text, f.txtPVMSuma.Text, f.txtVisoSuma.Text})
+        f.btnIrasytiGaveja.PerformClick()
+        faktura = Global.Inviare.Faktura.gautiFakturaPagalID("2")
+        Assert.Equal({8580L, 1800L, 10380L}, {faktura(8), faktura(9), faktura(10)})
+    End Sub
+
+    <Fact>
+    Sub J13_Tikslumo3PdfEilutesPoFakturosTikslumu2()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        Dim f As Fakturos = NaujaFaktura("AA")
+        f.cmbTikslumas.Text = "3"
+        f.DataGridView2.Rows.Add("Kėdė", "vnt.", "1,235", "12,423")
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.btnIrasytiGaveja.PerformClick()
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        Dim pdf As String = ParuostiPdf("AA0001.pdf")
+        f.uzkrautiTabPerziurai("1")
+        f.btnIrasytiGaveja.PerformClick()
+        Dim tekstas As String = PdfTekstas(pdf)
+        Assert.Contains("1,235 EUR", tekstas)
+        Assert.Contains("12,423", tekstas)
+        Assert.Contains("15,342 EUR", tekstas)
+    End Sub
+
+    <Fact>
+    Sub J11_EiluteBeNuolaidosIssaugoma()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        ' Lines typed before "Nuolaida eilutei" is chosen; the second line's discount stays empty.
+        Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"}, {"Kėdė", "10", "2"})
+        f.cmbNuolaida.SelectedIndex = 1
+        f.DataGridView2.Rows(0).Cells("colNuolaida").Value = "5"
+        Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(11500L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
+    End Sub
+
 End Class
