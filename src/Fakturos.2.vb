@@ -114,6 +114,12 @@ Partial Public Class Fakturos
             End If
         End If
 
+        If checkRodytiTikNeapmoketas.Checked = True Then
+            arWhere = arWhere & " AND arapmoketa=" & 0
+        ElseIf checkRodytiTikApmoketas.Checked = True Then
+            arWhere = arWhere & " AND arapmoketa=" & 1
+        End If
+
         If CheckRodytiLaikotarpyje.Checked = True Then
             ' d(0) is the month and d(1) the day, zero padded so the bounds read yyyy-MM-dd (month
             ' 3, day 5 gives "03" and "05") and compare as text against saskaitosdata.
@@ -171,6 +177,7 @@ Partial Public Class Fakturos
                     ' The grid shows the DataView of the first result table, so its columns follow
                     ' the SELECT order above.
                     DataGridView1.DataSource = sqlDataSet.Tables(0).DefaultView
+                    formatuotiStulpelius()
                     lblVisoFakturu.Text = sqlDataSet.Tables(0).Rows.Count.ToString
 
                     ' This runs inside the Try, so a failure while summing also makes the load

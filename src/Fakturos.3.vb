@@ -510,9 +510,10 @@ Partial Public Class Fakturos
 #Region "Perziuros Kontekstinis Meniu"
 
     ''' <summary>
-    ''' arRedagavimui chooses the edit tab; otherwise the row opens read-only in view mode.
+    ''' arRedagavimui chooses the edit tab; otherwise the row opens read-only in view mode. False
+    ''' after a message, when no row was passed.
     ''' </summary>
-    Private Sub perduotiEilute(Optional arRedagavimui As Boolean = False)
+    Private Function perduotiEilute(Optional arRedagavimui As Boolean = False) As Boolean
         Try
             Dim fakturosID = GautiPasirinktosEilutesFakturosID()
 
@@ -521,12 +522,14 @@ Partial Public Class Fakturos
             Else
                 uzkrautiTabPerziurai(fakturosID)
             End If
+            Return True
         Catch ex As ArgumentOutOfRangeException
             MessageBox.Show("Nepasirinkta nei viena eilutė!")
         Catch ex As Exception
             MessageBox.Show("Nenumatyta klaida!")
         End Try
-    End Sub
+        Return False
+    End Function
     Private Sub GeneruotiPDF()
 
         Dim fakturosID = GautiPasirinktosEilutesFakturosID()

@@ -442,14 +442,12 @@ Partial Public Class Fakturos
     End Sub
 
     Private Sub PagalPažymėtąToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PagalPažymėtąToolStripMenuItem.Click
-        perduotiEilute(True)
-        uzkrautiTabPagalEsama()
+        If perduotiEilute(True) Then uzkrautiTabPagalEsama()
     End Sub
 
 
     Private Sub GeneruotiPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeneruotiPDFToolStripMenuItem.Click
-        perduotiEilute(False)
-        gautiFakturosDuomenisIsFormos()
+        If perduotiEilute(False) Then gautiFakturosDuomenisIsFormos()
 
     End Sub
 
@@ -468,8 +466,7 @@ Partial Public Class Fakturos
         Dim nustatytaKalba As String = My.Settings.FKalba
         My.Settings.FKalba = kalba
         Try
-            perduotiEilute(False)
-            gautiFakturosDuomenisIsFormos()
+            If perduotiEilute(False) Then gautiFakturosDuomenisIsFormos()
         Finally
             My.Settings.FKalba = nustatytaKalba
         End Try
@@ -533,12 +530,14 @@ Partial Public Class Fakturos
         If checkRodytiTikApmoketas.Checked Then
             checkRodytiTikNeapmoketas.Checked = False
         End If
+        uzkrautiFakturas()
     End Sub
 
     Private Sub checkRodytiTikNeapmoketas_CheckedChanged(sender As Object, e As EventArgs) Handles checkRodytiTikNeapmoketas.CheckedChanged
         If checkRodytiTikNeapmoketas.Checked Then
             checkRodytiTikApmoketas.Checked = False
         End If
+        uzkrautiFakturas()
     End Sub
 
     Private Sub uzkrautiNumeriPagalSerija()

@@ -201,6 +201,7 @@ Partial Public Class Fakturos
                 MessageBox.Show("Nenumatyta klaida archyvuojant faktūrą!")
             Else
                 MessageBox.Show("Archyvuota sėkmingai!")
+                uzkrautiFakturas()
             End If
         End If
     End Sub
@@ -297,6 +298,8 @@ Partial Public Class Fakturos
                         DataGridView1.DataSource = tabl
                         formatuotiStulpelius()
                         lblVisoFakturu.Text = tabl.Rows.Count.ToString
+                        dataSet.Tables.Add(tabl)
+                        lblVisoSumabePvm.Text = CalculateTotalSum(dataSet)
                     End Using
 
                 End Using

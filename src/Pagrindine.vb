@@ -301,7 +301,8 @@ Public Class Pagrindine
         End If
     End Sub
 
-    Private Sub atidarytiPasirinktaFakt(ByRef datagrid As DataGridView, Optional redagavimui As Boolean = False)
+    ''' <summary>False after a message, when no row was chosen.</summary>
+    Private Function atidarytiPasirinktaFakt(ByRef datagrid As DataGridView, Optional redagavimui As Boolean = False) As Boolean
         Try
             ' SelectedRows(0) throws ArgumentOutOfRangeException when nothing is selected, which
             ' the catch turns into a message.
@@ -320,10 +321,12 @@ Public Class Pagrindine
             Else
                 atidarytiFakturosLangaRedagavimui(selectedRowID)
             End If
+            Return True
         Catch ex As ArgumentOutOfRangeException
             MessageBox.Show("Nepasirinkta nei viena eilutė!")
         End Try
-    End Sub
+        Return False
+    End Function
 
     Private Sub atidarytiFakturosLangaRedagavimui(pasirinktosEilutesID As String)
         paruostiFakturosLanga()
@@ -476,8 +479,7 @@ Public Class Pagrindine
 
     Private Sub menuGeneruoti_Click(sender As Object, e As EventArgs) Handles menuGeneruoti.Click
         Dim datagrid = gautiMeniuIskvietusiDatagrid(sender)
-        atidarytiPasirinktaFakt(datagrid)
-        Fakturos.gautiFakturosDuomenisIsFormos()
+        If atidarytiPasirinktaFakt(datagrid) Then Fakturos.gautiFakturosDuomenisIsFormos()
     End Sub
 
     ''' <summary>
@@ -514,8 +516,7 @@ Public Class Pagrindine
         Dim datagrid = gautiMeniuIskvietusiDatagrid(sender)
         ' The selected invoice is loaded for editing before uzkrautiTabPagalEsama runs on the same
         ' Fakturos form.
-        atidarytiPasirinktaFakt(datagrid, True)
-        Fakturos.uzkrautiTabPagalEsama()
+        If atidarytiPasirinktaFakt(datagrid, True) Then Fakturos.uzkrautiTabPagalEsama()
     End Sub
 
     ''' <summary>

@@ -55,13 +55,26 @@ Public Class MainWindowTests
         f.CheckRodytiLaikotarpyje.Checked = False
         f.CheckRodytiArchyvuotas.Checked = True
         f.checkRodytiIsankstines.Checked = True
+        ' Only paid, then only unpaid, with invoice 1 paid; the list keeps its columns' layout.
+        Call New Global.Inviare.Faktura().pazymetiKaipApmoketaPagalSerijaIrNumeri("AA", "0001", True)
+        f.checkRodytiTikApmoketas.Checked = True
+        Assert.Equal("1", f.lblVisoFakturu.Text)
+        Assert.Equal(100D, CDec(f.lblVisoSumabePvm.Text))
+        Assert.Equal("Serija", f.DataGridView1.Columns(0).HeaderText)
+        f.checkRodytiTikNeapmoketas.Checked = True
+        Assert.False(f.checkRodytiTikApmoketas.Checked)
+        Assert.Equal("2", f.lblVisoFakturu.Text)
+        Assert.Equal(340D, CDec(f.lblVisoSumabePvm.Text))
+        f.checkRodytiTikNeapmoketas.Checked = False
         f.txtFakturosPaieska.Text = "Pirkėjas"
         Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
         Assert.Equal("3", f.lblVisoFakturu.Text)
+        Assert.Equal(440D, CDec(f.lblVisoSumabePvm.Text))
         Assert.Equal(3, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         f.txtFakturosPaieska.Text = "Nėra tokio"
         Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
         Assert.Equal("0", f.lblVisoFakturu.Text)
+        Assert.Equal(0D, CDec(f.lblVisoSumabePvm.Text))
     End Sub
 
 End Class
