@@ -4,8 +4,9 @@ Public Class Nustatymai
 
     Private Sub btn_Issaugoti_Click(sender As Object, e As EventArgs) Handles btn_Issaugoti.Click
         ' The rate id comes from the hidden CmbPvmIds, whose selected index is kept equal to the
-        ' visible rate list by CmbNumatytasPvm_SelectedIndexChanged.
-        My.Settings.PvmId = CInt(CmbPvmIds.Text)
+        ' visible rate list by CmbNumatytasPvm_SelectedIndexChanged. With no company open there is
+        ' no rate, and the stored id stays.
+        If CmbPvmIds.Text <> "" Then My.Settings.PvmId = CInt(CmbPvmIds.Text)
         Dim indexLang As Integer = lst_keistiKalba.SelectedIndex
         Dim nustatymuLanguage As String = ""
         Select Case indexLang
@@ -80,10 +81,15 @@ Public Class Nustatymai
         End If
     End Sub
 
+    ''' <summary>
+    ''' With no company open, as when Sql.arEgzistuojaImoniuLentele opens this window on a database
+    ''' file that cannot be read, the company's rates and bank accounts are not read, so that
+    ''' another file can be chosen and saved.
+    ''' </summary>
     Private Sub Nustatymai_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        UzkrautiPvmTarifuSarasa()
+        If EinamaImone.ID <> Nothing Then UzkrautiPvmTarifuSarasa()
         ' When no rate id is stored yet, the id of the "PVM1" tariff is saved as the default.
         If My.Settings.PvmId = Nothing Then
             My.Settings.PvmId = Pvm.GautiIdPagalPvmKoda("PVM1")
@@ -145,6 +151,7 @@ Public Class Nustatymai
         TxtVartotojoRaktas.Text() = My.Settings.vartotojoRaktas
         TxtVartotojoSlapt.Text() = My.Settings.vartotojoSlapt
 
+        If EinamaImone.ID = Nothing Then Exit Sub
         ' Automatic column generation is off, so only the designer columns are shown. Each
         ' DataPropertyName must equal a column name in the SELECT below.
         datagridBankaiN.AutoGenerateColumns = False

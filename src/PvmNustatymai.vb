@@ -17,7 +17,7 @@ Public Class PvmNustatymai
                     Dim sql As String
                     ' The table name comes from EinamaImone.pvmLentele and is concatenated,
                     ' because SQL parameters cannot stand for table names.
-                    sql = "SELECT pvmkodas, aprasymas, tarifas/100, atvirkstinis, spausdinti, galiojanuo, galiojaiki FROM " & EinamaImone.pvmLentele
+                    sql = "SELECT pvmkodas, aprasymas, tarifas/100.0, atvirkstinis, spausdinti, galiojanuo, galiojaiki FROM " & EinamaImone.pvmLentele
                     Dim dataset As New DataSet
                     Using da As New SQLiteDataAdapter(sql, conn)
                         da.Fill(dataset)
@@ -25,8 +25,9 @@ Public Class PvmNustatymai
                         datagridPVM.Columns("colKodas").DataPropertyName = "pvmkodas"
                         datagridPVM.Columns("colAprasymas").DataPropertyName = "aprasymas"
                         ' SQLite names an unaliased expression column after its text, so this
-                        ' binding has to match the SELECT expression exactly.
-                        datagridPVM.Columns("colTarifas").DataPropertyName = "tarifas/100"
+                        ' binding has to match the SELECT expression exactly. Dividing by 100.0
+                        ' keeps the fraction of a rate stored in hundredths: 950 shows as 9.5.
+                        datagridPVM.Columns("colTarifas").DataPropertyName = "tarifas/100.0"
                         datagridPVM.Columns("colAtvirkstinis").DataPropertyName = "atvirkstinis"
                         datagridPVM.Columns("colAtvirkstinis").ValueType = GetType(Boolean)
                         datagridPVM.Columns("colSpausdinti").DataPropertyName = "spausdinti"

@@ -60,8 +60,15 @@ Public Class Serijos
                                 naudotiTikAtvirkstiniam = False
                             End If
 
-                            sql = "INSERT INTO " & EinamaImone.serijuLentele & " (beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm) 
-                               VALUES (@beSerijos, @numerioIlgis, @serija, @serijosAprasymas, @naudotiTikIsankstinem, @naudotiTikAtvirkstiniam)"
+                            Dim naudotiTikKreditinems As Boolean
+                            If IsDBNull(eilutė.Cells("colNaudotiTikKreditinems").Value) = False Then
+                                naudotiTikKreditinems = eilutė.Cells("colNaudotiTikKreditinems").Value
+                            Else
+                                naudotiTikKreditinems = False
+                            End If
+
+                            sql = "INSERT INTO " & EinamaImone.serijuLentele & " (beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm, naudotitikkreditinems) 
+                               VALUES (@beSerijos, @numerioIlgis, @serija, @serijosAprasymas, @naudotiTikIsankstinem, @naudotiTikAtvirkstiniam, @naudotiTikKreditinems)"
                             cmd.CommandType = CommandType.Text
                             cmd.CommandText = sql
                             cmd.Connection = connection
@@ -78,6 +85,7 @@ Public Class Serijos
                             cmd.Parameters.AddWithValue("@serijosAprasymas", serijosAprasymas)
                             cmd.Parameters.AddWithValue("@naudotiTikIsankstinem", naudotiTikIsankstinem)
                             cmd.Parameters.AddWithValue("@naudotiTikAtvirkstiniam", naudotiTikAtvirkstiniam)
+                            cmd.Parameters.AddWithValue("@naudotiTikKreditinems", naudotiTikKreditinems)
 
                             cmd.ExecuteNonQuery()
                         End If
@@ -121,13 +129,14 @@ Public Class Serijos
         DataGridView1.Columns("colSerijosAprasymas").DataPropertyName = "aprasymas"
         DataGridView1.Columns("colNaudotiIsankstinem").DataPropertyName = "naudotitikisankstinems"
         DataGridView1.Columns("colNaudotiAtvirksiniam").DataPropertyName = "naudotitiksuatvpvm"
+        DataGridView1.Columns("colNaudotiTikKreditinems").DataPropertyName = "naudotitikkreditinems"
 
         Using connection As New SQLiteConnection(My.Settings.connectionString)
             Try
                 connection.Open()
                 ' The table name comes from EinamaImone.serijuLentele, the same table the save
                 ' deletes from and inserts into.
-                Dim sql As String = "SELECT beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm FROM " & EinamaImone.serijuLentele
+                Dim sql As String = "SELECT beserijos, numerioilgis, serija, aprasymas, naudotitikisankstinems, naudotitiksuatvpvm, naudotitikkreditinems FROM " & EinamaImone.serijuLentele
                 Dim ds As New DataSet
                 Using adapter As New SQLiteDataAdapter(sql, connection)
                     adapter.Fill(ds)

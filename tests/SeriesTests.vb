@@ -11,4 +11,19 @@ Public Class SeriesTests
         Assert.Equal(3, Serija.GautiNumerioIlgiPagalSerija("BB"))
     End Sub
 
+    <Fact>
+    Sub J16_SerijaTikKreditinemsIssaugomaIrSkaitoma()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Serijos", "300000001", ""))
+        SukurtiSerija("KR", 4)
+        Using f As New Serijos
+            f.Show()
+            f.DataGridView1.Rows(0).Cells("colNaudotiTikKreditinems").Value = True
+            f.btnIssausotiSerijas.PerformClick()
+            ' Reloaded from the database after the save.
+            Assert.True(CBool(f.DataGridView1.Rows(0).Cells("colNaudotiTikKreditinems").Value))
+        End Using
+        Assert.Equal(1L, Faktura.GautiSerijosAtributus("KR")(2))
+    End Sub
+
 End Class

@@ -8,12 +8,39 @@ Public Class SettingsTests
         Using f As New PvmNustatymai
             f.Show()
             For Each eilute As DataGridViewRow In f.datagridPVM.Rows
-                If "PVM1".Equals(eilute.Cells("colKodas").Value) Then eilute.Cells("colTarifas").Value = 22
+                If "PVM1".Equals(eilute.Cells("colKodas").Value) Then eilute.Cells("colTarifas").Value = 9.5
             Next
             f.btnGerai.PerformClick()
         End Using
+        ' Opened again and saved with nothing edited, the rate keeps its fraction.
+        Using f As New PvmNustatymai
+            f.Show()
+            f.btnGerai.PerformClick()
+        End Using
         Assert.Equal(id, Pvm.GautiIdPagalPvmKoda("PVM1"))
-        Assert.Equal(22D, Pvm.GautiPasirinktaTarifa(id))
+        Assert.Equal(9.5D, Pvm.GautiPasirinktaTarifa(id))
+        Assert.Equal("950", Pvm.GautiPvmTarifus().Single(Function(t) t(1) = "PVM1")(3))
+    End Sub
+
+    <Fact>
+    Sub J5_J18_NustatymaiBeImonesNeskaitomamDbFailui()
+        Dim aplankas As String = NaujaDb()
+        Dim netinkamas As String = IO.Path.Combine(aplankas, "tekstas.txt")
+        IO.File.WriteAllText(netinkamas, "Tai ne duomenų bazė, o paprastas tekstas, kurio SQLite neperskaito.")
+        Global.Inviare.My.Settings.dbPath = netinkamas
+        Global.Inviare.My.Settings.connectionString = "URI=file:" & netinkamas & ";foreign keys=True;"
+        ' As at the program's start: no company is open.
+        EinamaImone.ID = Nothing
+        EinamaImone.pvmLentele = Nothing
+        EinamaImone.bankuLentele = Nothing
+        Using f As New Nustatymai
+            f.Show()
+            f.txtDuomenuBazesFailas.Text = IO.Path.Combine(aplankas, "Naujas.db")
+            Spausti(f.btn_Issaugoti)
+        End Using
+        Global.Inviare.My.Settings.Reload()
+        Assert.Equal(IO.Path.Combine(aplankas, "Naujas.db"), Global.Inviare.My.Settings.dbPath)
+        Assert.False(Sql.arEgzistuojaImoniuLentele())
     End Sub
 
     <Fact>
