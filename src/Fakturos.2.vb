@@ -177,7 +177,6 @@ Partial Public Class Fakturos
                     ' The grid shows the DataView of the first result table, so its columns follow
                     ' the SELECT order above.
                     DataGridView1.DataSource = sqlDataSet.Tables(0).DefaultView
-                    formatuotiStulpelius()
                     lblVisoFakturu.Text = sqlDataSet.Tables(0).Rows.Count.ToString
 
                     ' This runs inside the Try, so a failure while summing also makes the load

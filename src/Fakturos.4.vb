@@ -411,6 +411,14 @@ Partial Public Class Fakturos
         MessageBox.Show("Netinkamas skaičiaus formatas. Sveikąją skaičiaus dalį nuo dešimtainės atskirkite kableliu!")
     End Sub
 
+    ''' <summary>
+    ''' The list's columns are formatted after each load, also when the grid binds again on being
+    ''' shown, as after a load made while the list page was hidden.
+    ''' </summary>
+    Private Sub DataGridView1_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles DataGridView1.DataBindingComplete
+        formatuotiStulpelius()
+    End Sub
+
     Private Sub DataGridView1_ColumnAdded(sender As Object, e As DataGridViewColumnEventArgs) Handles DataGridView1.ColumnAdded
         ' Every invoice list column holds strings, so sorting and comparison are textual.
         e.Column.ValueType = GetType(String)
