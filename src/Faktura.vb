@@ -1454,8 +1454,10 @@ Public Class Faktura
         Dim eilutesKiekis As Decimal
         Dim eilutesNuolaida As Decimal = 0
         Dim sumaSuNuolaida As Decimal = 0
+        ' Here and below, a row of a bound grid with no table row behind it, which Mono's grid
+        ' adds, is no line.
         For Each eilute As DataGridViewRow In rows
-            If Not eilute.IsNewRow Then
+            If Not eilute.IsNewRow And (eilute.DataGridView.DataSource Is Nothing Or eilute.DataBoundItem IsNot Nothing) Then
                 ' stringToIntegerForDB gives the cell as an integer scaled by
                 ' 10^fakturosTikslumas, and the division turns it back into the real value. For
                 ' example, a scaled 12345 with tikslumas 3 becomes 12.345. An empty cell counts
@@ -1583,7 +1585,7 @@ Public Class Faktura
                         Dim kiekis As Integer
                         Dim nuolaidaEilutei As Integer
                         For Each eilute As DataGridViewRow In rows
-                            If Not eilute.IsNewRow Then
+                            If Not eilute.IsNewRow And (eilute.DataGridView.DataSource Is Nothing Or eilute.DataBoundItem IsNot Nothing) Then
 
                                 If eilute.Cells("colPavadinimas").Value Is Nothing Then
                                     eilutesPavadinimas = ""
@@ -1681,8 +1683,10 @@ Public Class Faktura
         Dim eilutesKiekis As Decimal
         Dim eilutesNuolaida As Decimal = 0
         Dim sumaSuNuolaida As Decimal = 0
+        ' Here and below, a row of a bound grid with no table row behind it, which Mono's grid
+        ' adds, is no line.
         For Each eilute As DataGridViewRow In rows
-            If Not eilute.IsNewRow Then
+            If Not eilute.IsNewRow And (eilute.DataGridView.DataSource Is Nothing Or eilute.DataBoundItem IsNot Nothing) Then
                 eilutesKaina = Helper.stringToIntegerForDB(If(eilute.Cells("colKaina").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 eilutesKiekis = Helper.stringToIntegerForDB(If(eilute.Cells("colKiekis").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 If eilute.Cells.Count = 7 Then
@@ -1852,7 +1856,7 @@ Public Class Faktura
                         Dim kiekis As Integer
                         Dim nuolaidaEilutei As Integer
                         For Each eilute As DataGridViewRow In rows
-                            If Not eilute.IsNewRow Then
+                            If Not eilute.IsNewRow And (eilute.DataGridView.DataSource Is Nothing Or eilute.DataBoundItem IsNot Nothing) Then
 
                                 If eilute.Cells("colPavadinimas").Value Is Nothing Then
                                     eilutesPavadinimas = ""

@@ -239,6 +239,8 @@ Partial Public Class Fakturos
         End If
 
         For Each kint As DataGridViewRow In DataGridView2.Rows
+            ' A row of the bound grid with no table row behind it, which Mono's grid adds, is no line.
+            If DataGridView2.DataSource IsNot Nothing And kint.DataBoundItem Is Nothing Then Continue For
             If arNuolaidausuma = False Then
                 ' Without a discount column the line total is cell 4; with colNuolaida it moves to
                 ' cell 6.
@@ -370,6 +372,7 @@ Partial Public Class Fakturos
         CheckIssaugotiPirkejaIDb.Visible = False
         checkAtvirkstinisPVM.Checked = False
         checkIsankstine.Checked = False
+        checkKreditine.Checked = False
 
         ' The grid is unbound first because Rows.Clear throws on a data-bound DataGridView.
         DataGridView2.DataSource = Nothing

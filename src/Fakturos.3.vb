@@ -303,6 +303,8 @@ Partial Public Class Fakturos
             lblNuolaidosDydis.Visible = False
 
             If Not (DataGridView2.Columns.Contains("colNuolaida")) Then
+                ' For Mono's grid: the row for new entries, when current, would not get the new cells.
+                DataGridView2.CurrentCell = Nothing
                 DataGridView2.Columns.Add("colNuolaida", "Nuolaida")
                 DataGridView2.Columns.Item("colNuolaida").DefaultCellStyle.Alignment =
                  DataGridViewContentAlignment.MiddleRight

@@ -89,7 +89,12 @@ Public Class Nustatymai
     Private Sub Nustatymai_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        If EinamaImone.ID <> Nothing Then UzkrautiPvmTarifuSarasa()
+        Try
+            If EinamaImone.ID <> Nothing Then UzkrautiPvmTarifuSarasa()
+        Catch ex As SQLiteException
+            ' A company made before a file that is no database was chosen is none of its companies.
+            EinamaImone.ID = Nothing
+        End Try
         ' When no rate id is stored yet, the id of the "PVM1" tariff is saved as the default.
         If My.Settings.PvmId = Nothing Then
             My.Settings.PvmId = Pvm.GautiIdPagalPvmKoda("PVM1")

@@ -119,6 +119,9 @@ Public Class Uzsakymai
         gautiFakturosForma(Fakturos)
         Fakturos.tabcontrolFakturos.SelectTab("tabNaujas")
         Fakturos.Show()
+        ' Starts a new invoice as the main window does, also when the page was already selected
+        ' for a viewed or edited invoice.
+        Fakturos.kurtiNaujaFaktura()
         ' False is sent for the "Pilna detalizacija" item and True for "Detalizacija vienoje
         ' eilutėje".
         Fakturos.uzpildytiUzsakymoDuomenimis(einamasUzsakymas, False)
@@ -128,6 +131,7 @@ Public Class Uzsakymai
         gautiFakturosForma(Fakturos)
         Fakturos.tabcontrolFakturos.SelectTab("tabNaujas")
         Fakturos.Show()
+        Fakturos.kurtiNaujaFaktura()
         Fakturos.uzpildytiUzsakymoDuomenimis(einamasUzsakymas, True)
     End Sub
 

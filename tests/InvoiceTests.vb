@@ -87,9 +87,14 @@ Public Class InvoiceTests
         f.btnIrasytiGaveja.PerformClick()
         f.uzkrautiTabRedagavimui("1")
         f.DataGridView2.Rows(0).Cells("colKiekis").Value = "3"
+        ' As Mono's bound grid does on a click on its empty last row: a row with no table row behind it.
+        f.DataGridView2.Rows.Insert(1, 1)
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
+        f.uzkrautiSumas()
+        Assert.Equal("300,00", f.txtSuma.Text)
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(30000L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
+        Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("1").Tables(0).Rows.Count)
         ' A new invoice after viewing one can choose its series again.
         f.uzkrautiTabPerziurai("1")
         Global.Inviare.My.MyProject.Forms.Pagrindine.Atidaryti_N_Fakturos_Langa()
@@ -179,6 +184,7 @@ Public Class InvoiceTests
         Assert.True(f.checkAtvirkstinisPVM.Checked)
         f.btnIrasytiGaveja.PerformClick()
         f = NaujaFaktura("AA", {"Stalas", "100", "1"})
+        Assert.False(f.checkKreditine.Checked)
         f.checkIsankstine.Checked = True
         f.btnIrasytiGaveja.PerformClick()
         Dim kreditine As String = ParuostiPdf("AA0001.pdf"), isankstine As String = ParuostiPdf("AA0002.pdf")
@@ -256,9 +262,13 @@ Public Class InvoiceTests
         NaujaDb()
         AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
         SukurtiSerija("AA", 4)
-        ' Lines typed before "Nuolaida eilutei" is chosen; the second line's discount stays empty.
+        ' Lines typed before "Nuolaida eilutei" is chosen, with the current cell on the grid's row for
+        ' new entries, whose cells Mono's grid does not extend by itself; the second line's discount
+        ' stays empty.
         Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"}, {"Kėdė", "10", "2"})
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(f.DataGridView2.NewRowIndex).Cells(0)
         f.cmbNuolaida.SelectedIndex = 1
+        Assert.Equal("120,00", f.txtSuma.Text)
         f.DataGridView2.Rows(0).Cells("colNuolaida").Value = "5"
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
         f.btnIrasytiGaveja.PerformClick()

@@ -134,6 +134,9 @@ Public Class OrdersTests
         NaujaDb()
         AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
         SukurtiSerija("AA", 4)
+        ' The invoice window is left on a viewed invoice; the order's invoice starts a new one.
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        Global.Inviare.My.MyProject.Forms.Fakturos.uzkrautiTabPerziurai("1")
         Using serveris As Process = PaleistiParduotuve(), u As New Uzsakymai
             Try
                 u.Show()
@@ -148,6 +151,7 @@ Public Class OrdersTests
                 u.BtnPerziureti.PerformClick()
                 u.ToolStripGeneruotiVisasEil.PerformClick()
                 Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
+                Assert.Equal("Įrašyti", f.btnIrasytiGaveja.Text)
                 f.cmbFakturosSerija.SelectedItem = "AA"
                 Assert.True(f.CheckIssaugotiPirkejaIDb.Checked)
                 f.btnIrasytiGaveja.PerformClick()
@@ -155,7 +159,7 @@ Public Class OrdersTests
                 serveris.Kill()
             End Try
         End Using
-        Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
+        Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("2")
         Assert.Equal(749L, faktura(8))
         Dim pirkejas As Object() = New Gavejas().gautiGavejaPagalID(faktura(3).ToString)
         Assert.Equal("Jonas Jonaitis", pirkejas(1))

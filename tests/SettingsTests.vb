@@ -25,14 +25,12 @@ Public Class SettingsTests
     <Fact>
     Sub J5_J18_NustatymaiBeImonesNeskaitomamDbFailui()
         Dim aplankas As String = NaujaDb()
+        ' As in Login: a company made (Nauja įmonė), none opened, then a file that is no database chosen.
+        SukurtiImone("UAB Pardavėjas", "300000001", "LT100000001")
         Dim netinkamas As String = IO.Path.Combine(aplankas, "tekstas.txt")
         IO.File.WriteAllText(netinkamas, "Tai ne duomenų bazė, o paprastas tekstas, kurio SQLite neperskaito.")
         Global.Inviare.My.Settings.dbPath = netinkamas
         Global.Inviare.My.Settings.connectionString = "URI=file:" & netinkamas & ";foreign keys=True;"
-        ' As at the program's start: no company is open.
-        EinamaImone.ID = Nothing
-        EinamaImone.pvmLentele = Nothing
-        EinamaImone.bankuLentele = Nothing
         Using f As New Nustatymai
             f.Show()
             f.txtDuomenuBazesFailas.Text = IO.Path.Combine(aplankas, "Naujas.db")
