@@ -87,14 +87,9 @@ Public Class InvoiceTests
         f.btnIrasytiGaveja.PerformClick()
         f.uzkrautiTabRedagavimui("1")
         f.DataGridView2.Rows(0).Cells("colKiekis").Value = "3"
-        ' As Mono's bound grid does on a click on its empty last row: a row with no table row behind it.
-        f.DataGridView2.Rows.Insert(1, 1)
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
-        f.uzkrautiSumas()
-        Assert.Equal("300,00", f.txtSuma.Text)
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(30000L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
-        Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("1").Tables(0).Rows.Count)
         ' A new invoice after viewing one can choose its series again.
         f.uzkrautiTabPerziurai("1")
         Global.Inviare.My.MyProject.Forms.Pagrindine.Atidaryti_N_Fakturos_Langa()
@@ -105,6 +100,20 @@ Public Class InvoiceTests
         Dim nauja As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("2")
         Assert.Equal("0002", nauja(2).ToString)
         Assert.Equal(30000L, nauja(8))
+        ' The price typed, then a click on the grid's row for new entries and back: Mono's bound grid
+        ' adds rows of its own, with and without a table row behind them, and would drop the price.
+        f.uzkrautiTabRedagavimui("2")
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells("colKaina")
+        f.DataGridView2.BeginEdit(True)
+        f.DataGridView2.EditingControl.Text = "45"
+        f.DataGridView2.NotifyCurrentCellDirty(True)
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(f.DataGridView2.NewRowIndex).Cells(0)
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        f.uzkrautiSumas()
+        Assert.Equal("135,00", f.txtSuma.Text)
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(13500L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
+        Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("2").Tables(0).Rows.Count)
     End Sub
 
     <Fact>
