@@ -104,24 +104,23 @@ Public Class Imone
                     cmd.ExecuteNonQuery()
 
                     For Each eil As DataGridViewRow In bankuEilutes
-                        ' Skips the grid's placeholder row for new entries, which holds no data, and
-                        ' the rows that Mono's grid adds with no table row behind them.
-                        If Not eil.IsNewRow And eil.DataBoundItem IsNot Nothing Then
+                        ' Skips the grid's placeholder row for new entries, which holds no data.
+                        If Not eil.IsNewRow Then
                             ' Cleared per row so each insert binds only that row's values.
                             cmd.Parameters.Clear()
                             strSql = "INSERT INTO " & EinamaImone.bankuLentele & " (pagrindinesaskaita, spausdinti, bankopavadinimas, bankosaskaita, bankokodas, swiftkodas, leikodas, bankoadresas) 
                                     VALUES (@pagrindinesaskaita, @spausdinti, @bankopavadinimas, @bankosaskaita, @bankokodas, @swiftkodas, @leikodas, @bankoadresas)"
                             cmd.CommandText = strSql
-                            ' Filled cells are stored as their ToString text; empty flag cells as
-                            ' 0 and empty text cells as "".
+                            ' Flag cells are stored as 1 when ticked, else 0; filled text cells as
+                            ' their ToString text and empty ones as "".
                             If (eil.Cells("colPagrindine").Value IsNot Nothing) Then
-                                cmd.Parameters.AddWithValue("@pagrindinesaskaita", eil.Cells("colPagrindine").Value.ToString)
+                                cmd.Parameters.AddWithValue("@pagrindinesaskaita", If(eil.Cells("colPagrindine").Value, 1, 0))
                             Else
                                 cmd.Parameters.AddWithValue("@pagrindinesaskaita", 0)
                             End If
 
                             If (eil.Cells("colSpausdinti").Value IsNot Nothing) Then
-                                cmd.Parameters.AddWithValue("@spausdinti", eil.Cells("colSpausdinti").Value.ToString)
+                                cmd.Parameters.AddWithValue("@spausdinti", If(eil.Cells("colSpausdinti").Value, 1, 0))
                             Else
                                 cmd.Parameters.AddWithValue("@spausdinti", 0)
                             End If

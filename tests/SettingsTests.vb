@@ -90,11 +90,18 @@ Public Class SettingsTests
         Using n As New Nustatymai
             n.Show()
             n.txtAdresas.Text = "Naujoji g. 2, Vilnius"
-            Dim bankai As DataTable = CType(n.datagridBankaiN.DataSource, DataView).Table
-            bankai.Rows(0)("pagrindinesaskaita") = 0
-            bankai.Rows.Add(0, 1, "SEB", "LT647044000000000002", "70440", "CBVILT2X", "", "")
-            n.datagridBankaiN.DataSource = Nothing
-            n.datagridBankaiN.DataSource = bankai.DefaultView
+            Dim bankai As DataGridView = n.datagridBankaiN
+            bankai.Rows(0).Cells("colSpausdinti").Value = False
+            ' A new account typed into the grid's last row, a cell at a time, as a user does.
+            bankai.CurrentCell = bankai.Rows(bankai.NewRowIndex).Cells("colBankoPavadinimas")
+            bankai.BeginEdit(True)
+            bankai.EditingControl.Text = "SEB"
+            bankai.EndEdit()
+            bankai.CurrentCell = bankai.Rows(1).Cells("colSaskaita")
+            bankai.BeginEdit(True)
+            bankai.EditingControl.Text = "LT647044000000000002"
+            bankai.EndEdit()
+            bankai.Rows(1).Cells("colSpausdinti").Value = True
             ' As btnIssaugotiRekvizitus builds it, before it restarts the program.
             Dim imone As New Imone(n.txtPavadinimas.Text.Trim(), n.txtKodas.Text.Trim(), n.txtPvmKodas.Text.Trim(), n.txtAdresas.Text.Trim, n.txtTelefonas.Text.Trim(), n.txtElPastas.Text.Trim(), n.checkArFizinis.Checked, n.txtPasirasantysis.Text.Trim, n.txtPasirasanciojoPareigos.Text.Trim(), n.cmbKaipVadinti.Text, n.datagridBankaiN.Rows, n.lblID.Text(), n.cmbKodas.Text, n.CmbKodasEn.Text)
             Assert.True(imone.atnaujinti())
@@ -102,7 +109,11 @@ Public Class SettingsTests
         Dim langas As Pagrindine = AtidarytiImone(EinamaImone.ID)
         Assert.Equal("Naujoji g. 2, Vilnius", EinamaImone.adresas)
         Dim spausdinami = New Bankas().GautiBankuRekvizitus(EinamaImone.bankuLentele, False, Nothing)
-        Assert.Equal("Swedbank", spausdinami.Single()(1))
+        Assert.Equal("LT647044000000000002", spausdinami.Single()(2))
+        Using n As New Nustatymai
+            n.Show()
+            Assert.Equal(3, n.datagridBankaiN.Rows.Count)
+        End Using
     End Sub
 
     <Fact>
