@@ -114,6 +114,9 @@ Public Class InvoiceTests
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(13500L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
         Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("2").Tables(0).Rows.Count)
+        ' The next invoice in the same window starts with no lines.
+        f.kurtiNaujaFaktura()
+        Assert.Equal(1, f.DataGridView2.Rows.Count)
     End Sub
 
     <Fact>
