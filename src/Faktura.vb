@@ -1445,7 +1445,7 @@ Public Class Faktura
     ''' grid adds rows of its own on a click on its row for new entries, some with no table row
     ''' behind them, some with a blank one: a row with no name, price or quantity is none.
     ''' </summary>
-    Private Shared Function arEilute(eilute As DataGridViewRow) As Boolean
+    Friend Shared Function arEilute(eilute As DataGridViewRow) As Boolean
         Return Not eilute.IsNewRow AndAlso (eilute.DataGridView.DataSource Is Nothing OrElse (eilute.DataBoundItem IsNot Nothing AndAlso
             {"colPavadinimas", "colKaina", "colKiekis"}.Any(Function(stulpelis) Not IsDBNull(eilute.Cells(stulpelis).Value))))
     End Function

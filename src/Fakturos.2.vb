@@ -239,8 +239,8 @@ Partial Public Class Fakturos
         End If
 
         For Each kint As DataGridViewRow In DataGridView2.Rows
-            ' A row of the bound grid with no table row behind it, which Mono's grid adds, is no line.
-            If DataGridView2.DataSource IsNot Nothing And kint.DataBoundItem Is Nothing Then Continue For
+            ' The rows Mono's bound grid adds of its own are no lines.
+            If Not Faktura.arEilute(kint) Then Continue For
             If arNuolaidausuma = False Then
                 ' Without a discount column the line total is cell 4; with colNuolaida it moves to
                 ' cell 6.
