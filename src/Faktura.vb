@@ -1441,16 +1441,6 @@ Public Class Faktura
     End Function
 
     ''' <summary>
-    ''' Whether a row of the lines grid is a line. Where the grid is bound (an edited invoice), Mono's
-    ''' grid adds rows of its own on a click on its row for new entries, some with no table row
-    ''' behind them, some with a blank one: a row with no name, price or quantity is none.
-    ''' </summary>
-    Friend Shared Function arEilute(eilute As DataGridViewRow) As Boolean
-        Return Not eilute.IsNewRow AndAlso (eilute.DataGridView.DataSource Is Nothing OrElse (eilute.DataBoundItem IsNot Nothing AndAlso
-            {"colPavadinimas", "colKaina", "colKiekis"}.Any(Function(stulpelis) Not IsDBNull(eilute.Cells(stulpelis).Value))))
-    End Function
-
-    ''' <summary>
     ''' Recomputes the totals from the grid, then in one transaction updates the invoice row and
     ''' replaces all of its detail rows. Any exception rolls everything back.
     ''' </summary>
@@ -1465,7 +1455,7 @@ Public Class Faktura
         Dim eilutesNuolaida As Decimal = 0
         Dim sumaSuNuolaida As Decimal = 0
         For Each eilute As DataGridViewRow In rows
-            If arEilute(eilute) Then
+            If Not eilute.IsNewRow Then
                 ' stringToIntegerForDB gives the cell as an integer scaled by
                 ' 10^fakturosTikslumas, and the division turns it back into the real value. For
                 ' example, a scaled 12345 with tikslumas 3 becomes 12.345. An empty cell counts
@@ -1593,7 +1583,7 @@ Public Class Faktura
                         Dim kiekis As Integer
                         Dim nuolaidaEilutei As Integer
                         For Each eilute As DataGridViewRow In rows
-                            If arEilute(eilute) Then
+                            If Not eilute.IsNewRow Then
 
                                 If eilute.Cells("colPavadinimas").Value Is Nothing Then
                                     eilutesPavadinimas = ""
@@ -1692,7 +1682,7 @@ Public Class Faktura
         Dim eilutesNuolaida As Decimal = 0
         Dim sumaSuNuolaida As Decimal = 0
         For Each eilute As DataGridViewRow In rows
-            If arEilute(eilute) Then
+            If Not eilute.IsNewRow Then
                 eilutesKaina = Helper.stringToIntegerForDB(If(eilute.Cells("colKaina").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 eilutesKiekis = Helper.stringToIntegerForDB(If(eilute.Cells("colKiekis").Value, "").ToString, fakturosTikslumas) / (10 ^ fakturosTikslumas)
                 If eilute.Cells.Count = 7 Then
@@ -1862,7 +1852,7 @@ Public Class Faktura
                         Dim kiekis As Integer
                         Dim nuolaidaEilutei As Integer
                         For Each eilute As DataGridViewRow In rows
-                            If arEilute(eilute) Then
+                            If Not eilute.IsNewRow Then
 
                                 If eilute.Cells("colPavadinimas").Value Is Nothing Then
                                     eilutesPavadinimas = ""

@@ -239,8 +239,6 @@ Partial Public Class Fakturos
         End If
 
         For Each kint As DataGridViewRow In DataGridView2.Rows
-            ' The rows Mono's bound grid adds of its own are no lines.
-            If Not Faktura.arEilute(kint) Then Continue For
             If arNuolaidausuma = False Then
                 ' Without a discount column the line total is cell 4; with colNuolaida it moves to
                 ' cell 6.
@@ -253,14 +251,16 @@ Partial Public Class Fakturos
         ' The whole-invoice discount (index 2) applies only when lines carry no discount column,
         ' so a discount is never taken twice.
         If cmbNuolaida.SelectedIndex = 2 And arNuolaidausuma = False Then
+            ' An empty txtNuolaidosDydis counts as no discount, as the save stores it.
+            Dim nuolaidosDydis As Decimal = 0
+            If txtNuolaidosDydis.Text.Trim <> "" Then nuolaidosDydis = Decimal.Parse(txtNuolaidosDydis.Text.Trim)
             'Procentine nuolaida visai, nes bendra suma nuolaidos neturi
             If checkProcentineNuolaida.Checked = True Then
                 ' Percent discount is rounded to cents first: 200.00 at 15% takes off 30.00,
-                ' leaving 170.00. txtNuolaidosDydis must hold a number; empty text throws in
-                ' either branch.
-                suma = suma - Math.Round(suma * Decimal.Parse(txtNuolaidosDydis.Text.Trim) / 100, 2, MidpointRounding.AwayFromZero)
+                ' leaving 170.00.
+                suma = suma - Math.Round(suma * nuolaidosDydis / 100, 2, MidpointRounding.AwayFromZero)
             Else
-                suma = suma - Decimal.Parse(txtNuolaidosDydis.Text.Trim)
+                suma = suma - nuolaidosDydis
             End If
 
         End If

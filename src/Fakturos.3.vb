@@ -505,9 +505,6 @@ Partial Public Class Fakturos
     Private Sub DataGridView2_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEndEdit
         paskaiciuotiDataGridSumas(e)
         uzkrautiSumas()
-        ' For Mono's bound grid: the edited row is kept before a click on the row for new entries,
-        ' which Mono's grid would otherwise cancel.
-        If DataGridView2.DataSource IsNot Nothing Then BindingContext(DataGridView2.DataSource).EndCurrentEdit()
     End Sub
 
 #End Region

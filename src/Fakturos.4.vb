@@ -310,10 +310,10 @@ Partial Public Class Fakturos
                 End If
             Next
         End If
-        ' Formats are set before the DataSource is assigned so the bound values render with the
-        ' invoice's precision.
+        ' Formats are set before the lines are copied in so the values render with the invoice's
+        ' precision.
         nustatytiDatagridTiksluma()
-        DataGridView2.DataSource = duomenuLentele.Tables(0).DefaultView
+        Helper.uzpildytiLentele(DataGridView2, duomenuLentele.Tables(0))
 
         Dim arYraNuolaidosStulpelis As Boolean = False
         If DataGridView2.Columns.Contains("colNuolaida") Then

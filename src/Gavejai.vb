@@ -239,6 +239,8 @@ Public Class Gavejai
                 End If
                 .txtGGavo.Text = g(8).ToString
                 .txtGPareigos.Text = g(9).ToString
+                ' A buyer from this list is stored already.
+                .CheckIssaugotiPirkejaIDb.Checked = False
 
 
             End With

@@ -39,6 +39,26 @@ Module Helper
     End Function
 
     ''' <summary>
+    ''' Copies a table's rows into a grid that stays unbound, each value into the column whose
+    ''' DataPropertyName names it, flags as True or False. For Mono's grid, which, bound to a table,
+    ''' adds rows of its own or ends the program when a row is added in its row for new entries.
+    ''' </summary>
+    Sub uzpildytiLentele(lentele As DataGridView, duomenys As DataTable)
+        ' Cleared with its current cell on the row for new entries, Mono's grid keeps a broken row.
+        lentele.CurrentCell = Nothing
+        lentele.Rows.Clear()
+        For Each eilute As DataRow In duomenys.Rows
+            Dim i As Integer = lentele.Rows.Add()
+            For Each stulpelis As DataGridViewColumn In lentele.Columns
+                If Not duomenys.Columns.Contains(stulpelis.DataPropertyName) Then Continue For
+                Dim reiksme As Object = eilute(stulpelis.DataPropertyName)
+                If TypeOf stulpelis Is DataGridViewCheckBoxColumn AndAlso Not IsDBNull(reiksme) Then reiksme = CBool(reiksme)
+                lentele.Rows(i).Cells(stulpelis.Index).Value = reiksme
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The array has three slots; only the first two are filled. The default day of 0 comes back as
     ''' "00".
     ''' </summary>

@@ -178,11 +178,7 @@ Public Class Nustatymai
                     Dim lentele As New DataSet
                     Using adapter As New SQLiteDataAdapter(strSQL, dbConnection)
                         adapter.Fill(lentele)
-                        ' The accounts are copied into the grid, not bound to the table: for Mono's grid,
-                        ' which, bound, ends the program when a new account is added in its last row.
-                        For Each eilute As DataRow In lentele.Tables(0).Rows
-                            datagridBankaiN.Rows.Add(CBool(eilute(0)), CBool(eilute(1)), eilute(2), eilute(3), eilute(4), eilute(5), eilute(6), eilute(7))
-                        Next
+                        Helper.uzpildytiLentele(datagridBankaiN, lentele.Tables(0))
                     End Using
                 End Using
             Catch ex As Exception

@@ -24,12 +24,12 @@ Public Class Serijos
                     cmd.ExecuteNonQuery()
 
                     For Each eilutė As DataGridViewRow In DataGridView1.Rows
-                        ' Skip the grid's blank placeholder row, which holds no series, and the rows
-                        ' that Mono's grid adds with no table row behind them.
-                        If eilutė.IsNewRow = False And eilutė.DataBoundItem IsNot Nothing Then
+                        ' Skip the grid's blank placeholder row, which holds no series, and the blank
+                        ' rows Mono's grid may add.
+                        If eilutė.IsNewRow = False And eilutė.Cells.Cast(Of DataGridViewCell).Any(Function(langelis) If(langelis.Value, "").ToString <> "") Then
                             Dim beSerijos As Boolean
-                            ' Bound cells hold DBNull where the database column is NULL, so that
-                            ' case falls back to False.
+                            ' Cells hold DBNull where the database column is NULL, or Nothing where
+                            ' left empty, so those cases fall back to False.
                             If IsDBNull(eilutė.Cells("colBeSerijos").Value) = False Then
                                 beSerijos = eilutė.Cells("colBeSerijos").Value
                             Else
@@ -43,8 +43,8 @@ Public Class Serijos
                                 numerioIlgis = 0    'kai reikšmės nėra, naudoti 0. Į lentelę neįrašyti (bus NULL).
                             End If
 
-                            Dim serija As String = eilutė.Cells("colSerija").Value.ToString
-                            Dim serijosAprasymas As String = eilutė.Cells("colSerijosAprasymas").Value.ToString
+                            Dim serija As String = If(eilutė.Cells("colSerija").Value, "").ToString
+                            Dim serijosAprasymas As String = If(eilutė.Cells("colSerijosAprasymas").Value, "").ToString
 
                             Dim naudotiTikIsankstinem As Boolean
                             If IsDBNull(eilutė.Cells("colNaudotiIsankstinem").Value) = False Then
@@ -140,7 +140,7 @@ Public Class Serijos
                 Dim ds As New DataSet
                 Using adapter As New SQLiteDataAdapter(sql, connection)
                     adapter.Fill(ds)
-                    DataGridView1.DataSource = ds.Tables(0).DefaultView
+                    Helper.uzpildytiLentele(DataGridView1, ds.Tables(0))
                 End Using
             Catch ex As Exception
             End Try

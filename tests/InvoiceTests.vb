@@ -76,6 +76,10 @@ Public Class InvoiceTests
         f.txtNuolaidosDydis.Text = "15"
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(17000L, Global.Inviare.Faktura.gautiFakturaPagalID("3")(8))
+        ' An emptied discount box counts as no discount.
+        f.txtNuolaidosDydis.Text = ""
+        Kviesti(f, "txtNuolaidosDydis_Validated", Nothing, EventArgs.Empty)
+        Assert.Equal("200,00", f.txtSuma.Text)
     End Sub
 
     <Fact>
@@ -114,7 +118,13 @@ Public Class InvoiceTests
         f.btnIrasytiGaveja.PerformClick()
         Assert.Equal(13500L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
         Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("2").Tables(0).Rows.Count)
-        ' The next invoice in the same window starts with no lines.
+        ' The next invoice loaded in the same window keeps all its lines.
+        f.uzkrautiTabRedagavimui("1")
+        f.uzkrautiSumas()
+        Assert.Equal("300,00", f.txtSuma.Text)
+        f.btnIrasytiGaveja.PerformClick()
+        Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("1").Tables(0).Rows.Count)
+        ' The next new invoice in the same window starts with no lines.
         f.kurtiNaujaFaktura()
         Assert.Equal(1, f.DataGridView2.Rows.Count)
     End Sub

@@ -21,6 +21,7 @@ Public Class OrdersTests
     Sub J22_J23_J24_UzsakymaiIkeliamiPerziurimiIrVirstaFaktura()
         NaujaDb()
         AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
+        SukurtiSerija("AA", 4)
         Using serveris As Process = PaleistiParduotuve(), u As New Uzsakymai
             Try
                 u.Show()
@@ -43,6 +44,20 @@ Public Class OrdersTests
                 Assert.Equal(5, f.CmbPvmPasirinkimas.Items.Count)
                 Assert.Equal(2, f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                 Assert.Equal("53,79", f.txtSuma.Text)
+                ' The company has no code, so the save opens the buyers list: added there and filled
+                ' in, it is not stored again with the invoice.
+                f.cmbFakturosSerija.SelectedItem = "AA"
+                f.btnIrasytiGaveja.PerformClick()
+                Dim g As Gavejai = Application.OpenForms.OfType(Of Gavejai).Last()
+                g.btnNaujasGavejas.PerformClick()
+                g.txtGPavadinimas.Text = f.txtGPavadinimas.Text
+                g.txtGKodas.Text = "300000009"
+                g.txtGAdresas.Text = f.txtGAdresas.Text
+                g.btnIrasytiGaveja.PerformClick()
+                g.DataGridView1.Rows(0).Selected = True
+                g.btnUzpildytiPagalGaveja.PerformClick()
+                f.btnIrasytiGaveja.PerformClick()
+                Assert.Equal("1", Global.Inviare.Faktura.gautiFakturaPagalID("1")(3).ToString)
             Finally
                 serveris.Kill()
             End Try

@@ -46,6 +46,8 @@ Module Programa
         ' As after a restart: the windows of the company opened before are gone.
         For Each langas As Fakturos In Application.OpenForms.OfType(Of Fakturos).ToList()
             langas.Close()
+            ' Mono's Close may leave the window among the open forms.
+            langas.Dispose()
         Next
         Global.Inviare.My.MyProject.Forms.Fakturos = Nothing
         Global.Inviare.My.MyProject.Forms.Pagrindine = Nothing
@@ -65,10 +67,7 @@ Module Programa
     Sub SukurtiSerija(serija As String, numerioIlgis As Integer)
         Using f As New Serijos
             f.Show()
-            Dim lentele As DataTable = CType(f.DataGridView1.DataSource, DataView).Table
-            lentele.Rows.Add(0, numerioIlgis, serija, "Pardavimai", 0, 0)
-            f.DataGridView1.DataSource = Nothing
-            f.DataGridView1.DataSource = lentele.DefaultView
+            f.DataGridView1.Rows.Add(False, numerioIlgis, serija, "Pardavimai", False, False)
             f.btnIssausotiSerijas.PerformClick()
         End Using
     End Sub

@@ -26,4 +26,21 @@ Public Class SeriesTests
         Assert.Equal(1L, Faktura.GautiSerijosAtributus("KR")(2))
     End Sub
 
+    <Fact>
+    Sub J16_TusciaEiluteNeIssaugomaKaipSerija()
+        NaujaDb()
+        AtidarytiImone(SukurtiImone("UAB Serijos", "300000001", ""))
+        SukurtiSerija("AA", 4)
+        Using f As New Serijos
+            f.Show()
+            ' F2 in the row for new entries, then a click on another row, nothing typed.
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(f.DataGridView1.NewRowIndex).Cells("colSerija")
+            f.DataGridView1.BeginEdit(True)
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("colSerija")
+            f.DataGridView1.Rows.Add()
+            f.btnIssausotiSerijas.PerformClick()
+        End Using
+        Assert.Equal({"AA"}, New Faktura().gautiSerijuSarasa())
+    End Sub
+
 End Class
