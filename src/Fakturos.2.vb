@@ -376,9 +376,6 @@ Partial Public Class Fakturos
 
         ' The grid is unbound first because Rows.Clear throws on a data-bound DataGridView.
         DataGridView2.DataSource = Nothing
-        ' For Mono's grid: cleared with its current cell on the row for new entries, it keeps a
-        ' broken row that uzkrautiSumas cannot read.
-        DataGridView2.CurrentCell = Nothing
         DataGridView2.Rows.Clear()
         If EinamaImone.arPvmMoketojas = False Then
             nePvmMoketojasNustatymai()

@@ -44,8 +44,6 @@ Module Helper
     ''' adds rows of its own or ends the program when a row is added in its row for new entries.
     ''' </summary>
     Sub uzpildytiLentele(lentele As DataGridView, duomenys As DataTable)
-        ' Cleared with its current cell on the row for new entries, Mono's grid keeps a broken row.
-        lentele.CurrentCell = Nothing
         lentele.Rows.Clear()
         For Each eilute As DataRow In duomenys.Rows
             Dim i As Integer = lentele.Rows.Add()
