@@ -28,13 +28,14 @@ Public Class PvmNustatymai
                         ' binding has to match the SELECT expression exactly. Dividing by 100.0
                         ' keeps the fraction of a rate stored in hundredths: 950 shows as 9.5.
                         datagridPVM.Columns("colTarifas").DataPropertyName = "tarifas/100.0"
+                        datagridPVM.Columns("colTarifas").ValueType = GetType(Double)
                         datagridPVM.Columns("colAtvirkstinis").DataPropertyName = "atvirkstinis"
                         datagridPVM.Columns("colAtvirkstinis").ValueType = GetType(Boolean)
                         datagridPVM.Columns("colSpausdinti").DataPropertyName = "spausdinti"
                         datagridPVM.Columns("colSpausdinti").ValueType = GetType(Boolean)
                         datagridPVM.Columns("colGaliojaNuo").DataPropertyName = "galiojanuo"
                         datagridPVM.Columns("colGaliojaIki").DataPropertyName = "galiojaiki"
-                        datagridPVM.DataSource = dataset.Tables(0).DefaultView
+                        Helper.uzpildytiLentele(datagridPVM, dataset.Tables(0))
                     End Using
                 End Using
             Catch ex As Exception
@@ -70,7 +71,8 @@ Public Class PvmNustatymai
                 conn.Open()
                 Using tr As SQLiteTransaction = conn.BeginTransaction()
                     For Each eilute As DataGridViewRow In datagridPVM.Rows
-                        If Not eilute.IsNewRow And eilute.DataBoundItem IsNot Nothing Then
+                        ' The row for new entries and blank rows Mono's grid may add hold no code.
+                        If Not eilute.IsNewRow And eilute.Cells.Cast(Of DataGridViewCell).Any(Function(langelis) If(langelis.Value, "").ToString <> "") Then
                             Using cmd As New SQLiteCommand(sql, conn, tr)
                                 cmd.Parameters.AddWithValue("@pvmkodas", eilute.Cells("colKodas").Value)
                                 cmd.Parameters.AddWithValue("@aprasymas", eilute.Cells("colAprasymas").Value)

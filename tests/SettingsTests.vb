@@ -20,6 +20,28 @@ Public Class SettingsTests
         Assert.Equal(id, Pvm.GautiIdPagalPvmKoda("PVM1"))
         Assert.Equal(9.5D, Pvm.GautiPasirinktaTarifa(id))
         Assert.Equal("950", Pvm.GautiPvmTarifus().Single(Function(t) t(1) = "PVM1")(3))
+        ' A new code typed into the row for new entries, a cell at a time, and left.
+        Using f As New PvmNustatymai
+            f.Show()
+            Dim nauja As Integer = f.datagridPVM.NewRowIndex
+            For Each langelis In {({"colKodas", "PVM6"}), ({"colAprasymas", "Lengvatinis"}), ({"colTarifas", 12.5.ToString}), ({"colGaliojaNuo", "2021-01-01"})}
+                f.datagridPVM.CurrentCell = f.datagridPVM.Rows(nauja).Cells(langelis(0))
+                f.datagridPVM.BeginEdit(True)
+                f.datagridPVM.EditingControl.Text = langelis(1)
+                f.datagridPVM.EndEdit()
+            Next
+            f.datagridPVM.Rows(nauja).Cells("colAtvirkstinis").Value = True
+            f.datagridPVM.CurrentCell = f.datagridPVM.Rows(0).Cells("colKodas")
+            f.btnGerai.PerformClick()
+        End Using
+        Dim naujoId As Integer = Pvm.GautiIdPagalPvmKoda("PVM6")
+        Assert.Equal("1250", Pvm.GautiPvmTarifus().Single(Function(t) t(1) = "PVM6")(3))
+        Assert.Equal(1, Pvm.ArAtvirkstinis(naujoId))
+        SukurtiSerija("AA", 4)
+        Dim faktura As Fakturos = NaujaFaktura("AA", {"Prekė", "80", "2"})
+        faktura.CmbPvmPasirinkimas.SelectedItem = "PVM6 - " & 12.5 & "%"
+        faktura.uzkrautiSumas()
+        Assert.Equal("20,00", faktura.txtPVMSuma.Text)
     End Sub
 
     <Fact>
