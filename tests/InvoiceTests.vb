@@ -104,8 +104,8 @@ Public Class InvoiceTests
         Dim nauja As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("2")
         Assert.Equal("0002", nauja(2).ToString)
         Assert.Equal(30000L, nauja(8))
-        ' The price typed, then a click on the grid's row for new entries and back: Mono's bound grid
-        ' adds rows of its own, with and without a table row behind them, and would drop the price.
+        ' The price typed, then a click on the grid's row for new entries and back: the price is kept
+        ' and no line added (Mono's grid, bound to the table, added rows of its own and dropped it).
         f.uzkrautiTabRedagavimui("2")
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells("colKaina")
         f.DataGridView2.BeginEdit(True)
