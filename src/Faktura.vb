@@ -255,7 +255,7 @@ Public Class Faktura
         Using con As New SQLiteConnection(My.Settings.connectionString)
             Try
                 con.Open()
-                Dim SQL As String = "SELECT pvmkodas, FROM " & EinamaImone.serijuLentele & " WHERE serija IS NOT NULL ORDER BY serija"
+                Dim SQL As String = "SELECT pvmkodas FROM " & EinamaImone.pvmLentele & " ORDER BY pvmkodas"
                 Using cmd As New SQLiteCommand(SQL, con)
                     Dim dr As SQLiteDataReader = cmd.ExecuteReader()
                     While dr.Read
@@ -1257,8 +1257,9 @@ Public Class Faktura
 
     End Function
     ''' <summary>
-    ''' Detail rows are deleted first, then the invoice, each on its own connection and without a
-    ''' transaction, so one delete can succeed while the other fails. True only when neither threw.
+    ''' Detail rows, found by the invoice's id, are deleted first, then the invoice, each on its own
+    ''' connection and without a transaction, so one delete can succeed while the other fails. True
+    ''' only when neither threw.
     ''' </summary>
     Friend Function trintiPagalSerijaIrNumeri(pasirinktosFakturosSerija As String, pasirinktosFakturosNumeris As String) As Boolean
         Dim sekmingaiIstrinta As Boolean = True
@@ -1267,7 +1268,7 @@ Public Class Faktura
         Using con As New SQLiteConnection(My.Settings.connectionString)
             Try
                 con.Open()
-                Dim SQL As String = "DELETE FROM " & EinamaImone.fakturuDetalizacijuLentele & " WHERE serija = @serija AND numeris = @numeris"
+                Dim SQL As String = "DELETE FROM " & EinamaImone.fakturuDetalizacijuLentele & " WHERE fakturosid IN (SELECT id FROM " & EinamaImone.fakturuLentele & " WHERE serija = @serija AND numeris = @numeris)"
                 Using cmd As New SQLiteCommand(SQL, con)
                     cmd.Parameters.AddWithValue("@serija", pasirinktosFakturosSerija)
                     cmd.Parameters.AddWithValue("@numeris", pasirinktosFakturosNumeris)
@@ -1772,11 +1773,11 @@ Public Class Faktura
                     '2 įrašomi duomenys apie sąskaitą
                     SQL = ("INSERT INTO " & EinamaImone.fakturuLentele & " (serija, numeris, pirkejas, saskaitosdata, apmokejimodata, 
                                     arapmoketa, pastaba, sumabepvm, pvm, sumasupvm, arkreditine, valiuta, arpvmsf, nuolaidafakturai, 
-                                    arnuolaidaprocentine, tikslumas, arisankstine, gpavadinimas, gkodas, gadresas, gtelefonas, 
+                                    arnuolaidaprocentine, tikslumas, arisankstine, gpavadinimas, gkodas, gpvmkodas, gadresas, gtelefonas, 
                                     gelpastas, garfizinisasmuo, gpasirasantysis, gpareigos, pvmid) 
                                     VALUES (@serija, @numeris, @pirkejas, @saskaitosdata, @apmokejimodata, @arapmoketa, @pastaba, @sumabepvm, 
                                     @pvm, @sumasupvm, @arkreditine, @valiuta, @arpvmsf, @nuolaidafakturai, @arnuolaidaprocentine, 
-                                    @tikslumas, @arisankstine, @gpavadinimas, @gkodas, @gadresas, @gtelefonas, 
+                                    @tikslumas, @arisankstine, @gpavadinimas, @gkodas, @gpvmkodas, @gadresas, @gtelefonas, 
                                     @gelpastas, @garfizinisasmuo, @gpasirasantysis, @gpareigos, @pvmid) returning id")
                     Using cmd As New SQLiteCommand(SQL, con, transaction)
                         cmd.Parameters.AddWithValue("@serija", fakturosSerija)
@@ -1812,6 +1813,7 @@ Public Class Faktura
                         If Not irasytiGaveja Then
                             cmd.Parameters.AddWithValue("@gpavadinimas", gPavadinimas)
                             cmd.Parameters.AddWithValue("@gkodas", gKodas)
+                            cmd.Parameters.AddWithValue("@gpvmkodas", gPVMkodas)
                             cmd.Parameters.AddWithValue("@gadresas", gAdresas)
                             cmd.Parameters.AddWithValue("@gtelefonas", gTelefonas)
                             cmd.Parameters.AddWithValue("@gelpastas", gElPastas)
@@ -1821,6 +1823,7 @@ Public Class Faktura
                         Else
                             cmd.Parameters.AddWithValue("@gpavadinimas", DBNull.Value)
                             cmd.Parameters.AddWithValue("@gkodas", DBNull.Value)
+                            cmd.Parameters.AddWithValue("@gpvmkodas", DBNull.Value)
                             cmd.Parameters.AddWithValue("@gadresas", DBNull.Value)
                             cmd.Parameters.AddWithValue("@gtelefonas", DBNull.Value)
                             cmd.Parameters.AddWithValue("@gelpastas", DBNull.Value)

@@ -203,9 +203,9 @@ Partial Public Class Fakturos
                               isankstine, atvirkstinis, fakturaSusieta, fakturaSusietaSuFakturosID, KuriuosBankusSpausdinti(), AtnaujintiPirkeja,
                               pvmTarifoID, False, False)
 
-        ' The mode checks run in sequence. A failed insert exits before the list reloads, so the
-        ' user stays on the edit tab with the data intact. View mode exits after the PDF and
-        ' leaves the tab unchanged.
+        ' The mode checks run in sequence. A failed insert or update exits before the list
+        ' reloads, so the user stays on the edit tab with the data intact. View mode exits after
+        ' the PDF and leaves the tab unchanged.
         If tabNaujas.Text = "Nauja" Then
             'jei klaida įrašant į duomenų bazę
             If Not faktura.irasytiIDB Then
@@ -215,7 +215,10 @@ Partial Public Class Fakturos
         End If
 
         If tabNaujas.Text = "Redaguoti" Then
-            faktura.atnaujinti()
+            If Not faktura.atnaujinti() Then
+                MessageBox.Show("Klaida įrašant faktūrą į duomenų bazę!")
+                Exit Sub
+            End If
         End If
 
         If tabNaujas.Text = "Peržiūrėti" Then
@@ -559,7 +562,7 @@ Partial Public Class Fakturos
         Dim valiuta = fakturosDuom(12).ToString
 
         Dim gavejoDetalizacija As DataSet = fakturosObj.gautiFakturosDetalizacijaPagalID(fakturosDuom(0).ToString)
-        Dim DataGridView2 As DataGridViewRowCollection = Nothing
+        Dim DataGridView2 As New List(Of DataRow)
 
         For Each row As DataRow In gavejoDetalizacija.Tables(0).Rows
             DataGridView2.Add(row)

@@ -126,14 +126,16 @@ Partial Public Class Fakturos
         End If
 
         'Pridedam prekių pristatymą
-        dr = DataGridView2.Rows.Add()
-        eilute = DataGridView2.Rows(dr)
-        ' Needs at least one shipping line; an order with none fails here. The shipping row is
-        ' added in both modes.
-        eilute.Cells("colPavadinimas").Value = uzsakymas.shipping_lines(0).method_title
-        eilute.Cells("colMatVnt").Value = "vnt."
-        eilute.Cells("colKaina").Value = uzsakymas.shipping_total
-        eilute.Cells("colKiekis").Value = Decimal.Parse(1.0)
+        ' The shipping row is added in both modes, named after the first shipping line; an order
+        ' with none, such as a virtual product, gets no shipping row.
+        If uzsakymas.shipping_lines.Count > 0 Then
+            dr = DataGridView2.Rows.Add()
+            eilute = DataGridView2.Rows(dr)
+            eilute.Cells("colPavadinimas").Value = uzsakymas.shipping_lines(0).method_title
+            eilute.Cells("colMatVnt").Value = "vnt."
+            eilute.Cells("colKaina").Value = uzsakymas.shipping_total
+            eilute.Cells("colKiekis").Value = Decimal.Parse(1.0)
+        End If
 
         'Perskaičiuojam sumą
         paskaiciuotiDataGridSumas(Nothing)

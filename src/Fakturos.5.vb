@@ -39,7 +39,7 @@ Partial Public Class Fakturos
                     End Using
                 End Using
             Catch ex As Exception
-
+                MessageBox.Show("Klaida skaitant iš bankų lentelės!")
             End Try
         End Using
 
@@ -242,10 +242,10 @@ Partial Public Class Fakturos
     End Sub
 
     ''' <summary>
-    ''' KeyDown fires before the pressed key reaches the box, so the search uses the text as it was
-    ''' before this keystroke.
+    ''' KeyUp fires after the pressed key has reached the box, so the search uses the text with this
+    ''' keystroke.
     ''' </summary>
-    Private Sub txtFakturosPaieska_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFakturosPaieska.KeyDown
+    Private Sub txtFakturosPaieska_KeyUp(sender As Object, e As KeyEventArgs) Handles txtFakturosPaieska.KeyUp
         Using conn As New SQLiteConnection(My.Settings.connectionString)
             Try
                 conn.Open()
@@ -304,7 +304,7 @@ Partial Public Class Fakturos
 
                 End Using
             Catch ex As Exception
-
+                MessageBox.Show("Klaida skaitant iš faktūrų lentelės!")
             End Try
         End Using
     End Sub

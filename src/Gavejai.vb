@@ -8,9 +8,11 @@ Public Class Gavejai
     End Sub
 
     Private Sub uzkrauti()
-        If uzkrautiGavejus() = False Then MessageBox.Show("Klaida skaitant iš gavėjų lentelės!")
-
-        formatuotiStulpelius()
+        If uzkrautiGavejus() = False Then
+            MessageBox.Show("Klaida skaitant iš gavėjų lentelės!")
+        Else
+            formatuotiStulpelius()
+        End If
     End Sub
 
     Private Function uzkrautiGavejus() As Boolean
@@ -73,7 +75,7 @@ Public Class Gavejai
         End If
 
         ' The code is required only for companies. A natural person may be saved without one.
-        If txtGKodas.Text = "" And checkArFizinis.Checked = False Then
+        If txtGKodas.Text.Trim = "" And checkArFizinis.Checked = False Then
             ErrorProvider1.SetError(txtGKodas, "Nurodykite įmonės kodą!")
             Rtrn = False
         Else
@@ -105,7 +107,10 @@ Public Class Gavejai
                 Exit Sub
             End If
         ElseIf tabNaujas.Text = "Redaguoti" Then
-            gav.atnaujinti()
+            If Not gav.atnaujinti() Then
+                MessageBox.Show("Klaida atnaujinant gavėją duomenų bazėje!")
+                Exit Sub
+            End If
         End If
 
         ' Reloading after a save drops any search filter and shows the full list.
@@ -314,11 +319,13 @@ Public Class Gavejai
                             Dim dt As New DataTable
                             da.Fill(dt)
                             DataGridView1.DataSource = dt
-                            ' The result has no e-mail column, so the formatting stops after the address.
+                            ' The result has no e-mail column: the formatting stops there, in the last Catch.
                             formatuotiStulpelius()
                         End Using
                     End Using
 
+                Catch ex As SQLite.SQLiteException
+                    MessageBox.Show("Klaida skaitant iš gavėjų lentelės!")
                 Catch ex As Exception
 
                 End Try

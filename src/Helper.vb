@@ -1,8 +1,8 @@
 Module Helper
 
     ''' <summary>
-    ''' Module-level, so a failed parse in stringToInteger returns the value left by the last
-    ''' successful parse, not 0.
+    ''' Module-level; a failed parse in stringToInteger, as of an amount past the Integer range once
+    ''' scaled, raises its error rather than return the value left by the last parse.
     ''' </summary>
     Dim convertedInteger As Integer
     ''' <summary>
@@ -15,7 +15,7 @@ Module Helper
         Try
             convertedInteger = Integer.Parse(stringWithoutFormat)
         Catch ex As Exception
-
+            Throw
         End Try
         Return convertedInteger
     End Function

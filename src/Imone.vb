@@ -172,9 +172,10 @@ Public Class Imone
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
+                    ' Only a transaction that was begun is rolled back.
                     strSql = "ROLLBACK"
                     cmd.CommandText = strSql
-                    cmd.ExecuteNonQuery()
+                    If cnn.State = ConnectionState.Open AndAlso Not cnn.AutoCommit Then cmd.ExecuteNonQuery()
 
                     MessageBox.Show(ex.Message)
                     atnaujinti = False
@@ -293,7 +294,7 @@ Public Class Imone
             Catch ex As Exception
                 strSql = "ROLLBACK"
                 Using cmd As New SQLite.SQLiteCommand(strSql, cnn)
-                    cmd.ExecuteNonQuery()
+                    If cnn.State = ConnectionState.Open AndAlso Not cnn.AutoCommit Then cmd.ExecuteNonQuery()
                 End Using
                 IstrintiImone = False
                 Exit Function
@@ -387,6 +388,8 @@ Public Class Imone
                         words(0) = "Kodas"
                         words(1) = "Code"
                     End If
+                    EinamaImone.kasYraKodasLT = words(0)
+                    EinamaImone.kasYraKodasEN = words(1)
 
                 End Using
             Catch ex As Exception

@@ -87,6 +87,7 @@ Public Class Login
                         EinamaImone.kasYraKodasEN = reader.GetValue(12).ToString
 
                     End If
+                    reader.Close()
 
                 End Using
 

@@ -162,7 +162,9 @@ Public Class NaujaImone
             GroupBox1.Text = "Nauja įmonė"
             Me.Text = "Sukurti naują įmonę"
 
-            If Not cmbKodasLT.SelectedIndex = 4 Or Not cmbKodasLT.SelectedIndex = 1 Then
+            ' A company does not keep a natural person's code type (1, 2 or 5); a generic one (0 or
+            ' 3) stays.
+            If Not (cmbKodasLT.SelectedIndex = 0 Or cmbKodasLT.SelectedIndex = 3) Then
                 cmbKodasLT.SelectedIndex = 4
             End If
 

@@ -3,6 +3,13 @@ Public Class Nustatymai
     Private arPerkrauti As Boolean = False
 
     Private Sub btn_Issaugoti_Click(sender As Object, e As EventArgs) Handles btn_Issaugoti.Click
+        ' Checked before any setting is changed, so a refused save leaves none of them changed in
+        ' memory for another tab's save to store.
+        If txtFakturuSaugojimoKelias.Text = "" Then
+            MessageBox.Show("Nurodykite faktūrų saugojimo kelią!")
+            Exit Sub
+        End If
+
         ' The rate id comes from the hidden CmbPvmIds, whose selected index is kept equal to the
         ' visible rate list by CmbNumatytasPvm_SelectedIndexChanged. With no company open there is
         ' no rate, and the stored id stays.
@@ -23,13 +30,6 @@ Public Class Nustatymai
         End Select
 
         My.Settings.FKalba = nustatymuLanguage
-
-        ' FKalba is already assigned at this point, so it stays changed in memory even when this
-        ' check exits.
-        If txtFakturuSaugojimoKelias.Text = "" Then
-            MessageBox.Show("Nurodykite faktūrų saugojimo kelią!")
-            Exit Sub
-        End If
 
         My.Settings.FakturuSaugojimoKelias = txtFakturuSaugojimoKelias.Text()
         My.Settings.LogotipoKelias = txtLogotipoKelias.Text()

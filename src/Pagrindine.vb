@@ -414,7 +414,7 @@ Public Class Pagrindine
         naujausiosFakturosDataGrid.ClearSelection()
 
         If e.Button = MouseButtons.Right Then
-            form1ContextMenu.Show(MousePosition.X, MousePosition.Y)
+            form1ContextMenu.Show(neapmoketosFakturosDataGrid, neapmoketosFakturosDataGrid.PointToClient(MousePosition))
         End If
     End Sub
 
@@ -442,7 +442,7 @@ Public Class Pagrindine
     Private Sub sioMenesioFakturosDataGrid_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseUp
         neapmoketosFakturosDataGrid.ClearSelection()
         If e.Button = MouseButtons.Right Then
-            form1ContextMenu.Show(MousePosition.X, MousePosition.Y)
+            form1ContextMenu.Show(naujausiosFakturosDataGrid, naujausiosFakturosDataGrid.PointToClient(MousePosition))
         End If
     End Sub
 

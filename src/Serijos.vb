@@ -72,6 +72,8 @@ Public Class Serijos
                             cmd.CommandType = CommandType.Text
                             cmd.CommandText = sql
                             cmd.Connection = connection
+                            ' Cleared per row so each insert binds only that row's values.
+                            cmd.Parameters.Clear()
                             cmd.Parameters.AddWithValue("@beSerijos", beSerijos)
                             ' Zero and an empty cell are both stored as NULL, so a length of 0
                             ' cannot be saved and reloads as an empty cell.
@@ -97,14 +99,17 @@ Public Class Serijos
                 End Using
                 Exit Try
             Catch ex As SQLiteException
-                ' SQLite result code 19 is SQLITE_CONSTRAINT, which a duplicate series raises.
-                ' Only that code shows a message; other SQLite errors are rolled back without one.
+                ' SQLite result code 19 is SQLITE_CONSTRAINT, which a duplicate series raises; other
+                ' SQLite errors get a general message. Only a transaction that was begun is rolled
+                ' back.
                 If ex.ErrorCode = 19 Then     'CONSTRAINT klaida
                     MessageBox.Show("Serija turi būti unikali!")
+                Else
+                    MessageBox.Show("Nenumatyta klaida išsaugant serijų lentelę!")
                 End If
                 Dim sql As String = "ROLLBACK"
                 Using rbCmd As New SQLiteCommand(sql, connection)
-                    rbCmd.ExecuteNonQuery()
+                    If connection.State = ConnectionState.Open AndAlso Not connection.AutoCommit Then rbCmd.ExecuteNonQuery()
                 End Using
             End Try
         End Using
@@ -142,7 +147,11 @@ Public Class Serijos
                     adapter.Fill(ds)
                     Helper.uzpildytiLentele(DataGridView1, ds.Tables(0))
                 End Using
+                btnIssausotiSerijas.Enabled = True
             Catch ex As Exception
+                ' Nothing was read, so a save, which first deletes every stored series, is stopped.
+                btnIssausotiSerijas.Enabled = False
+                MessageBox.Show("Klaida skaitant iš serijų lentelės!")
             End Try
         End Using
 

@@ -34,6 +34,7 @@ Module Sql
                     MessageBox.Show("Pasirinktas DB failas neegzistuoja arba yra ne Inviare programos duomenų bazė! Pasirinkite duomenų bazę iš naujo.", "Klaida", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Nustatymai.ShowDialog()
                     Application.Exit()
+                    ar = False
                 End Try
                 Try
                     If rd.HasRows Then
@@ -368,10 +369,10 @@ Module Sql
                 MessageBox.Show(ex.Message)
                 ar = False
                 ' ROLLBACK runs on the same connection so that it ends the transaction begun
-                ' above.
+                ' above, when it was begun.
                 Dim sql As String = "ROLLBACK"
                 Using sqlkomanda As SQLiteCommand = New SQLiteCommand(sql, sqlitejungtis)
-                    sqlkomanda.ExecuteNonQuery()
+                    If sqlitejungtis.State = ConnectionState.Open AndAlso Not sqlitejungtis.AutoCommit Then sqlkomanda.ExecuteNonQuery()
                 End Using
             End Try
 

@@ -68,8 +68,8 @@ Public Class Uzsakymai
             ", " & einamasUzsakymas.billing.city & ", " & einamasUzsakymas.billing.state & ", " & einamasUzsakymas.billing.country
         End If
 
-        ' Only the first shipping line's method title is shown.
-        TxtPristatymoBudas.Text = einamasUzsakymas.shipping_lines(0).method_title
+        ' Only the first shipping line's method title is shown; an order with none shows none.
+        TxtPristatymoBudas.Text = einamasUzsakymas.shipping_lines.FirstOrDefault()?.method_title
 
         ' The same status mapping is used for the order list below; keep both in sync.
         Select Case einamasUzsakymas.status
@@ -226,8 +226,15 @@ Public Class Uzsakymai
 
         Dim parameters = New Dictionary(Of String, String)
         parameters.Add("per_page", Me.ListBoxUzsakymuSkaicius.SelectedItem.ToString)
-        ' After the Await, execution resumes on the UI thread, so the grid is filled directly.
-        Dim result As List(Of Order) = Await wc.Order.GetAll(parameters)
+        ' After the Await, execution resumes on the UI thread, so the grid is filled directly. A
+        ' failed request leaves the list as it was.
+        Dim result As List(Of Order)
+        Try
+            result = Await wc.Order.GetAll(parameters)
+        Catch ex As Exception
+            MessageBox.Show("Klaida gaunant užsakymus iš parduotuvės!")
+            Exit Sub
+        End Try
 
         ' The preview looks orders up in this list, not on the server, so it shows the data as of
         ' the last load.

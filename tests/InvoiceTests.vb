@@ -8,11 +8,16 @@ Public Class InvoiceTests
         Dim f As Fakturos = NaujaFaktura("AA", {"Kėdė", "12,50", "2"}, {"Stalas", "100", "1"})
         f.CmbPvmPasirinkimas.SelectedIndex = 1
         Assert.Equal("125,00", f.txtSuma.Text)
+        ' The buyer's VAT code, kept with the invoice's copy of the buyer.
+        f.txtGPvm.Text = "LT111222333"
         f.btnIrasytiGaveja.PerformClick()
         Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
         Assert.Equal("0001", faktura(2).ToString)
         Assert.Equal(12500L, faktura(8))
         Assert.Equal(2625L, faktura(9))
+        Assert.Equal("LT111222333", faktura(20))
+        ' An amount past the Integer range once scaled is refused, not taken as the one before.
+        Assert.Throws(Of OverflowException)(Function() Helper.stringToIntegerForDB("30000000"))
     End Sub
 
     <Fact>
@@ -34,6 +39,7 @@ Public Class InvoiceTests
         Assert.Contains("LT127300010000000001", lt)
         f.tabcontrolFakturos.SelectTab(0)
         f.DataGridView1.Rows(0).Selected = True
+        Kviesti(f, "GeneruotiPDF")
         f.GeneruotiPDFAnglųKToolStripMenuItem.PerformClick()
         Dim en As String = PdfTekstas(pdf)
         Assert.Contains("VAT INVOICE", en)
@@ -146,6 +152,9 @@ Public Class InvoiceTests
         Assert.Equal("1", Global.Inviare.Faktura.gautiFakturaPagalID("3")(6).ToString)
         Assert.True(faktura.trintiPagalID("1"))
         Assert.Null(Global.Inviare.Faktura.gautiFakturaPagalID("1")(0))
+        Assert.True(faktura.trintiPagalSerijaIrNumeri("AA", "0002"))
+        Assert.Null(Global.Inviare.Faktura.gautiFakturaPagalID("2")(0))
+        Assert.Equal(0, faktura.gautiFakturosDetalizacijaPagalID("2").Tables(0).Rows.Count)
     End Sub
 
     <Fact>

@@ -66,13 +66,14 @@ Public Class MainWindowTests
         Assert.Equal("2", f.lblVisoFakturu.Text)
         Assert.Equal(340D, CDec(f.lblVisoSumabePvm.Text))
         f.checkRodytiTikNeapmoketas.Checked = False
+        ' Typed in the box: the search runs as each key is released, with that key's character.
         f.txtFakturosPaieska.Text = "Pirkėjas"
-        Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
+        Kviesti(f.txtFakturosPaieska, "OnKeyUp", New KeyEventArgs(Keys.S))
         Assert.Equal("3", f.lblVisoFakturu.Text)
         Assert.Equal(440D, CDec(f.lblVisoSumabePvm.Text))
         Assert.Equal(3, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         f.txtFakturosPaieska.Text = "Nėra tokio"
-        Kviesti(f, "txtFakturosPaieska_KeyDown", f.txtFakturosPaieska, New KeyEventArgs(Keys.Enter))
+        Kviesti(f.txtFakturosPaieska, "OnKeyUp", New KeyEventArgs(Keys.O))
         Assert.Equal("0", f.lblVisoFakturu.Text)
         Assert.Equal(0D, CDec(f.lblVisoSumabePvm.Text))
     End Sub

@@ -28,11 +28,11 @@ Public Class OrdersTests
                 u.ListBoxUzsakymuSkaicius.SelectedIndex = 0
                 u.BtnUzkrautiUzsakymus.PerformClick()
                 Dim laikas As Stopwatch = Stopwatch.StartNew()
-                While u.DataGridViewUzsakymai.Rows.Count < 3 AndAlso laikas.ElapsedMilliseconds < 20000
+                While u.DataGridViewUzsakymai.Rows.Count < 4 AndAlso laikas.ElapsedMilliseconds < 20000
                     Application.DoEvents()
                     Threading.Thread.Sleep(20)
                 End While
-                Assert.Equal(3, u.DataGridViewUzsakymai.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                Assert.Equal(4, u.DataGridViewUzsakymai.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                 Assert.Equal("Sustabdytas", u.DataGridViewUzsakymai.Rows(0).Cells("colStatusas").Value)
                 u.DataGridViewUzsakymai.Rows(1).Selected = True
                 u.BtnPerziureti.PerformClick()
@@ -106,7 +106,7 @@ Public Class OrdersTests
                 u.ListBoxUzsakymuSkaicius.SelectedIndex = 0
                 u.BtnUzkrautiUzsakymus.PerformClick()
                 Dim laikas As Stopwatch = Stopwatch.StartNew()
-                While u.DataGridViewUzsakymai.Rows.Count < 3 AndAlso laikas.ElapsedMilliseconds < 20000
+                While u.DataGridViewUzsakymai.Rows.Count < 4 AndAlso laikas.ElapsedMilliseconds < 20000
                     Application.DoEvents()
                     Threading.Thread.Sleep(20)
                 End While
@@ -119,6 +119,14 @@ Public Class OrdersTests
                 Assert.Equal(3, f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                 Assert.Equal("Paštomatas", f.DataGridView2.Rows(2).Cells("colPavadinimas").Value)
                 Assert.Equal("18,59", f.txtSuma.Text)
+                ' An order with no shipping line, a virtual product: previewed and invoiced with no
+                ' shipping row.
+                Kviesti(u, "UzkrautiUzsakyma", "1040")
+                Assert.Equal("Ona Onaitė", u.TxtUzsakovas.Text)
+                Assert.Equal("", u.TxtPristatymoBudas.Text)
+                u.ToolStripGeneruotiVisasEil.PerformClick()
+                Assert.Equal(1, f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                Assert.Equal("12,00", f.txtSuma.Text)
             Finally
                 serveris.Kill()
             End Try
@@ -158,7 +166,7 @@ Public Class OrdersTests
                 u.ListBoxUzsakymuSkaicius.SelectedIndex = 0
                 u.BtnUzkrautiUzsakymus.PerformClick()
                 Dim laikas As Stopwatch = Stopwatch.StartNew()
-                While u.DataGridViewUzsakymai.Rows.Count < 3 AndAlso laikas.ElapsedMilliseconds < 20000
+                While u.DataGridViewUzsakymai.Rows.Count < 4 AndAlso laikas.ElapsedMilliseconds < 20000
                     Application.DoEvents()
                     Threading.Thread.Sleep(20)
                 End While

@@ -37,6 +37,7 @@ Public Class SettingsTests
         Dim naujoId As Integer = Pvm.GautiIdPagalPvmKoda("PVM6")
         Assert.Equal("1250", Pvm.GautiPvmTarifus().Single(Function(t) t(1) = "PVM6")(3))
         Assert.Equal(1, Pvm.ArAtvirkstinis(naujoId))
+        Assert.Contains("PVM6", New Faktura().gautiPvmSarasa())
         SukurtiSerija("AA", 4)
         Dim faktura As Fakturos = NaujaFaktura("AA", {"Prekė", "80", "2"})
         faktura.CmbPvmPasirinkimas.SelectedItem = "PVM6 - " & 12.5 & "%"
