@@ -1,8 +1,8 @@
 Module Helper
 
     ''' <summary>
-    ''' Module-level; a failed parse in stringToInteger, as of an amount past the Integer range once
-    ''' scaled, raises its error rather than return the value left by the last parse.
+    ''' Module-level. A failed parse in stringToInteger, such as an amount past the Integer range
+    ''' once scaled, raises its error instead of returning the value of the last parse.
     ''' </summary>
     Dim convertedInteger As Integer
     ''' <summary>
