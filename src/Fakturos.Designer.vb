@@ -117,7 +117,7 @@ Partial Class Fakturos
         Me.txtGPavadinimas = New System.Windows.Forms.TextBox()
         Me.lblPavadinimas = New System.Windows.Forms.Label()
         Me.btnIsvalyti = New System.Windows.Forms.Button()
-        Me.btnIrasytiGaveja = New System.Windows.Forms.Button()
+        Me.btnIrasytiFaktura = New System.Windows.Forms.Button()
         Me.TabBankai = New System.Windows.Forms.TabPage()
         Me.BtnAtsauktiBankuPasirinkima = New System.Windows.Forms.Button()
         Me.BtnPasirinktiBankus = New System.Windows.Forms.Button()
@@ -132,7 +132,7 @@ Partial Class Fakturos
         Me.colLei = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colAdresas = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
-        Me.perziurosKontestinisMeniu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.perziurosKontekstinisMeniu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.PeržiūrėtiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GeneruotiPDFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GeneruotiPDFAnglųKToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -153,7 +153,7 @@ Partial Class Fakturos
         Me.TabBankai.SuspendLayout()
         CType(Me.datagridBankuPasirinkimas, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.perziurosKontestinisMeniu.SuspendLayout()
+        Me.perziurosKontekstinisMeniu.SuspendLayout()
         Me.kurtiKontekstinisMeniu.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -483,7 +483,7 @@ Partial Class Fakturos
         Me.tabNaujas.Controls.Add(Me.GroupBox2)
         Me.tabNaujas.Controls.Add(Me.GroupBox1)
         Me.tabNaujas.Controls.Add(Me.btnIsvalyti)
-        Me.tabNaujas.Controls.Add(Me.btnIrasytiGaveja)
+        Me.tabNaujas.Controls.Add(Me.btnIrasytiFaktura)
         Me.tabNaujas.Location = New System.Drawing.Point(4, 22)
         Me.tabNaujas.Name = "tabNaujas"
         Me.tabNaujas.Padding = New System.Windows.Forms.Padding(3)
@@ -1261,15 +1261,15 @@ Partial Class Fakturos
         Me.btnIsvalyti.Text = "Iš&valyti"
         Me.btnIsvalyti.UseVisualStyleBackColor = True
         '
-        'btnIrasytiGaveja
+        'btnIrasytiFaktura
         '
-        Me.btnIrasytiGaveja.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnIrasytiGaveja.Location = New System.Drawing.Point(819, 541)
-        Me.btnIrasytiGaveja.Name = "btnIrasytiGaveja"
-        Me.btnIrasytiGaveja.Size = New System.Drawing.Size(98, 23)
-        Me.btnIrasytiGaveja.TabIndex = 31
-        Me.btnIrasytiGaveja.Text = "Įr&ašyti"
-        Me.btnIrasytiGaveja.UseVisualStyleBackColor = True
+        Me.btnIrasytiFaktura.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnIrasytiFaktura.Location = New System.Drawing.Point(819, 541)
+        Me.btnIrasytiFaktura.Name = "btnIrasytiFaktura"
+        Me.btnIrasytiFaktura.Size = New System.Drawing.Size(98, 23)
+        Me.btnIrasytiFaktura.TabIndex = 31
+        Me.btnIrasytiFaktura.Text = "Įr&ašyti"
+        Me.btnIrasytiFaktura.UseVisualStyleBackColor = True
         '
         'TabBankai
         '
@@ -1394,11 +1394,11 @@ Partial Class Fakturos
         '
         Me.ErrorProvider1.ContainerControl = Me
         '
-        'perziurosKontestinisMeniu
+        'perziurosKontekstinisMeniu
         '
-        Me.perziurosKontestinisMeniu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PeržiūrėtiToolStripMenuItem, Me.GeneruotiPDFToolStripMenuItem, Me.GeneruotiPDFAnglųKToolStripMenuItem, Me.GeneruotiPDFLietuviųanglųKToolStripMenuItem, Me.ArchyvuotiToolStripMenuItem, Me.SiųstiElPaštuToolStripMenuItem})
-        Me.perziurosKontestinisMeniu.Name = "perziurosKontestinisMeniu"
-        Me.perziurosKontestinisMeniu.Size = New System.Drawing.Size(240, 136)
+        Me.perziurosKontekstinisMeniu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PeržiūrėtiToolStripMenuItem, Me.GeneruotiPDFToolStripMenuItem, Me.GeneruotiPDFAnglųKToolStripMenuItem, Me.GeneruotiPDFLietuviųanglųKToolStripMenuItem, Me.ArchyvuotiToolStripMenuItem, Me.SiųstiElPaštuToolStripMenuItem})
+        Me.perziurosKontekstinisMeniu.Name = "perziurosKontekstinisMeniu"
+        Me.perziurosKontekstinisMeniu.Size = New System.Drawing.Size(240, 136)
         '
         'PeržiūrėtiToolStripMenuItem
         '
@@ -1480,7 +1480,7 @@ Partial Class Fakturos
         Me.TabBankai.ResumeLayout(False)
         CType(Me.datagridBankuPasirinkimas, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.perziurosKontestinisMeniu.ResumeLayout(False)
+        Me.perziurosKontekstinisMeniu.ResumeLayout(False)
         Me.kurtiKontekstinisMeniu.ResumeLayout(False)
         Me.ResumeLayout(False)
 
@@ -1505,7 +1505,7 @@ Partial Class Fakturos
     Friend WithEvents txtNuolaidosDydis As System.Windows.Forms.TextBox
     Friend WithEvents lblPVMProcentas As System.Windows.Forms.Label
     Friend WithEvents btnIsvalyti As System.Windows.Forms.Button
-    Friend WithEvents btnIrasytiGaveja As System.Windows.Forms.Button
+    Friend WithEvents btnIrasytiFaktura As System.Windows.Forms.Button
     Friend WithEvents btnPasirinktiGaveja As System.Windows.Forms.Button
     Friend WithEvents txtGElpastas As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
@@ -1549,7 +1549,7 @@ Partial Class Fakturos
     Public WithEvents tabcontrolFakturos As System.Windows.Forms.TabControl
     Friend WithEvents DataGridView1 As DataGridView
     Friend WithEvents cmbTikslumas As ComboBox
-    Friend WithEvents perziurosKontestinisMeniu As ContextMenuStrip
+    Friend WithEvents perziurosKontekstinisMeniu As ContextMenuStrip
     Friend WithEvents PeržiūrėtiToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents GeneruotiPDFToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents kurtiKontekstinisMeniu As ContextMenuStrip

@@ -581,7 +581,7 @@ Partial Public Class Fakturos
     End Sub
     Private Sub btnPerziureti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPerziureti.Click
         ' Opens the view menu directly below the button.
-        perziurosKontestinisMeniu.Show(btnPerziureti, 0, btnPerziureti.Height)
+        perziurosKontekstinisMeniu.Show(btnPerziureti, 0, btnPerziureti.Height)
     End Sub
 
 #End Region
@@ -594,7 +594,7 @@ Partial Public Class Fakturos
 
         tabcontrolFakturos.SelectTab(1)
         tabNaujas.Text = "Peržiūrėti"
-        btnIrasytiGaveja.Text = "Generuoti PDF"
+        btnIrasytiFaktura.Text = "Generuoti PDF"
         UzkrautiPvmTarifuSarasa()
         uzpildytiFakturosDuomenimis(pasirinktosEilutesID)
         uzkrautiSumas()
@@ -637,7 +637,7 @@ Partial Public Class Fakturos
         tabcontrolFakturos.SelectTab(1)
 
         tabNaujas.Text = "Redaguoti"
-        btnIrasytiGaveja.Text = "Atnaujinti"
+        btnIrasytiFaktura.Text = "Atnaujinti"
 
         UzkrautiPvmTarifuSarasa()
         uzpildytiFakturosDuomenimis(pasirinktosEilutesID)
@@ -676,7 +676,7 @@ Partial Public Class Fakturos
     ''' </summary>
     Friend Sub uzkrautiTabPagalEsama()
         tabNaujas.Text = "Nauja"
-        btnIrasytiGaveja.Text = "Įrašyti"
+        btnIrasytiFaktura.Text = "Įrašyti"
         dateFakturos.Value = Today
         dateApmokejimo.Value = Today
         checkApmoketa.Checked = False

@@ -290,7 +290,7 @@ Partial Public Class Fakturos
         lblFakturosID.Text = ""
         tabcontrolFakturos.SelectTab(1)
         tabNaujas.Text = "Nauja"
-        btnIrasytiGaveja.Text = "Įrašyti"
+        btnIrasytiFaktura.Text = "Įrašyti"
 
         ' Clearing resets both dates to today, so this must run before the due date is moved
         ' forward.
@@ -382,10 +382,7 @@ Partial Public Class Fakturos
         End If
     End Sub
 
-    ''' <summary>
-    ''' Wired to btnIrasytiGaveja's Click.
-    ''' </summary>
-    Private Sub btnIrasytiFaktura_Click(sender As Object, e As EventArgs) Handles btnIrasytiGaveja.Click
+    Private Sub btnIrasytiFaktura_Click(sender As Object, e As EventArgs) Handles btnIrasytiFaktura.Click
         gautiFakturosDuomenisIsFormos()
 
 

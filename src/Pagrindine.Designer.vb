@@ -49,7 +49,7 @@ Partial Class Pagrindine
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.naujausiosFakturosDataGrid = New System.Windows.Forms.DataGridView()
-        Me.form1ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.fakturosKontekstinisMeniu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.menuPerziureti = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuRedaguoti = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuGeneruoti = New System.Windows.Forms.ToolStripMenuItem()
@@ -68,7 +68,7 @@ Partial Class Pagrindine
         Me.SplitContainer1.Panel2.SuspendLayout()
         Me.SplitContainer1.SuspendLayout()
         CType(Me.naujausiosFakturosDataGrid, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.form1ContextMenu.SuspendLayout()
+        Me.fakturosKontekstinisMeniu.SuspendLayout()
         CType(Me.neapmoketosFakturosDataGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -243,7 +243,7 @@ Partial Class Pagrindine
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.naujausiosFakturosDataGrid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.naujausiosFakturosDataGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.naujausiosFakturosDataGrid.ContextMenuStrip = Me.form1ContextMenu
+        Me.naujausiosFakturosDataGrid.ContextMenuStrip = Me.fakturosKontekstinisMeniu
         Me.naujausiosFakturosDataGrid.Location = New System.Drawing.Point(0, 41)
         Me.naujausiosFakturosDataGrid.MultiSelect = False
         Me.naujausiosFakturosDataGrid.Name = "naujausiosFakturosDataGrid"
@@ -253,12 +253,12 @@ Partial Class Pagrindine
         Me.naujausiosFakturosDataGrid.Size = New System.Drawing.Size(861, 249)
         Me.naujausiosFakturosDataGrid.TabIndex = 0
         '
-        'form1ContextMenu
+        'fakturosKontekstinisMeniu
         '
-        Me.form1ContextMenu.ImageScalingSize = New System.Drawing.Size(20, 20)
-        Me.form1ContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuPerziureti, Me.menuRedaguoti, Me.menuGeneruoti, Me.ApmokėtaToolStripMenuItem, Me.NaujaPagalPažymėtąToolStripMenuItem})
-        Me.form1ContextMenu.Name = "form1ContextMenu"
-        Me.form1ContextMenu.Size = New System.Drawing.Size(192, 114)
+        Me.fakturosKontekstinisMeniu.ImageScalingSize = New System.Drawing.Size(20, 20)
+        Me.fakturosKontekstinisMeniu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuPerziureti, Me.menuRedaguoti, Me.menuGeneruoti, Me.ApmokėtaToolStripMenuItem, Me.NaujaPagalPažymėtąToolStripMenuItem})
+        Me.fakturosKontekstinisMeniu.Name = "fakturosKontekstinisMeniu"
+        Me.fakturosKontekstinisMeniu.Size = New System.Drawing.Size(192, 114)
         '
         'menuPerziureti
         '
@@ -316,7 +316,7 @@ Partial Class Pagrindine
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.neapmoketosFakturosDataGrid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
         Me.neapmoketosFakturosDataGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.neapmoketosFakturosDataGrid.ContextMenuStrip = Me.form1ContextMenu
+        Me.neapmoketosFakturosDataGrid.ContextMenuStrip = Me.fakturosKontekstinisMeniu
         Me.neapmoketosFakturosDataGrid.Location = New System.Drawing.Point(0, 33)
         Me.neapmoketosFakturosDataGrid.MultiSelect = False
         Me.neapmoketosFakturosDataGrid.Name = "neapmoketosFakturosDataGrid"
@@ -384,7 +384,7 @@ Partial Class Pagrindine
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SplitContainer1.ResumeLayout(False)
         CType(Me.naujausiosFakturosDataGrid, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.form1ContextMenu.ResumeLayout(False)
+        Me.fakturosKontekstinisMeniu.ResumeLayout(False)
         CType(Me.neapmoketosFakturosDataGrid, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
@@ -413,7 +413,7 @@ Partial Class Pagrindine
     Friend WithEvents ToolStripButton1 As ToolStripButton
     Friend WithEvents ToolStripButton2 As ToolStripButton
     Friend WithEvents VartotojoVadovasToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents form1ContextMenu As ContextMenuStrip
+    Friend WithEvents fakturosKontekstinisMeniu As ContextMenuStrip
     Friend WithEvents menuPerziureti As ToolStripMenuItem
     Friend WithEvents menuRedaguoti As ToolStripMenuItem
     Friend WithEvents menuGeneruoti As ToolStripMenuItem

@@ -414,7 +414,7 @@ Public Class Pagrindine
         naujausiosFakturosDataGrid.ClearSelection()
 
         If e.Button = MouseButtons.Right Then
-            form1ContextMenu.Show(neapmoketosFakturosDataGrid, neapmoketosFakturosDataGrid.PointToClient(MousePosition))
+            fakturosKontekstinisMeniu.Show(neapmoketosFakturosDataGrid, neapmoketosFakturosDataGrid.PointToClient(MousePosition))
         End If
     End Sub
 
@@ -442,7 +442,7 @@ Public Class Pagrindine
     Private Sub sioMenesioFakturosDataGrid_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseUp
         neapmoketosFakturosDataGrid.ClearSelection()
         If e.Button = MouseButtons.Right Then
-            form1ContextMenu.Show(naujausiosFakturosDataGrid, naujausiosFakturosDataGrid.PointToClient(MousePosition))
+            fakturosKontekstinisMeniu.Show(naujausiosFakturosDataGrid, naujausiosFakturosDataGrid.PointToClient(MousePosition))
         End If
     End Sub
 
@@ -463,8 +463,8 @@ Public Class Pagrindine
     End Sub
 
     ''' <summary>
-    ''' Both grids use form1ContextMenu, so SourceControl tells which grid opened it. Returns
-    ''' Nothing when the item has no ContextMenuStrip owner.
+    ''' Both grids use fakturosKontekstinisMeniu, so SourceControl tells which grid opened it.
+    ''' Returns Nothing when the item has no ContextMenuStrip owner.
     ''' </summary>
     Private Function gautiMeniuIskvietusiDatagrid(ByRef sender As ToolStripItem) As DataGridView
         Dim menuItem As ToolStripItem = sender

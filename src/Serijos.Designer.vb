@@ -25,7 +25,7 @@ Partial Class Serijos
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Serijos))
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
-        Me.btnIssausotiSerijas = New System.Windows.Forms.Button()
+        Me.btnIssaugotiSerijas = New System.Windows.Forms.Button()
         Me.btnAtsaukti = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.colBeSerijos = New System.Windows.Forms.DataGridViewCheckBoxColumn()
@@ -33,7 +33,7 @@ Partial Class Serijos
         Me.colSerija = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colSerijosAprasymas = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colNaudotiIsankstinem = New System.Windows.Forms.DataGridViewCheckBoxColumn()
-        Me.colNaudotiAtvirksiniam = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.colNaudotiAtvirkstiniam = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.colNaudotiTikKreditinems = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -44,21 +44,21 @@ Partial Class Serijos
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colBeSerijos, Me.colNumerioIlgis, Me.colSerija, Me.colSerijosAprasymas, Me.colNaudotiIsankstinem, Me.colNaudotiAtvirksiniam, Me.colNaudotiTikKreditinems})
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colBeSerijos, Me.colNumerioIlgis, Me.colSerija, Me.colSerijosAprasymas, Me.colNaudotiIsankstinem, Me.colNaudotiAtvirkstiniam, Me.colNaudotiTikKreditinems})
         Me.DataGridView1.Location = New System.Drawing.Point(12, 12)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Size = New System.Drawing.Size(704, 361)
         Me.DataGridView1.TabIndex = 0
         '
-        'btnIssausotiSerijas
+        'btnIssaugotiSerijas
         '
-        Me.btnIssausotiSerijas.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnIssausotiSerijas.Location = New System.Drawing.Point(641, 384)
-        Me.btnIssausotiSerijas.Name = "btnIssausotiSerijas"
-        Me.btnIssausotiSerijas.Size = New System.Drawing.Size(75, 23)
-        Me.btnIssausotiSerijas.TabIndex = 1
-        Me.btnIssausotiSerijas.Text = "Išsaugoti"
-        Me.btnIssausotiSerijas.UseVisualStyleBackColor = True
+        Me.btnIssaugotiSerijas.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnIssaugotiSerijas.Location = New System.Drawing.Point(641, 384)
+        Me.btnIssaugotiSerijas.Name = "btnIssaugotiSerijas"
+        Me.btnIssaugotiSerijas.Size = New System.Drawing.Size(75, 23)
+        Me.btnIssaugotiSerijas.TabIndex = 1
+        Me.btnIssaugotiSerijas.Text = "Išsaugoti"
+        Me.btnIssaugotiSerijas.UseVisualStyleBackColor = True
         '
         'btnAtsaukti
         '
@@ -115,12 +115,12 @@ Partial Class Serijos
         Me.colNaudotiIsankstinem.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.colNaudotiIsankstinem.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         '
-        'colNaudotiAtvirksiniam
+        'colNaudotiAtvirkstiniam
         '
-        Me.colNaudotiAtvirksiniam.HeaderText = "Naudoti TIK sąskaitoms su atvirkštiniu PVM"
-        Me.colNaudotiAtvirksiniam.Name = "colNaudotiAtvirksiniam"
-        Me.colNaudotiAtvirksiniam.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colNaudotiAtvirksiniam.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.colNaudotiAtvirkstiniam.HeaderText = "Naudoti TIK sąskaitoms su atvirkštiniu PVM"
+        Me.colNaudotiAtvirkstiniam.Name = "colNaudotiAtvirkstiniam"
+        Me.colNaudotiAtvirkstiniam.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colNaudotiAtvirkstiniam.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         '
         'colNaudotiTikKreditinems
         '
@@ -134,7 +134,7 @@ Partial Class Serijos
         Me.ClientSize = New System.Drawing.Size(720, 419)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnAtsaukti)
-        Me.Controls.Add(Me.btnIssausotiSerijas)
+        Me.Controls.Add(Me.btnIssaugotiSerijas)
         Me.Controls.Add(Me.DataGridView1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Serijos"
@@ -146,7 +146,7 @@ Partial Class Serijos
     End Sub
 
     Friend WithEvents DataGridView1 As DataGridView
-    Friend WithEvents btnIssausotiSerijas As Button
+    Friend WithEvents btnIssaugotiSerijas As Button
     Friend WithEvents btnAtsaukti As Button
     Friend WithEvents Label1 As Label
     Friend WithEvents colBeSerijos As DataGridViewCheckBoxColumn
@@ -154,6 +154,6 @@ Partial Class Serijos
     Friend WithEvents colSerija As DataGridViewTextBoxColumn
     Friend WithEvents colSerijosAprasymas As DataGridViewTextBoxColumn
     Friend WithEvents colNaudotiIsankstinem As DataGridViewCheckBoxColumn
-    Friend WithEvents colNaudotiAtvirksiniam As DataGridViewCheckBoxColumn
+    Friend WithEvents colNaudotiAtvirkstiniam As DataGridViewCheckBoxColumn
     Friend WithEvents colNaudotiTikKreditinems As DataGridViewCheckBoxColumn
 End Class

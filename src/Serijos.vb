@@ -6,7 +6,7 @@ Public Class Serijos
         Me.Close()
     End Sub
 
-    Private Sub btnIssausotiSerijas_Click(sender As Object, e As EventArgs) Handles btnIssausotiSerijas.Click
+    Private Sub btnIssaugotiSerijas_Click(sender As Object, e As EventArgs) Handles btnIssaugotiSerijas.Click
 
         Using connection As New SQLiteConnection(My.Settings.connectionString)
             Try
@@ -54,8 +54,8 @@ Public Class Serijos
                             End If
 
                             Dim naudotiTikAtvirkstiniam As Boolean
-                            If IsDBNull(eilutė.Cells("colNaudotiAtvirksiniam").Value) = False Then
-                                naudotiTikAtvirkstiniam = eilutė.Cells("colNaudotiAtvirksiniam").Value
+                            If IsDBNull(eilutė.Cells("colNaudotiAtvirkstiniam").Value) = False Then
+                                naudotiTikAtvirkstiniam = eilutė.Cells("colNaudotiAtvirkstiniam").Value
                             Else
                                 naudotiTikAtvirkstiniam = False
                             End If
@@ -133,7 +133,7 @@ Public Class Serijos
         DataGridView1.Columns("colSerija").DataPropertyName = "serija"
         DataGridView1.Columns("colSerijosAprasymas").DataPropertyName = "aprasymas"
         DataGridView1.Columns("colNaudotiIsankstinem").DataPropertyName = "naudotitikisankstinems"
-        DataGridView1.Columns("colNaudotiAtvirksiniam").DataPropertyName = "naudotitiksuatvpvm"
+        DataGridView1.Columns("colNaudotiAtvirkstiniam").DataPropertyName = "naudotitiksuatvpvm"
         DataGridView1.Columns("colNaudotiTikKreditinems").DataPropertyName = "naudotitikkreditinems"
 
         Using connection As New SQLiteConnection(My.Settings.connectionString)
@@ -147,10 +147,10 @@ Public Class Serijos
                     adapter.Fill(ds)
                     Helper.uzpildytiLentele(DataGridView1, ds.Tables(0))
                 End Using
-                btnIssausotiSerijas.Enabled = True
+                btnIssaugotiSerijas.Enabled = True
             Catch ex As Exception
                 ' Nothing was read, so a save, which first deletes every stored series, is stopped.
-                btnIssausotiSerijas.Enabled = False
+                btnIssaugotiSerijas.Enabled = False
                 MessageBox.Show("Klaida skaitant iš serijų lentelės!")
             End Try
         End Using

@@ -10,7 +10,7 @@ Public Class InvoiceTests
         Assert.Equal("125,00", f.txtSuma.Text)
         ' The buyer's VAT code, kept with the invoice's copy of the buyer.
         f.txtGPvm.Text = "LT111222333"
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
         Assert.Equal("0001", faktura(2).ToString)
         Assert.Equal(12500L, faktura(8))
@@ -27,10 +27,10 @@ Public Class InvoiceTests
         SukurtiSerija("AA", 4)
         Dim f As Fakturos = NaujaFaktura("AA", {"Kėdė", "12,50", "2"}, {"Stalas", "100", "1"})
         f.CmbPvmPasirinkimas.SelectedIndex = 1
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim pdf As String = ParuostiPdf("AA0001.pdf")
         f.uzkrautiTabPerziurai("1")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim lt As String = PdfTekstas(pdf)
         Assert.Contains("PVM SĄSKAITA FAKTŪRA", lt)
         Assert.Contains("Kėdė", lt)
@@ -66,21 +66,21 @@ Public Class InvoiceTests
         f.checkProcentineNuolaida.Checked = True
         f.DataGridView2.Rows.Add("Kėdė", "vnt.", "12,345", "2", Nothing, "10")
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(22220L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
         ' For the whole invoice, as an amount, at precision 3: 100 less 10,00 = 90,000.
         f = NaujaFaktura("AA", {"Stalas", "100", "1"})
         f.cmbTikslumas.Text = "3"
         f.cmbNuolaida.SelectedIndex = 2
         f.txtNuolaidosDydis.Text = "10"
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(90000L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
         ' For the whole invoice, in percent, at precision 2: 200 less 15 % = 170,00.
         f = NaujaFaktura("AA", {"Spinta", "200", "1"})
         f.cmbNuolaida.SelectedIndex = 2
         f.checkProcentineNuolaida.Checked = True
         f.txtNuolaidosDydis.Text = "15"
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(17000L, Global.Inviare.Faktura.gautiFakturaPagalID("3")(8))
         ' An emptied discount box counts as no discount.
         f.txtNuolaidosDydis.Text = ""
@@ -94,11 +94,11 @@ Public Class InvoiceTests
         AtidarytiImone(SukurtiImone("UAB Pardavėjas", "300000001", ""))
         SukurtiSerija("AA", 4)
         Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         f.uzkrautiTabRedagavimui("1")
         f.DataGridView2.Rows(0).Cells("colKiekis").Value = "3"
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(30000L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
         ' A new invoice after viewing one can choose its series again.
         f.uzkrautiTabPerziurai("1")
@@ -106,7 +106,7 @@ Public Class InvoiceTests
         Assert.True(f.cmbFakturosSerija.Enabled)
         f.uzkrautiTabRedagavimui("1")
         f.uzkrautiTabPagalEsama()
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim nauja As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("2")
         Assert.Equal("0002", nauja(2).ToString)
         Assert.Equal(30000L, nauja(8))
@@ -121,14 +121,14 @@ Public Class InvoiceTests
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
         f.uzkrautiSumas()
         Assert.Equal("135,00", f.txtSuma.Text)
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(13500L, Global.Inviare.Faktura.gautiFakturaPagalID("2")(8))
         Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("2").Tables(0).Rows.Count)
         ' The next invoice loaded in the same window keeps all its lines.
         f.uzkrautiTabRedagavimui("1")
         f.uzkrautiSumas()
         Assert.Equal("300,00", f.txtSuma.Text)
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(1, New Global.Inviare.Faktura().gautiFakturosDetalizacijaPagalID("1").Tables(0).Rows.Count)
         ' The next new invoice in the same window starts with no lines.
         f.kurtiNaujaFaktura()
@@ -142,7 +142,7 @@ Public Class InvoiceTests
         SukurtiSerija("AA", 4)
         SukurtiPirkeja("UAB Kitas", "999").Dispose()
         For i = 1 To 3
-            NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+            NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiFaktura.PerformClick()
         Next
         Dim faktura As New Global.Inviare.Faktura
         Assert.True(faktura.archyvuoti("2"))
@@ -171,18 +171,18 @@ Public Class InvoiceTests
         AtidarytiImone(EinamaImone.ID)
         SukurtiSerija("AA", 4)
         Dim f As Fakturos = NaujaFaktura("AA", {"Stalas", "100", "1"})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim pdf As String = ParuostiPdf("AA0001.pdf")
         f.uzkrautiTabPerziurai("1")
         ' By global settings: the accounts marked spausdinti.
         f.CheckSpausdGlobal.Checked = True
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim tekstas As String = PdfTekstas(pdf)
         Assert.Contains("Swedbank", tekstas)
         Assert.DoesNotContain("SEB", tekstas)
         ' Only the main account.
         f.CheckSpausdintiTikPagrindine.Checked = True
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         tekstas = PdfTekstas(pdf)
         Assert.Contains("SEB", tekstas)
         Assert.DoesNotContain("Swedbank", tekstas)
@@ -193,13 +193,13 @@ Public Class InvoiceTests
         Next
         Spausti(f.BtnPasirinktiBankus)
         Assert.True(f.CheckPasirinktiBankai.Checked)
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         tekstas = PdfTekstas(pdf)
         Assert.Contains("SEB", tekstas)
         Assert.Contains("Swedbank", tekstas)
         ' Back to global settings: the earlier selection is no longer in force.
         f.CheckSpausdGlobal.Checked = True
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.DoesNotContain("SEB", PdfTekstas(pdf))
     End Sub
 
@@ -213,16 +213,16 @@ Public Class InvoiceTests
         f.checkKreditine.Checked = True
         f.CmbPvmPasirinkimas.SelectedIndex = 3
         Assert.True(f.checkAtvirkstinisPVM.Checked)
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         f = NaujaFaktura("AA", {"Stalas", "100", "1"})
         Assert.False(f.checkKreditine.Checked)
         f.checkIsankstine.Checked = True
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim kreditine As String = ParuostiPdf("AA0001.pdf"), isankstine As String = ParuostiPdf("AA0002.pdf")
         f.uzkrautiTabPerziurai("1")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         f.uzkrautiTabPerziurai("2")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim tekstas As String = PdfTekstas(kreditine)
         Assert.Contains("KREDITINĖ PVM SĄSKAITA FAKTŪRA", tekstas)
         Assert.Contains("Minus", tekstas)
@@ -245,12 +245,12 @@ Public Class InvoiceTests
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
         f.uzkrautiSumas()
         Assert.Equal({"89,36", "18,77", "108,13"}, {f.txtSuma.Text, f.txtPVMSuma.Text, f.txtVisoSuma.Text})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim faktura As Object() = Global.Inviare.Faktura.gautiFakturaPagalID("1")
         Assert.Equal({89360L, 18770L, 108130L}, {faktura(8), faktura(9), faktura(10)})
         Dim pdf As String = ParuostiPdf("AA0001.pdf")
         f.uzkrautiTabPerziurai("1")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim tekstas As String = PdfTekstas(pdf)
         Assert.Contains("18,77 EUR", tekstas)
         Assert.Contains("108,13 EUR", tekstas)
@@ -263,7 +263,7 @@ Public Class InvoiceTests
         f.txtNuolaidosDydis.Text = "15"
         f.uzkrautiSumas()
         Assert.Equal({"8,58", "1,80", "10,38"}, {f.txtSuma.Text, f.txtPVMSuma.Text, f.txtVisoSuma.Text})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         faktura = Global.Inviare.Faktura.gautiFakturaPagalID("2")
         Assert.Equal({8580L, 1800L, 10380L}, {faktura(8), faktura(9), faktura(10)})
     End Sub
@@ -277,11 +277,11 @@ Public Class InvoiceTests
         f.cmbTikslumas.Text = "3"
         f.DataGridView2.Rows.Add("Kėdė", "vnt.", "1,235", "12,423")
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
-        f.btnIrasytiGaveja.PerformClick()
-        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiFaktura.PerformClick()
         Dim pdf As String = ParuostiPdf("AA0001.pdf")
         f.uzkrautiTabPerziurai("1")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Dim tekstas As String = PdfTekstas(pdf)
         Assert.Contains("1,235 EUR", tekstas)
         Assert.Contains("12,423", tekstas)
@@ -302,7 +302,7 @@ Public Class InvoiceTests
         Assert.Equal("120,00", f.txtSuma.Text)
         f.DataGridView2.Rows(0).Cells("colNuolaida").Value = "5"
         Kviesti(f, "paskaiciuotiDataGridSumas", New Object() {Nothing})
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Equal(11500L, Global.Inviare.Faktura.gautiFakturaPagalID("1")(8))
     End Sub
 

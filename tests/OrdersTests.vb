@@ -47,7 +47,7 @@ Public Class OrdersTests
                 ' The company has no code, so the save opens the buyers list: added there and filled
                 ' in, it is not stored again with the invoice.
                 f.cmbFakturosSerija.SelectedItem = "AA"
-                f.btnIrasytiGaveja.PerformClick()
+                f.btnIrasytiFaktura.PerformClick()
                 Dim g As Gavejai = Application.OpenForms.OfType(Of Gavejai).Last()
                 g.btnNaujasGavejas.PerformClick()
                 g.txtGPavadinimas.Text = f.txtGPavadinimas.Text
@@ -56,7 +56,7 @@ Public Class OrdersTests
                 g.btnIrasytiGaveja.PerformClick()
                 g.DataGridView1.Rows(0).Selected = True
                 g.btnUzpildytiPagalGaveja.PerformClick()
-                f.btnIrasytiGaveja.PerformClick()
+                f.btnIrasytiFaktura.PerformClick()
                 Assert.Equal("1", Global.Inviare.Faktura.gautiFakturaPagalID("1")(3).ToString)
             Finally
                 serveris.Kill()
@@ -158,7 +158,7 @@ Public Class OrdersTests
         AtidarytiImone(SukurtiImone("UAB Parduotuvė", "300000001", ""))
         SukurtiSerija("AA", 4)
         ' The invoice window is left on a viewed invoice; the order's invoice starts a new one.
-        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiFaktura.PerformClick()
         Global.Inviare.My.MyProject.Forms.Fakturos.uzkrautiTabPerziurai("1")
         Using serveris As Process = PaleistiParduotuve(), u As New Uzsakymai
             Try
@@ -174,10 +174,10 @@ Public Class OrdersTests
                 u.BtnPerziureti.PerformClick()
                 u.ToolStripGeneruotiVisasEil.PerformClick()
                 Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
-                Assert.Equal("Įrašyti", f.btnIrasytiGaveja.Text)
+                Assert.Equal("Įrašyti", f.btnIrasytiFaktura.Text)
                 f.cmbFakturosSerija.SelectedItem = "AA"
                 Assert.True(f.CheckIssaugotiPirkejaIDb.Checked)
-                f.btnIrasytiGaveja.PerformClick()
+                f.btnIrasytiFaktura.PerformClick()
             Finally
                 serveris.Kill()
             End Try

@@ -68,7 +68,7 @@ Module Programa
         Using f As New Serijos
             f.Show()
             f.DataGridView1.Rows.Add(False, numerioIlgis, serija, "Pardavimai", False, False)
-            f.btnIssausotiSerijas.PerformClick()
+            f.btnIssaugotiSerijas.PerformClick()
         End Using
     End Sub
 

@@ -19,7 +19,7 @@ Public Class SeriesTests
         Using f As New Serijos
             f.Show()
             f.DataGridView1.Rows(0).Cells("colNaudotiTikKreditinems").Value = True
-            f.btnIssausotiSerijas.PerformClick()
+            f.btnIssaugotiSerijas.PerformClick()
             ' Reloaded from the database after the save.
             Assert.True(CBool(f.DataGridView1.Rows(0).Cells("colNaudotiTikKreditinems").Value))
         End Using
@@ -38,7 +38,7 @@ Public Class SeriesTests
             f.DataGridView1.BeginEdit(True)
             f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("colSerija")
             f.DataGridView1.Rows.Add()
-            f.btnIssausotiSerijas.PerformClick()
+            f.btnIssaugotiSerijas.PerformClick()
         End Using
         Assert.Equal({"AA"}, New Faktura().gautiSerijuSarasa())
     End Sub

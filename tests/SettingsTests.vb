@@ -90,11 +90,11 @@ Public Class SettingsTests
         Assert.True(Global.Inviare.My.Settings.logoPlotis > 0)
         ' The logo goes into the invoice's PDF.
         SukurtiSerija("AA", 4)
-        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiGaveja.PerformClick()
+        NaujaFaktura("AA", {"Stalas", "100", "1"}).btnIrasytiFaktura.PerformClick()
         Dim pdf As String = ParuostiPdf("AA0001.pdf")
         Dim f As Fakturos = Global.Inviare.My.MyProject.Forms.Fakturos
         f.uzkrautiTabPerziurai("1")
-        f.btnIrasytiGaveja.PerformClick()
+        f.btnIrasytiFaktura.PerformClick()
         Assert.Contains("/Subtype /Image", IO.File.ReadAllText(pdf))
         Assert.Contains("VAT INVOICE", PdfTekstas(pdf))
         Using n As New Nustatymai
