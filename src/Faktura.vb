@@ -449,7 +449,7 @@ Public Class Faktura
         'ta pačia logika parduodama ir perkama informacija
 
         'pardavėjo informacija
-        Dim perkuPardaunaInformacija1 As Action = Sub()
+        Dim spausdintiPardavejoPavadinima As Action = Sub()
                                                       'spausdina pardavėjo informacijos pirmą eilutę
                                                       If EinamaImone.kaipVadinti = "Pardavėjas" Then
                                                           paragraph.AddFormattedText(My.Resources.PDFResources.pardavejas, TextFormat.Bold)
@@ -461,7 +461,7 @@ Public Class Faktura
                                                       paragraph.AddTab()
                                                       paragraph.AddFormattedText(pardavejas, TextFormat.Bold)
                                                   End Sub
-        Dim perkuPardaunaInformacija2 As Action = Sub()
+        Dim spausdintiPardavejoKoda As Action = Sub()
                                                       ' The comparison with 0 converts the seller code to
                                                       ' a number, so for a natural person the code is
                                                       ' expected to be numeric text. A code of zero is not
@@ -492,7 +492,7 @@ Public Class Faktura
                                                   End Sub
 
         'pirkėjo informacija
-        Dim perkuPardaunaInformacija3 As Action = Sub()
+        Dim spausdintiPirkejoPavadinima As Action = Sub()
                                                       'gauname laukelio antraštę, kuriame bus įrašytas pirkėjas
                                                       Dim kaipVadintiGaveja As String = gautiKaipVadintiGaveja()
 
@@ -510,7 +510,7 @@ Public Class Faktura
                                                       paragraph.AddTab()
                                                       paragraph.AddFormattedText(gPavadinimas, TextFormat.Bold)
                                                   End Sub
-        Dim perkuPardaunaInformacija4 As Action = Sub()
+        Dim spausdintiPirkejoKoda As Action = Sub()
                                                       ' A natural-person buyer's code is printed only when
                                                       ' present. A company buyer's code is always printed.
                                                       If arFizinisGavejas And Not gKodas.Length = 0 Then
@@ -529,10 +529,10 @@ Public Class Faktura
         ' contact details. The other prints a single line pair with names and codes only.
         If Not My.Settings.rekvizitaiVienojeEiluteje Then
 
-            perkuPardaunaInformacija1.Invoke()
+            spausdintiPardavejoPavadinima.Invoke()
             paragraph.AddLineBreak()
 
-            perkuPardaunaInformacija2.Invoke()
+            spausdintiPardavejoKoda.Invoke()
             paragraph.AddLineBreak()
 
             ' pvmKodas stays empty unless this is a VAT invoice, so non-VAT invoices omit the
@@ -572,10 +572,10 @@ Public Class Faktura
             paragraph.AddLineBreak()
             paragraph.AddLineBreak()
 
-            perkuPardaunaInformacija3.Invoke()
+            spausdintiPirkejoPavadinima.Invoke()
             paragraph.AddLineBreak()
 
-            perkuPardaunaInformacija4.Invoke()
+            spausdintiPirkejoKoda.Invoke()
             paragraph.AddLineBreak()
 
             If Not gPVMkodas.Length = 0 Then
@@ -597,14 +597,14 @@ Public Class Faktura
             Dim gavejoBankas As String = ""
             Dim gavejoBankoKodas As String = ""
             Dim gavejoBankoSaskaita As String = ""
-            Dim gavejoPavadinimas As List(Of String())
+            Dim gavejoBankai As List(Of String())
             ' Only the first bank row of the invoice's own recipient (gID) is used. Index 1 holds the
             ' name, 2 the account and 3 the code.
-            gavejoPavadinimas = gBank.GautiBankuRekvizitus(EinamaImone.GavejuBankuLentele, True, Nothing, gID)
-            If Not IsNothing(gavejoPavadinimas) Then
-                gavejoBankas = gavejoPavadinimas(0).GetValue(1)
-                gavejoBankoKodas = gavejoPavadinimas(0).GetValue(3)
-                gavejoBankoSaskaita = gavejoPavadinimas(0).GetValue(2)
+            gavejoBankai = gBank.GautiBankuRekvizitus(EinamaImone.GavejuBankuLentele, True, Nothing, gID)
+            If Not IsNothing(gavejoBankai) Then
+                gavejoBankas = gavejoBankai(0).GetValue(1)
+                gavejoBankoKodas = gavejoBankai(0).GetValue(3)
+                gavejoBankoSaskaita = gavejoBankai(0).GetValue(2)
             End If
 
             If Not gavejoBankas.Length = 0 Then
@@ -645,15 +645,15 @@ Public Class Faktura
         Else
             ' In the single-line layout, the seller and buyer parts share lines and are separated
             ' by tabs. VAT codes, addresses, banks, phones and e-mails are not printed.
-            perkuPardaunaInformacija1.Invoke()
+            spausdintiPardavejoPavadinima.Invoke()
             paragraph.AddTab()
-            perkuPardaunaInformacija3.Invoke()
+            spausdintiPirkejoPavadinima.Invoke()
             paragraph.AddLineBreak()
-            perkuPardaunaInformacija2.Invoke()
+            spausdintiPardavejoKoda.Invoke()
             paragraph.AddTab()
             paragraph.AddTab()
             paragraph.AddTab()
-            perkuPardaunaInformacija4.Invoke()
+            spausdintiPirkejoKoda.Invoke()
         End If
 
         paragraph = section.AddParagraph
@@ -1106,10 +1106,10 @@ Public Class Faktura
         Dim bankoKodas As String = ""
         Dim bankoKoresponduojantisKodas As String = ""
         Dim bankoSaskaita As String = ""
-        Dim bankuPavadinimas As List(Of String())
+        Dim bankai As List(Of String())
         ' Each bank row holds the name at 1, the account at 2, the code at 3 and the corresponding
         ' code at 4. kuriuosBankusSpausdinti selects which banks appear.
-        bankuPavadinimas = bank.GautiBankuRekvizitus(EinamaImone.bankuLentele, False, kuriuosBankusSpausdinti)
+        bankai = bank.GautiBankuRekvizitus(EinamaImone.bankuLentele, False, kuriuosBankusSpausdinti)
 
         paragraph = section.AddParagraph
         paragraph.Format.Alignment = ParagraphAlignment.Left
@@ -1125,12 +1125,12 @@ Public Class Faktura
         paragraph.AddLineBreak()
         paragraph.AddLineBreak()
 
-        If Not IsNothing(bankuPavadinimas) Then
+        If Not IsNothing(bankai) Then
 
-            Dim paskutinisBankas = bankuPavadinimas.Last
+            Dim paskutinisBankas = bankai.Last
 
             Dim kelintaEilute As Int32 = 1
-            For Each bankoEilute In bankuPavadinimas
+            For Each bankoEilute In bankai
                 bankoPavadinimas = bankoEilute(1)
                 bankoSaskaita = bankoEilute(2)
                 bankoKodas = bankoEilute(3)
@@ -1138,7 +1138,7 @@ Public Class Faktura
 
                 If Not bankoPavadinimas.Length = 0 Then
                     ' Banks are numbered only when more than one is printed.
-                    If bankuPavadinimas.Count > 1 Then
+                    If bankai.Count > 1 Then
                         paragraph.AddFormattedText(kelintaEilute.ToString & ".", TextFormat.Bold)
                         paragraph.AddLineBreak()
                     End If
@@ -1263,7 +1263,7 @@ Public Class Faktura
     ''' </summary>
     Friend Function trintiPagalSerijaIrNumeri(pasirinktosFakturosSerija As String, pasirinktosFakturosNumeris As String) As Boolean
         Dim sekmingaiIstrinta As Boolean = True
-        Dim labiausiaisekmingaiIstrinta As Boolean = True
+        Dim detalizacijaIstrinta As Boolean = True
 
         Using con As New SQLiteConnection(My.Settings.connectionString)
             Try
@@ -1275,7 +1275,7 @@ Public Class Faktura
                     cmd.ExecuteNonQuery()
                 End Using
             Catch ex As Exception
-                labiausiaisekmingaiIstrinta = False
+                detalizacijaIstrinta = False
             Finally
             End Try
         End Using
@@ -1296,7 +1296,7 @@ Public Class Faktura
         End Using
 
 
-        Return sekmingaiIstrinta And labiausiaisekmingaiIstrinta
+        Return sekmingaiIstrinta And detalizacijaIstrinta
     End Function
     ''' <summary>
     ''' Adds the invoice discount, discounted sum and, for VAT payers, the VAT and total-with-VAT

@@ -122,7 +122,7 @@ Partial Public Class Fakturos
 
     End Sub
 
-    Private Sub CheckSpausdintiPasirinktinai_CheckedChanged(sender As Object, e As EventArgs) Handles CheckSpausdGlobal.CheckedChanged
+    Private Sub CheckSpausdGlobal_CheckedChanged(sender As Object, e As EventArgs) Handles CheckSpausdGlobal.CheckedChanged
         If CheckSpausdGlobal.Checked = True Then
             CheckSpausdintiTikPagrindine.Checked = False
             CheckPasirinktiBankai.Checked = False
@@ -339,7 +339,7 @@ Partial Public Class Fakturos
     ''' focus comes back to it from another window; coming back from the bank selection keeps the
     ''' invoice too.
     ''' </summary>
-    Private Sub tabNaujas_Enter(sender As Object, e As EventArgs) Handles tabcontrolFakturos.Selected, Me.Shown
+    Private Sub tabcontrolFakturos_Selected(sender As Object, e As EventArgs) Handles tabcontrolFakturos.Selected, Me.Shown
         If tabcontrolFakturos.SelectedTab IsNot tabNaujas OrElse tabcontrolFakturos.TabPages.Contains(TabBankai) Then Exit Sub
         kurtiNaujaFaktura()
     End Sub

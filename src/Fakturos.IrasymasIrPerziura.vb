@@ -24,7 +24,7 @@ Partial Public Class Fakturos
             Exit Sub
         End If
 
-        Dim frm_kreditine As Boolean = checkKreditine.Checked
+        Dim arKreditine As Boolean = checkKreditine.Checked
 
         Try
             formosid = Integer.Parse(lblID.Text)
@@ -32,7 +32,7 @@ Partial Public Class Fakturos
             formosid = 0
         End Try
 
-        Dim goavejoPavadinimas As String = txtGPavadinimas.Text.Trim
+        Dim gavejoPavadinimas As String = txtGPavadinimas.Text.Trim
         Dim gavejoKodas As String = txtGKodas.Text.Trim
         Dim gavejoPvmKodas As String = txtGPvm.Text.Trim
         Dim gavejoAdresas As String = txtGAdresas.Text.Trim
@@ -40,12 +40,12 @@ Partial Public Class Fakturos
         Dim gavejoElPastas As String = txtGElpastas.Text.Trim
         Dim gavejoGavo As String = txtGGavo.Text.Trim
         Dim gavejoPareigos As String = txtGPareigos.Text.Trim
-        Dim gavejoFizKodas As Boolean = checkGavejasFizinis.Checked
-        Dim AtnaujintiPirkeja As Boolean = False
+        Dim arGavejasFizinis As Boolean = checkGavejasFizinis.Checked
+        Dim irasytiPirkeja As Boolean = False
 
 
         If CheckIssaugotiPirkejaIDb.Checked = True Then
-            AtnaujintiPirkeja = True
+            irasytiPirkeja = True
         End If
 
         ' Must run before the number is read below, so that a new invoice gets the number for the
@@ -57,7 +57,7 @@ Partial Public Class Fakturos
         Dim fakturosNumeris As String = txtFakturosNumeris.Text.Trim
         Dim fakturosSerija As String = cmbFakturosSerija.Text.Trim
         Dim fakturosPastabos As String = txtPastabos.Text.Trim
-        Dim fakturaSusieta As Boolean = checkPvmSaskaita.Checked
+        Dim arPvmSaskaita As Boolean = checkPvmSaskaita.Checked
 
         Dim fakturaSusietaSuFakturosID As Integer
         'jei lblFakturos ID laukelis nesukurtas, tai į DB kuriant pirmą sąskaitą
@@ -106,11 +106,11 @@ Partial Public Class Fakturos
         Dim pvmTarifoID As Integer
         ' A VAT rate is required only for a VAT payer with checkPvmSaskaita ticked. Otherwise
         ' pvmTarifoID stays 0.
-        If CmbPvmIds.SelectedItem Is Nothing And EinamaImone.arPvmMoketojas And fakturaSusieta Then
+        If CmbPvmIds.SelectedItem Is Nothing And EinamaImone.arPvmMoketojas And arPvmSaskaita Then
             MessageBox.Show("Pasirinkite PVM tarifą!")
             Exit Sub
         ElseIf EinamaImone.arPvmMoketojas Then
-            If fakturaSusieta Then
+            If arPvmSaskaita Then
                 pvmTarifoID = Integer.Parse(CmbPvmIds.SelectedItem.ToString)
                 ' The settings are saved only when the chosen VAT option changed, so the same rate
                 ' is preselected next time without writing on every save.
@@ -196,11 +196,11 @@ Partial Public Class Fakturos
         End If
 
         Dim faktura As Faktura
-        faktura = New Faktura(formosid, goavejoPavadinimas, gavejoKodas, gavejoPvmKodas, gavejoAdresas, gavejoTelefonas,
+        faktura = New Faktura(formosid, gavejoPavadinimas, gavejoKodas, gavejoPvmKodas, gavejoAdresas, gavejoTelefonas,
                               gavejoElPastas, gavejoGavo, gavejoPareigos, fakturosNumeris, fakturosSerija, fakturosData,
-                              apmokejimoTerminas, valiuta, DataGridView2.Rows, frm_kreditine, fakturosPastabos, gavejoFizKodas,
+                              apmokejimoTerminas, valiuta, DataGridView2.Rows, arKreditine, fakturosPastabos, arGavejasFizinis,
                               nuolaida, nuolaidosProcentine, nuolaidosSumine, nuolaidosProcentineBendra, nuolaidosSuma, apmoketa, tikslumas,
-                              isankstine, atvirkstinis, fakturaSusieta, fakturaSusietaSuFakturosID, KuriuosBankusSpausdinti(), AtnaujintiPirkeja,
+                              isankstine, atvirkstinis, arPvmSaskaita, fakturaSusietaSuFakturosID, KuriuosBankusSpausdinti(), irasytiPirkeja,
                               pvmTarifoID, False, False)
 
         ' The mode checks run in sequence. A failed insert or update exits before the list
@@ -558,14 +558,14 @@ Partial Public Class Fakturos
         Dim serija = fakturosDuom(2).ToString
         Dim numeris = fakturosDuom(1).ToString
         Dim data = fakturosDuom(4).ToString
-        Dim termpok = fakturosDuom(5).ToString
+        Dim apmokejimoData = fakturosDuom(5).ToString
         Dim valiuta = fakturosDuom(12).ToString
 
-        Dim gavejoDetalizacija As DataSet = fakturosObj.gautiFakturosDetalizacijaPagalID(fakturosDuom(0).ToString)
-        Dim DataGridView2 As New List(Of DataRow)
+        Dim fakturosDetalizacija As DataSet = fakturosObj.gautiFakturosDetalizacijaPagalID(fakturosDuom(0).ToString)
+        Dim detalizacijosEilutes As New List(Of DataRow)
 
-        For Each row As DataRow In gavejoDetalizacija.Tables(0).Rows
-            DataGridView2.Add(row)
+        For Each row As DataRow In fakturosDetalizacija.Tables(0).Rows
+            detalizacijosEilutes.Add(row)
         Next
 
 

@@ -153,7 +153,7 @@ Partial Public Class Fakturos
         ' the list stays unselected.
         cmbFakturosSerija.SelectedItem = fakturosDuomenys(1).ToString
         txtFakturosNumeris.Text = fakturosDuomenys(2).ToString
-        Dim suduotiPirkejoID As String = fakturosDuomenys(3).ToString
+        Dim pirkejoID As String = fakturosDuomenys(3).ToString
         dateFakturos.Value = fakturosDuomenys(4).ToString
         ' A null payment date means the due date was not printed. The non-null branch does not
         ' clear that checkbox.
@@ -261,7 +261,7 @@ Partial Public Class Fakturos
         'Pirkėjas
         Dim g As New Gavejas
         Dim gavejoInfo() As Object
-        gavejoInfo = g.gautiGavejaPagalID(suduotiPirkejoID)
+        gavejoInfo = g.gautiGavejaPagalID(pirkejoID)
 
         'Pirkėjo dalis    
         lblID.Text = gavejoInfo(0).ToString
@@ -375,15 +375,15 @@ Partial Public Class Fakturos
         Try
             'Paimam paskutinę pažymėtą eilutės indeksą
             Dim dr As Integer = DataGridView1.SelectedRows(0).Index
-            Dim FakturosNumeris As String = DataGridView1(0, dr).Value
-            Dim fakturosAprasas As String = DataGridView1(1, dr).Value
-            Dim perspejimoPranesimas As String = "Ar tikrai norite ištrint faktūrą " & FakturosNumeris & " " & fakturosAprasas & "?"
+            Dim fakturosSerija As String = DataGridView1(0, dr).Value
+            Dim fakturosNumeris As String = DataGridView1(1, dr).Value
+            Dim perspejimoPranesimas As String = "Ar tikrai norite ištrint faktūrą " & fakturosSerija & " " & fakturosNumeris & "?"
             Dim atsakymas As MsgBoxResult = MessageBox.Show(perspejimoPranesimas, "Patvirtinkite", MessageBoxButtons.YesNo)
             If atsakymas = MsgBoxResult.Yes Then
                 Dim f As New Faktura
                 Dim pasirinktosEilutesID As String = GautiPasirinktosEilutesFakturosID()
-                Dim arePazymetaIstrynimas As Boolean = f.trintiPagalID(pasirinktosEilutesID)
-                If arePazymetaIstrynimas = True Then
+                Dim arIstrinta As Boolean = f.trintiPagalID(pasirinktosEilutesID)
+                If arIstrinta = True Then
                     MessageBox.Show("Faktūra ištrinta.")
                     uzkrautiFakturas()
                 Else

@@ -260,7 +260,7 @@ Public Class Gavejai
             Dim gavID As String = DataGridView1(0, selRow).Value
 
             Dim gav As New Gavejas
-            If Not gav.trintiPagalKoda(gavID) Then
+            If Not gav.trintiPagalID(gavID) Then
                 MessageBox.Show("Klaida trinant gavėją!")
                 Exit Sub
             End If

@@ -185,26 +185,25 @@ Public Class Gavejas
     End Function
 
     ''' <summary>
-    ''' The argument is compared with the ID column, not kodas. Only an exception gives False;
-    ''' deleting an ID that does not exist returns True. The recipient's bank rows go first, as
-    ''' their foreign key has no ON DELETE action.
+    ''' Only an exception gives False; deleting an ID that does not exist returns True. The
+    ''' recipient's bank rows go first, as their foreign key has no ON DELETE action.
     ''' </summary>
-    Function trintiPagalKoda(pasirinktosImonesKodas As String) As Boolean
-        trintiPagalKoda = True
+    Function trintiPagalID(pasirinktoGavejoID As String) As Boolean
+        trintiPagalID = True
         Using cnn As SQLite.SQLiteConnection = New SQLite.SQLiteConnection(My.Settings.connectionString)
             Try
                 cnn.Open()
                 Using cmd As New SQLite.SQLiteCommand("DELETE FROM " & EinamaImone.GavejuBankuLentele & " WHERE gavejoid = @ID", cnn)
-                    cmd.Parameters.AddWithValue("@ID", pasirinktosImonesKodas)
+                    cmd.Parameters.AddWithValue("@ID", pasirinktoGavejoID)
                     cmd.ExecuteNonQuery()
                 End Using
                 Dim strSql As String = "DELETE FROM " & EinamaImone.gavejuLentele & " WHERE ID = @ID"
                 Using cmd As New SQLite.SQLiteCommand(strSql, cnn)
-                    cmd.Parameters.AddWithValue("@ID", pasirinktosImonesKodas)
+                    cmd.Parameters.AddWithValue("@ID", pasirinktoGavejoID)
                     cmd.ExecuteNonQuery()
                 End Using
             Catch ex As Exception
-                trintiPagalKoda = False
+                trintiPagalID = False
             End Try
         End Using
     End Function
@@ -214,14 +213,14 @@ Public Class Gavejas
     ''' is none or the query fails. An empty search string becomes "%%" and matches any non-NULL
     ''' name; % and _ in the input act as wildcards.
     ''' </summary>
-    Public Shared Function RastiPanasuPavadinima(pasieskosString As String) As Integer
+    Public Shared Function RastiPanasuPavadinima(paieskosTekstas As String) As Integer
         RastiPanasuPavadinima = 0
         Using cnn As SQLite.SQLiteConnection = New SQLite.SQLiteConnection(My.Settings.connectionString)
             Try
                 cnn.Open()
                 Dim strSql As String = "SELECT id FROM " & EinamaImone.gavejuLentele & " WHERE pavadinimas LIKE @pavadinimas"
                 Using cmd As New SQLite.SQLiteCommand(strSql, cnn)
-                    cmd.Parameters.AddWithValue("@pavadinimas", "%" & pasieskosString & "%")
+                    cmd.Parameters.AddWithValue("@pavadinimas", "%" & paieskosTekstas & "%")
                     Dim dr As SQLite.SQLiteDataReader = cmd.ExecuteReader()
                     dr.Read()
                     If dr.HasRows Then

@@ -67,15 +67,15 @@ Public Class Nustatymai
         CmbNumatytasPvm.Items.Clear()
         CmbPvmIds.Items.Clear()
         If Not IsNothing(pvmTarifai) Then
-            For Each pvmTarrifas As String() In pvmTarifai
-                CmbPvmIds.Items.Add(pvmTarrifas.GetValue(0))
+            For Each pvmTarifas As String() In pvmTarifai
+                CmbPvmIds.Items.Add(pvmTarifas.GetValue(0))
                 ' Both combos get one item per tariff in the same order, so equal indexes point to
                 ' the same tariff. Element 0 is the id, 1 the name, and 3 the rate in hundredths:
                 ' 2100 is shown as "21%".
-                If pvmTarrifas.GetValue(3) = Nothing Then
-                    CmbNumatytasPvm.Items.Add(pvmTarrifas.GetValue(1))
+                If pvmTarifas.GetValue(3) = Nothing Then
+                    CmbNumatytasPvm.Items.Add(pvmTarifas.GetValue(1))
                 Else
-                    CmbNumatytasPvm.Items.Add(pvmTarrifas.GetValue(1) & " - " & pvmTarrifas.GetValue(3) / 100 & "%")
+                    CmbNumatytasPvm.Items.Add(pvmTarifas.GetValue(1) & " - " & pvmTarifas.GetValue(3) / 100 & "%")
                 End If
             Next
         End If

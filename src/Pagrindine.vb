@@ -6,7 +6,7 @@ Imports MigraDocCore.DocumentObjectModel
 Imports SumInWords
 
 Public Class Pagrindine
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Pagrindine_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' An empty path setting is replaced with the desktop folder and saved, so it persists
         ' across restarts.
         If My.Settings.iSAFFailoKelias = "" Then
@@ -34,7 +34,7 @@ Public Class Pagrindine
         uzkrautiNaujausiasFakturas()
         ' Formatting must follow loading because the columns exist only after DataSource is set.
         ' Column indices follow the SELECT order.
-        formatuotiSioMenesioFakturuStulpelius()
+        formatuotiNaujausiuFakturuStulpelius()
         uzkrautiNeapmoketasFakturas()
         formatuotiNeapmoketuFakturuStulpelius()
     End Sub
@@ -196,7 +196,7 @@ Public Class Pagrindine
         Return uzkrauta
     End Function
 
-    Private Sub formatuotiSioMenesioFakturuStulpelius()
+    Private Sub formatuotiNaujausiuFakturuStulpelius()
         Try
             naujausiosFakturosDataGrid.Columns(0).HeaderText = "Serija"
             naujausiosFakturosDataGrid.Columns(0).Width = 70
@@ -278,7 +278,7 @@ Public Class Pagrindine
         isvalytiDataGridPasirinkimus()
     End Sub
 
-    Private Sub sioMenesioFakturosDataGrid_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseDoubleClick
+    Private Sub naujausiosFakturosDataGrid_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseDoubleClick
         If Not e.RowIndex = -1 Then
             ' Reads the selected row instead of e.RowIndex; with FullRowSelect and MultiSelect
             ' off, the double-clicked row is the selected one. Any mouse button opens the invoice
@@ -350,7 +350,7 @@ Public Class Pagrindine
     ''' Both grids share one context menu and the PDF toolbar button. Clearing the other grid keeps
     ''' at most one grid with a selection, so commands act on the grid the user last clicked.
     ''' </summary>
-    Private Sub sioMenesioFakturosDataGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseClick
+    Private Sub naujausiosFakturosDataGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseClick
         'Clearing the non-active datagrid selection
         neapmoketosFakturosDataGrid.ClearSelection()
     End Sub
@@ -439,14 +439,14 @@ Public Class Pagrindine
         atidarytiPasirinktaFakt(datagrid)
     End Sub
 
-    Private Sub sioMenesioFakturosDataGrid_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseUp
+    Private Sub naujausiosFakturosDataGrid_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles naujausiosFakturosDataGrid.CellMouseUp
         neapmoketosFakturosDataGrid.ClearSelection()
         If e.Button = MouseButtons.Right Then
             fakturosKontekstinisMeniu.Show(naujausiosFakturosDataGrid, naujausiosFakturosDataGrid.PointToClient(MousePosition))
         End If
     End Sub
 
-    Private Sub sioMenesioFakturosDataGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles naujausiosFakturosDataGrid.MouseDown
+    Private Sub naujausiosFakturosDataGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles naujausiosFakturosDataGrid.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim hitTestInfo As DataGridView.HitTestInfo =
                 naujausiosFakturosDataGrid.HitTest(e.X, e.Y)
@@ -523,7 +523,7 @@ Public Class Pagrindine
     ''' Reloads on every activation so changes made in other windows show up on return. Since
     ''' Activated follows Load, the first show queries twice.
     ''' </summary>
-    Private Sub Form1_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub Pagrindine_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         uzkrautiPagrindinesFormosFakturas()
         isvalytiDataGridPasirinkimus()
     End Sub
@@ -531,7 +531,7 @@ Public Class Pagrindine
     Private Sub TikrintiArYraAtnaujinimųToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TikrintiArYraAtnaujinimųToolStripMenuItem.Click
     End Sub
 
-    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Pagrindine_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         ' Closing the main window ends the whole application, including any other open forms.
         Application.Exit()
@@ -561,7 +561,7 @@ Public Class Pagrindine
         Application.Restart()
     End Sub
 
-    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Pagrindine_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' = binds tighter than And, so this reads e.Control And (e.KeyCode = Keys.N). KeyPreview
         ' is on, so Ctrl+N works even while a grid has focus.
         If e.Control And e.KeyCode = Keys.N Then

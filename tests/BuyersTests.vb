@@ -77,7 +77,7 @@ Public Class BuyersTests
         Assert.Contains("LT024010000000000222", tekstas)
         Assert.DoesNotContain("LT014010000000000111", tekstas)
         ' A buyer with accounts can still be deleted.
-        Assert.True(New Gavejas().trintiPagalKoda(betosID))
+        Assert.True(New Gavejas().trintiPagalID(betosID))
         Assert.Null(New Gavejas().gautiGavejaPagalID(betosID)(0))
     End Sub
 
