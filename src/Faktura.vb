@@ -1,5 +1,3 @@
-Imports MigraDocCore.DocumentObjectModel.Styles
-Imports MigraDocCore.DocumentObjectModel.Borders
 Imports MigraDocCore.DocumentObjectModel.Tables
 Imports MigraDocCore.Rendering
 Imports MigraDocCore.DocumentObjectModel
@@ -12,7 +10,6 @@ Imports System.Threading
 ''' 10^tikslumas.
 ''' </summary>
 Public Class Faktura
-    Private Const KIEKTARPU = 5
     Dim pirkejas As String
     Dim saskaitosData As Int32
     Dim apmokejimoData As Int32
@@ -107,9 +104,6 @@ Public Class Faktura
         ' pvmID 0 means no VAT rate, so pvmProcentas stays 0.
         If pvmID <> 0 Then
             pvmProcentas = Pvm.GautiPasirinktaTarifa(pvmID)
-            If pvmProcentas = 0 Then
-                pvmProcentas = 0
-            End If
         Else
             pvmProcentas = 0
         End If
@@ -1548,7 +1542,6 @@ Public Class Faktura
                             .Parameters.AddWithValue("@valiuta", valiuta)
                             .Parameters.AddWithValue("@arpvmsf", arPvmSf)
                             .Parameters.AddWithValue("@nuolaidafakturai", fakturosNuolaida)
-                            .Parameters.AddWithValue("@arnuolaidaprocentine", arProcentineFakturNuolaida)
                             .Parameters.AddWithValue("@arnuolaidaprocentine", arProcentineFakturNuolaida)
                             .Parameters.AddWithValue("@tikslumas", fakturosTikslumas)
                             .Parameters.AddWithValue("@arisankstine", arIsankstine)

@@ -31,12 +31,10 @@ Partial Public Class Fakturos
         Using conn As New SQLiteConnection(My.Settings.connectionString)
             Try
                 conn.Open()
-                Using com As New SQLiteCommand(conn)
-                    Dim sql As String = "SELECT id, spausdinti, pagrindinesaskaita, bankopavadinimas, bankosaskaita, bankokodas, swiftkodas, leikodas, bankoadresas FROM " & EinamaImone.bankuLentele
-                    Using da As New SQLiteDataAdapter(sql, conn)
-                        da.Fill(dataSetas)
-                        datagridBankuPasirinkimas.DataSource = dataSetas.Tables(0).DefaultView
-                    End Using
+                Dim sql As String = "SELECT id, spausdinti, pagrindinesaskaita, bankopavadinimas, bankosaskaita, bankokodas, swiftkodas, leikodas, bankoadresas FROM " & EinamaImone.bankuLentele
+                Using da As New SQLiteDataAdapter(sql, conn)
+                    da.Fill(dataSetas)
+                    datagridBankuPasirinkimas.DataSource = dataSetas.Tables(0).DefaultView
                 End Using
             Catch ex As Exception
                 MessageBox.Show("Klaida skaitant iš bankų lentelės!")

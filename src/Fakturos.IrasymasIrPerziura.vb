@@ -347,8 +347,7 @@ Partial Public Class Fakturos
 
         ' Passing Nothing makes paskaiciuotiDataGridSumas recalculate every row, since the column
         ' set may have just changed.
-        Dim eilute As DataGridViewCellEventArgs = Nothing
-        paskaiciuotiDataGridSumas(eilute)
+        paskaiciuotiDataGridSumas(Nothing)
         uzkrautiSumas()
     End Sub
 
@@ -567,13 +566,6 @@ Partial Public Class Fakturos
         For Each row As DataRow In fakturosDetalizacija.Tables(0).Rows
             detalizacijosEilutes.Add(row)
         Next
-
-
-        Dim generuotiPDF As Object = 0
-        Dim generuotiAtsaskaita As Object = 1
-
-
-        generuotiPDF += generuotiAtsaskaita
 
     End Sub
     Private Sub btnRedaguoti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRedaguoti.Click

@@ -1,12 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Runtime.InteropServices.Marshal
-Imports System.Net.Mail
-Imports MigraDocCore.DocumentObjectModel
-Imports MigraDocCore.DocumentObjectModel.Styles
-Imports MigraDocCore.DocumentObjectModel.Tables
-Imports MigraDocCore.Rendering
-Imports WooCommerceNET
-Imports WooCommerceNET.WooCommerce.v1
 
 Partial Public Class Fakturos
     Inherits System.Windows.Forms.Form
@@ -270,7 +261,7 @@ Partial Public Class Fakturos
         suma = Math.Round(suma, 2, MidpointRounding.AwayFromZero)
         Try
             ' 170.00 at rate 21 gives 35.70, gross 205.70. If this throws, pvm stays 0.
-            pvm = Math.Round(suma * Decimal.Parse(tarifas) / 100, 2, MidpointRounding.AwayFromZero)
+            pvm = Math.Round(suma * tarifas / 100, 2, MidpointRounding.AwayFromZero)
         Catch ex As Exception
             'Do nothing
 

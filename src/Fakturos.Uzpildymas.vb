@@ -1,9 +1,3 @@
-Imports System.Data.SQLite
-Imports System.Security.AccessControl
-Imports MigraDocCore.DocumentObjectModel
-Imports MigraDocCore.DocumentObjectModel.Styles
-Imports MigraDocCore.Rendering
-Imports PdfSharpCore
 
 Partial Public Class Fakturos
     Inherits Form
@@ -122,7 +116,7 @@ Partial Public Class Fakturos
             eilute.Cells("colPavadinimas").Value = "Užsakymas #" & uzsakymas.id
             eilute.Cells("colMatVnt").Value = "vnt."
             eilute.Cells("colKaina").Value = uzsakymas.total - uzsakymas.shipping_total
-            eilute.Cells("colKiekis").Value = Decimal.Parse(1.0)
+            eilute.Cells("colKiekis").Value = 1D
         End If
 
         'Pridedam prekių pristatymą
@@ -134,7 +128,7 @@ Partial Public Class Fakturos
             eilute.Cells("colPavadinimas").Value = uzsakymas.shipping_lines(0).method_title
             eilute.Cells("colMatVnt").Value = "vnt."
             eilute.Cells("colKaina").Value = uzsakymas.shipping_total
-            eilute.Cells("colKiekis").Value = Decimal.Parse(1.0)
+            eilute.Cells("colKiekis").Value = 1D
         End If
 
         'Perskaičiuojam sumą
@@ -343,19 +337,19 @@ Partial Public Class Fakturos
 
     Private Sub nustatytiDatagridTiksluma()
         'užkraunam tikslumo lentelę pagal kombo laukelio nustatymus, default Mcany  formatą priskiria ISO lokalės nustatymus (pvz.Lietuvoje taškas kaip skaitmeninis atskyriklis, t.n kableliu (Eurais) atskirti procentai jau būtų X.YZ, o ne X,YZ)
-        DataGridView2.Columns(2).DefaultCellStyle.Format = "N" & cmbTikslumas.Text.ToString
+        DataGridView2.Columns(2).DefaultCellStyle.Format = "N" & cmbTikslumas.Text
         ' The null display uses a comma as the decimal separator, e.g. precision 2 shows "0,00".
-        DataGridView2.Columns(2).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text.ToString)))
-        DataGridView2.Columns(3).DefaultCellStyle.Format = "N" & cmbTikslumas.Text.ToString
-        DataGridView2.Columns(3).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text.ToString)))
-        DataGridView2.Columns(4).DefaultCellStyle.Format = "N" & cmbTikslumas.Text.ToString
-        DataGridView2.Columns(4).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text.ToString)))
+        DataGridView2.Columns(2).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text)))
+        DataGridView2.Columns(3).DefaultCellStyle.Format = "N" & cmbTikslumas.Text
+        DataGridView2.Columns(3).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text)))
+        DataGridView2.Columns(4).DefaultCellStyle.Format = "N" & cmbTikslumas.Text
+        DataGridView2.Columns(4).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text)))
 
         If DataGridView2.Columns.Contains("colNuolaida") Then
-            DataGridView2.Columns(5).DefaultCellStyle.Format = "N" & cmbTikslumas.Text.ToString
-            DataGridView2.Columns(5).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text.ToString)))
-            DataGridView2.Columns(6).DefaultCellStyle.Format = "N" & cmbTikslumas.Text.ToString
-            DataGridView2.Columns(6).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text.ToString)))
+            DataGridView2.Columns(5).DefaultCellStyle.Format = "N" & cmbTikslumas.Text
+            DataGridView2.Columns(5).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text)))
+            DataGridView2.Columns(6).DefaultCellStyle.Format = "N" & cmbTikslumas.Text
+            DataGridView2.Columns(6).DefaultCellStyle.NullValue = "0," & String.Join("", Enumerable.Repeat("0", CInt(cmbTikslumas.Text)))
         End If
     End Sub
 
@@ -571,8 +565,6 @@ Partial Public Class Fakturos
             Exit Sub
         End Try
         Dim naujasNumeris As Integer = senasNumeris + 1
-        Dim naujoNumerioIlgis As Integer = naujasNumeris.ToString.Length
-        Dim nuliuKiekis As Integer = numerioIlgis - naujoNumerioIlgis
         Dim nauja As String
         Try
             ' Keeps the previous width, e.g. "0041" becomes "0042". PadLeft never truncates, so

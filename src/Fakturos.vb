@@ -1,6 +1,3 @@
-Imports System.Data.SQLite
-Imports SumInWords
-Imports WooCommerceNET.WooCommerce.v3
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Fakturos

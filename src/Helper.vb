@@ -20,7 +20,6 @@ Module Helper
         Return convertedInteger
     End Function
     Private Function formatString(ByVal stringToFormat As String) As String
-        Dim formattedString As String = String.Empty
         'jei nera tasko arba kablelio darom .00
         formatString = FormatNumber(Replace(stringToFormat, ".", ","), fakturosTikslumas, TriState.True, TriState.False, TriState.False)
     End Function

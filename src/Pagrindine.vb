@@ -1,9 +1,4 @@
 Imports System.Data.SQLite
-Imports System.Security.Cryptography.X509Certificates
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement.Rebar
-Imports System.Xml.Serialization
-Imports MigraDocCore.DocumentObjectModel
-Imports SumInWords
 
 Public Class Pagrindine
     Private Sub Pagrindine_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -30,7 +25,6 @@ Public Class Pagrindine
     End Sub
 
     Private Sub uzkrautiPagrindinesFormosFakturas()
-        Dim menuo = padWithZero(Date.Now.Month, 0)
         uzkrautiNaujausiasFakturas()
         ' Formatting must follow loading because the columns exist only after DataSource is set.
         ' Column indices follow the SELECT order.

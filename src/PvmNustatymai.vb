@@ -1,4 +1,3 @@
-Imports System.Data.Common
 Imports System.Data.SQLite
 
 Public Class PvmNustatymai

@@ -1,4 +1,3 @@
-Imports Inviare.EinamaImone
 Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Text

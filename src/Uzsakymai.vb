@@ -1,10 +1,7 @@
-Imports MigraDocCore.DocumentObjectModel.Styles
 Imports MigraDocCore.DocumentObjectModel.Tables
 Imports MigraDocCore.Rendering
 Imports WooCommerceNET.WooCommerce.v3
 Imports System.IO
-Imports PdfSharpCore.Pdf
-Imports System.Diagnostics
 Imports MigraDocCore.DocumentObjectModel
 
 Public Class Uzsakymai
