@@ -1639,9 +1639,9 @@ Public Class Faktura
                     transaction.Rollback()
                     If ex.GetType.Name = "SQLiteException" Then
                         Dim sqlKlaida As SQLiteException = DirectCast(ex, SQLiteException)
-                        ' ErrorCode 19 is SQLite's constraint violation. The message treats it as
-                        ' a duplicate series and number.
-                        If sqlKlaida.ErrorCode = 19 Then MessageBox.Show("Faktūra su tokia serija ir numeriu jau yra!")
+                        ' The message treats a constraint violation as a duplicate series and
+                        ' number.
+                        If sqlKlaida.ErrorCode = SQLiteErrorCode.Constraint Then MessageBox.Show("Faktūra su tokia serija ir numeriu jau yra!")
                     End If
                     visiApdorota = False
                 Finally
@@ -1906,9 +1906,9 @@ Public Class Faktura
                     transaction.Rollback()
                     If ex.GetType.Name = "SQLiteException" Then
                         Dim sqlKlaida As SQLiteException = DirectCast(ex, SQLiteException)
-                        ' ErrorCode 19 is SQLite's constraint violation. The message treats it as
-                        ' a duplicate series and number.
-                        If sqlKlaida.ErrorCode = 19 Then MessageBox.Show("Faktūra su tokia serija ir numeriu jau yra!")
+                        ' The message treats a constraint violation as a duplicate series and
+                        ' number.
+                        If sqlKlaida.ErrorCode = SQLiteErrorCode.Constraint Then MessageBox.Show("Faktūra su tokia serija ir numeriu jau yra!")
                     End If
                     visiApdorota = False
                 Finally

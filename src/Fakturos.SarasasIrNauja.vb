@@ -79,36 +79,36 @@ Partial Public Class Fakturos
     Private Function GautiWhereDali() As String
         Dim arWhere As String = ""
         If CheckRodytiTikArchyvuotas.Checked = True Then
-            arWhere = "WHERE archyvuota=" & 1
+            arWhere = "WHERE archyvuota=1"
         ElseIf CheckRodytiArchyvuotas.Checked = True Then
             'rodyti visas, įskaitant ir archyvuotas
-            arWhere = "WHERE (archyvuota=" & 1 & " OR archyvuota=" & 0 & ")"
+            arWhere = "WHERE (archyvuota=1 OR archyvuota=0)"
         Else
             ' Archived rows are hidden unless CheckRodytiArchyvuotas is ticked, so arWhere is
             ' never empty from here on.
-            arWhere = "WHERE archyvuota=" & 0
+            arWhere = "WHERE archyvuota=0"
         End If
 
         If checkRodytiIsankstines.Checked = False Then
             If arWhere <> "" Then
-                arWhere = arWhere & " AND arisankstine=" & 0
+                arWhere = arWhere & " AND arisankstine=0"
             Else
-                arWhere = "WHERE arisankstine=" & 0
+                arWhere = "WHERE arisankstine=0"
             End If
         End If
 
         If CheckRodytiTikIsankstines.Checked = True Then
             If arWhere = "" Then
-                arWhere = "WHERE arisankstine=" & 1
+                arWhere = "WHERE arisankstine=1"
             Else
-                arWhere = arWhere & " AND arisankstine=" & 1
+                arWhere = arWhere & " AND arisankstine=1"
             End If
         End If
 
         If checkRodytiTikNeapmoketas.Checked = True Then
-            arWhere = arWhere & " AND arapmoketa=" & 0
+            arWhere = arWhere & " AND arapmoketa=0"
         ElseIf checkRodytiTikApmoketas.Checked = True Then
-            arWhere = arWhere & " AND arapmoketa=" & 1
+            arWhere = arWhere & " AND arapmoketa=1"
         End If
 
         If CheckRodytiLaikotarpyje.Checked = True Then

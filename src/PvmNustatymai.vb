@@ -45,12 +45,11 @@ Public Class PvmNustatymai
     End Sub
 
     ''' <summary>
-    ''' Handling this event suppresses the grid's default error dialog for every column. Only index
-    ''' 2, colTarifas in the designer order, tells the user anything, so reordering columns changes
-    ''' which one that is.
+    ''' Handling this event suppresses the grid's default error dialog for every column. Only
+    ''' colTarifas tells the user anything.
     ''' </summary>
     Private Sub datagridPVM_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles datagridPVM.DataError
-        If e.ColumnIndex = 2 Then
+        If e.ColumnIndex = colTarifas.Index Then
             MessageBox.Show("Tarifas turi būti tinkamo formato skaičius!")
         End If
     End Sub

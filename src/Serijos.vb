@@ -99,10 +99,9 @@ Public Class Serijos
                 End Using
                 Exit Try
             Catch ex As SQLiteException
-                ' SQLite result code 19 is SQLITE_CONSTRAINT, which a duplicate series raises; other
-                ' SQLite errors get a general message. Only a transaction that was begun is rolled
-                ' back.
-                If ex.ErrorCode = 19 Then     'CONSTRAINT klaida
+                ' A duplicate series raises a constraint violation; other SQLite errors get a general
+                ' message. Only a transaction that was begun is rolled back.
+                If ex.ErrorCode = SQLiteErrorCode.Constraint Then
                     MessageBox.Show("Serija turi būti unikali!")
                 Else
                     MessageBox.Show("Nenumatyta klaida išsaugant serijų lentelę!")
