@@ -135,7 +135,6 @@ Public Class Faktura
                     dr.Close()
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -149,7 +148,7 @@ Public Class Faktura
     ''' Nothing.
     ''' </summary>
     Public Function gautiPaskutinesFakturosSerijaIrNumeri(Optional serija As String = "") As String()
-        'jei perduotas faktūros serijos pavadinimas, tai grąžina paskutinį payluotą sąskaitos numerį toje serijoje, in kitu atveju - paskutiniai naudoti serija su numeriu
+        'jei perduotas faktūros serijos pavadinimas, tai grąžina paskutinį panaudotą sąskaitos numerį toje serijoje, in kitu atveju - paskutiniai naudoti serija su numeriu
         Dim gautiReiksmes(2) As String
 
         Using con As New SQLiteConnection(My.Settings.connectionString)
@@ -173,7 +172,6 @@ Public Class Faktura
                     dr.Close()
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -201,7 +199,6 @@ Public Class Faktura
                     dr.Close()
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -234,7 +231,6 @@ Public Class Faktura
                     dr.Close()
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -258,7 +254,6 @@ Public Class Faktura
                     dr.Close()
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -350,7 +345,6 @@ Public Class Faktura
                     myAdapter.Fill(myDataSet)
                 End Using
             Catch ex As Exception
-                'testavimo ir kaboos asabartojim
             Finally
             End Try
         End Using
@@ -1664,7 +1658,7 @@ Public Class Faktura
     ''' its detail lines. On failure nothing is kept.
     ''' </summary>
     Friend Function irasytiIDB() As Boolean
-        'surašo visą informaciją į degančią duombazę
+        'surašo visą informaciją į duombazę
         Dim visiApdorota As Boolean = True
 
 
