@@ -4,7 +4,6 @@ Imports System.Globalization
 Imports System.Net.Http
 Imports System.Net.Http.Headers
 Imports System.Text
-Imports System.Threading.Tasks
 Imports Newtonsoft.Json
 
 Namespace WooCommerceNET
